@@ -658,6 +658,14 @@ Public Class Utility : Inherits EnergyLibraryObject
     End Property
     Private _notes As String
 
+    ''' <summary>
+    ''' Whether the utility may be chosen as a home's electric or gas utility, and from when:
+    ''' the home screen lists only utilities whose StartDate is blank (-9 or -99).
+    ''' </summary>
+    Public Property IsElectricAllowed As Boolean
+    Public Property IsGasAllowed As Boolean
+    Public Property StartDate As Int32?
+
 End Class
 
 ''' <summary>

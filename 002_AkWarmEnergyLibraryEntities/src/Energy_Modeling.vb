@@ -100,7 +100,7 @@ End Class
   ' '''''''''''''''''''''''''''
   Private mLevels As List(Of HeaterReplacementLevel)
   Private mSelectedLevel As HeaterReplacementLevel
-  <Xml.Serialization.XmlIgnore()> Public Property SelectedLevel() As HeaterReplacementLevel Implements IImprovementInfo.SelectedLevel
+  <Xml.Serialization.XmlIgnore()> Public Property SelectedLevel() As HeaterReplacementLevel
     Get
       Return mSelectedLevel
     End Get
@@ -108,7 +108,7 @@ End Class
       mSelectedLevel = Value
     End Set
   End Property
-  <DataAttributes.CheckData()> Public Sub ValidateData(ByVal msgs As DataAttributes.MessageList) Implements IImprovementInfo.ValidateData
+  <DataAttributes.CheckData()> Public Sub ValidateData(ByVal msgs As DataAttributes.MessageList)
     ' Checks the shared list, not mLevels, so validation works before FillLevels runs; a null
     ' ReplaceId is compared as -99, and the level must also be Active.
     If AllLevels.Exists(Function(x As HeaterReplacementLevel) LibUtil.ChgNull(x.ReplaceId, -99) = ID And x.Active) = False Then
@@ -138,12 +138,12 @@ End Class
   ''' Throws NullReferenceException unless SelectedLevel is set, and returns Nothing if that
   ''' level's Costs was never built by DetermineCosts.
   ''' </summary>
-  Public ReadOnly Property Costs() As ImproveCostCalc
+  Public ReadOnly Property Costs() As ImproveCostCalc Implements IImprovementInfo.Costs
     Get
       Return SelectedLevel.Costs
     End Get
   End Property
-  Public Sub DetermineCosts(ByVal CityCostLevel As Int16, ByVal UseDIY As Boolean, ByVal CostAdj As Single, ByVal SizeMult As Single, ByVal PVfactors As List(Of FuelEscalation))
+  Public Sub DetermineCosts(ByVal CityCostLevel As Int16, ByVal UseDIY As Boolean, ByVal CostAdj As Single, ByVal SizeMult As Single, ByVal PVfactors As List(Of FuelEscalation)) Implements IImprovementInfo.DetermineCosts
     ' Levels is Nothing until FillLevels runs, so calling this first throws. Every level gets a
     ' fresh ImproveCostCalc using this record's Life, so PVfactors needs a FuelEscalation whose
     ' Year equals Life.
@@ -151,7 +151,7 @@ End Class
       level.Costs = New ImproveCostCalc(level, CityCostLevel, UseDIY, CostAdj, CType(1, Single), CType(Life, Int16), PVfactors)
     Next level
   End Sub
-  Public ReadOnly Property Description As String
+  Public ReadOnly Property Description As String Implements IImprovementInfo.Description
     Get
       Dim str As String
       ' A '~' in the base description marks where the selected level's LevelText goes: 'Install

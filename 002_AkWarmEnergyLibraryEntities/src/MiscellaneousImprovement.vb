@@ -21,7 +21,7 @@ Imports DataAttributes
   End Sub
 
 
-  Public ReadOnly Property Costs() As ImproveCostCalc
+  Public ReadOnly Property Costs() As ImproveCostCalc Implements IImprovementInfo.Costs
     Get
       Return Me.mCosts
     End Get

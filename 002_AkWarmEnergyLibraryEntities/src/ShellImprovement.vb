@@ -15,6 +15,8 @@ Public Class ShellImprovement
     From_0to2ft = 1
     From_2to4ft = 2
     From_0to4ft = 3
+    FT2_Longer_End = 4
+    FT2_Shorter_End = 5
     NA = -99
   End Enum
 #End Region
@@ -87,7 +89,7 @@ Public Class ShellImprovement
   ''' <summary>
   ''' Needs SelectedLevel to be set and DetermineCosts to have filled that level's Costs.
   ''' </summary>
-  Public ReadOnly Property Costs() As ImproveCostCalc
+  Public ReadOnly Property Costs() As ImproveCostCalc Implements IImprovementInfo.Costs
     Get
       Return Me.SelectedLevel.Costs
     End Get

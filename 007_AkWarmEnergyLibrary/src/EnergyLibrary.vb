@@ -47,7 +47,7 @@ Public Class EnergyLibrary
     End Property
 
 
-    Function GetEnergyLibraryObject(Of t As {New, EnergyLibraryObject})(ByVal ID As Integer, ByVal IncludeTestObjects As LibraryEnumerations.IncludeTestObjectsOption) As t
+    Function GetEnergyLibraryObject(Of t As {New, EnergyLibraryObject})(ByVal ID As Integer, ByVal IncludeTestObjects As AkWarmEnergyLibraryEntities.LibraryEnumerations.IncludeTestObjectsOption) As t
         Return ObjectFactory.GetEnergyLibraryObject(Of t)(ID, IncludeTestObjects)
     End Function
 
@@ -59,18 +59,18 @@ Public Class EnergyLibrary
         Return ObjectFactory.GetEnergyLibraryObjectAll(Of t)()
     End Function
 
-    Function GetEnergyLibraryObjectAll(Of t As {New, EnergyLibraryObject})(ByVal IncludeTestObjects As LibraryEnumerations.IncludeTestObjectsOption) As List(Of t)
+    Function GetEnergyLibraryObjectAll(Of t As {New, EnergyLibraryObject})(ByVal IncludeTestObjects As AkWarmEnergyLibraryEntities.LibraryEnumerations.IncludeTestObjectsOption) As List(Of t)
         Return ObjectFactory.GetEnergyLibraryObjectAll(Of t)(IncludeTestObjects)
     End Function
 
     ''' <summary>
     ''' No return type is declared, so the result is Object and callers use it late bound.
     ''' </summary>
-    Function GetEnergyLibraryObjectAllByName(ByVal ClassName As String, ByVal IncludeTestObjects As LibraryEnumerations.IncludeTestObjectsOption)
+    Function GetEnergyLibraryObjectAllByName(ByVal ClassName As String, ByVal IncludeTestObjects As AkWarmEnergyLibraryEntities.LibraryEnumerations.IncludeTestObjectsOption)
         Return ObjectFactory.GetEnergyLibraryObjectAllByName(ClassName, IncludeTestObjects)
     End Function
 
-    Function GetEnergyLibraryObjectAllByVariable(ByVal Variable As Object, ByVal IncludeTestObjects As LibraryEnumerations.IncludeTestObjectsOption)
+    Function GetEnergyLibraryObjectAllByVariable(ByVal Variable As Object, ByVal IncludeTestObjects As AkWarmEnergyLibraryEntities.LibraryEnumerations.IncludeTestObjectsOption)
         Return ObjectFactory.GetEnergyLibraryObjectAllByVariable(Variable, IncludeTestObjects)
     End Function
 
@@ -95,7 +95,7 @@ Public Class EnergyLibrary
     Function GetEnergyLibraryObjects(ByVal ClassName As String, Optional ByVal WhereClause As String = "", Optional ByVal OrderBy As String = "")
         ' Test objects are always left out here. Callers that need them use the overloads taking
         ' IncludeTestObjectsOption.
-        Dim LibraryObjects = GetEnergyLibraryObjectAllByName(ClassName, LibraryEnumerations.IncludeTestObjectsOption.FilterOutTestObjects)
+        Dim LibraryObjects = GetEnergyLibraryObjectAllByName(ClassName, AkWarmEnergyLibraryEntities.LibraryEnumerations.IncludeTestObjectsOption.FilterOutTestObjects)
         SortAndFilterList(LibraryObjects, WhereClause, OrderBy)
         Return LibraryObjects
     End Function

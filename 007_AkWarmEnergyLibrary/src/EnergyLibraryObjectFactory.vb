@@ -454,9 +454,7 @@ Public Class EnergyLibraryObjectFactory
     ''' full name.
     ''' </summary>
     Private Function NewObjectFromClassName(ByVal ClassName As String) As Object
-        Dim myAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetAssembly(GetType(EnergyLibraryObject))
-        Dim myObject As Object = myAssembly.CreateInstance("AkWarmEnergyLibraryEntities." & ClassName)
-        Return myObject
+        Return ReflectionHelper.NewObjectFromClassName(ClassName)
     End Function
 
     ''' <summary>
@@ -467,7 +465,7 @@ Public Class EnergyLibraryObjectFactory
         Dim myObject As Object = NewObjectFromClassName(ClassName)
         Dim myObjectType As Type = myObject.GetType
         Dim myGenericListType As Type = GetType(List(Of)).MakeGenericType(myObjectType)
-        Dim mygenericListConstructor As System.Reflection.ConstructorInfo = myGenericListType.GetConstructor(Type.EmptyTypes)
+        Dim mygenericListConstructor As System.Reflection.ConstructorInfo = myGenericListType.GetConstructor(System.Type.EmptyTypes)
         Dim myObjectList As Object = mygenericListConstructor.Invoke(Nothing)
         Return myObjectList
     End Function
