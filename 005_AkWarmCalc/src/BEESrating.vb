@@ -215,6 +215,99 @@ Partial Public Class BEESrating
         Return hmStd
     End Function
 
+    'Reference home: the BEES envelope requirements (climate zone 7) as assembly U-factors, the
+    'BEES air tightness limit, and minimum-efficiency heating and hot water equipment.
+    Private Const U_WINDOW As Single = 0.3F          'fenestration U-0.30
+    Private Const U_DOOR As Single = 0.3F            'opaque doors are held to the fenestration U-factor
+    Private Const U_CEILING As Single = 0.026F       'R-49 ceiling
+    Private Const U_WALL As Single = 0.057F          'R-21 wood frame wall
+    Private Const U_FLOOR As Single = 0.028F         'R-38 floor over unconditioned space
+    Private Const R_BELOW_WALL As Single = 16.0F     'R-15 continuous insulation on basement and crawl walls, plus concrete and air film
+    Private Const REF_ACH50 As Single = 7.0F         'BEES air tightness limit, air changes per hour at 50 Pa
+    Private Const REF_HEATER_EFFIC As Single = 0.8F  'AFUE 80 for fuel-fired furnaces and boilers
+    Private Const REF_DHW_EF_ELEC As Single = 0.904F 'minimum energy factors of a 50 gallon water heater
+    Private Const REF_DHW_EF_GAS As Single = 0.575F
+    Private Const REF_DHW_EF_OIL As Single = 0.495F
+
+    'Create reference home
+    Private Function ReferenceHome(ByVal hm As HomeInputs) As HomeInputs
+        ''' <summary>
+        ''' Creates a new home instance from the standard home specified in hm, with the same
+        ''' size, shape, fuels and occupancy, but with every shell component at the BEES envelope
+        ''' requirement, air leakage at the BEES limit, minimum-efficiency heating and hot water
+        ''' equipment and no thermostat setback.  Its source energy use scores ReferencePts.
+        ''' </summary>
+        ''' <param name="hm">Standard home, already calculated, to be modified into the
+        ''' reference home.</param>
+        ''' <returns>New home instance representing the reference home.  Rate calculates it
+        ''' without recalculating its inputs, so the values set here are the ones used.</returns>
+
+        Dim hmRef As HomeInputs = CType(hm.Clone, HomeInputs)
+        Dim U As Single
+
+        'Shell components: each R-value becomes the reference value for its type.
+        'Below-grade floors keep theirs, since the ground governs their loss.
+        For Each sh As ShellComponent In hmRef.ShellComponents
+            Select Case sh.CompTypeID
+                Case ShellComponent.ShellCompType.Window
+                    U = U_WINDOW
+                Case ShellComponent.ShellCompType.External_Door, ShellComponent.ShellCompType.Garage_Door
+                    U = U_DOOR
+                Case ShellComponent.ShellCompType.Ceiling_with_Attic, ShellComponent.ShellCompType.Cathedral_Ceiling
+                    U = U_CEILING
+                Case ShellComponent.ShellCompType.Above_grade_Wall
+                    U = U_WALL
+                Case ShellComponent.ShellCompType.Above_grade_Floor
+                    U = U_FLOOR
+                Case ShellComponent.ShellCompType.Below_grade_Wall
+                    'UpdateTotalR adds the ground's resistance to this R
+                    U = 1 / R_BELOW_WALL
+                Case Else
+                    Continue For
+            End Select
+            sh.RvaluesManuallySet = True
+            sh.SetComp1R(1 / U)
+            sh.SetComp2R(-99)
+            sh.UpdateTotalR()
+        Next
+
+        'Air leakage at the BEES limit, for the standard home's volume
+        hmRef.CFM50 = REF_ACH50 * hmRef.EnVolumeExpression.Value / 60
+
+        'Space heaters keep their fuel and distribution; the plant is electric resistance or a
+        'minimum-efficiency fuel-fired unit
+        For Each htr As Heater In hmRef.SpaceHeaters
+            If htr.Fuel <> HomeInputs.FuelType.None Then
+                htr.EfficManuallySet = True
+                If htr.Fuel = HomeInputs.FuelType.Electric Then
+                    htr.SetEfficiencyPlant(1.0F)
+                Else
+                    htr.SetEfficiencyPlant(REF_HEATER_EFFIC)
+                End If
+            End If
+        Next
+
+        'Water heater keeps its fuel, tank and location, at the minimum energy factor and without
+        'a blanket
+        With hmRef.DHWheaters(0)
+            .Blanket = False
+            Select Case .Fuel
+                Case HomeInputs.FuelType.None
+                Case HomeInputs.FuelType.Electric
+                    .EnergyFactor = REF_DHW_EF_ELEC
+                Case HomeInputs.FuelType.Natural_Gas, HomeInputs.FuelType.Propane
+                    .EnergyFactor = REF_DHW_EF_GAS
+                Case Else
+                    .EnergyFactor = REF_DHW_EF_OIL
+            End Select
+        End With
+
+        'Thermostat: no setback
+        hmRef.HtgSetpoint.Setback = Setpoint.SetbackExtent.None
+
+        Return hmRef
+    End Function
+
     Private Sub InitSourceBtuMult(ByVal CityID As Integer)
         'Loads values for the site-to-source energy conversion factors (mSourceMult)
         'using the electric conversion factor for the given city

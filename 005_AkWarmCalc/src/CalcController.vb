@@ -33,6 +33,63 @@ Public Class CalcController
 
 #End Region
 
+#Region "Calculate"
+
+    ''' <summary>
+    ''' Calculates the energy use and the BEES rating of the project's home, puts the results in
+    ''' Proj.Hm.EnrgResults and RateResults, and starts the improvement analysis on a background
+    ''' thread. Its progress comes through ImprovementCalcProgress, and at 100 its results are in
+    ''' Proj.Hm.ImpResults.
+    ''' </summary>
+    Public Sub Calculate()
+        Dim hm As HomeInputs = _Proj.Hm.HmInputs
+        Dim costs As New SingleDictionary(Of EnergyCalc.EndUses)
+
+        mEnergyCalculator.Calculate(hm)
+        mRatingCalculator.Rate(hm)
+
+        With _Proj.Hm.EnrgResults
+            .CalcVersionInfo.SetToCurrent()
+            .CO2 = mEnergyCalculator.CO2lbs
+            .EnergyCost = mEnergyCalculator.TotalCost.Sum
+            .CostByComponent = mEnergyCalculator.CostByComponent
+            For Each endUse As EnergyCalc.EndUses In costs.KeyArray
+                costs(endUse) = mEnergyCalculator.CostForEndUse(endUse)
+            Next
+            .CostByEndUse.LoadFromDictionary(costs)
+            .SpaceFuel.LoadFromDictionary(mEnergyCalculator.SpaceFuel)
+            .DHWFuel.LoadFromDictionary(mEnergyCalculator.DHWFuel)
+            .AppFuel.LoadFromDictionary(mEnergyCalculator.AppFuel)
+            .CoolingFuel.LoadFromDictionary(mEnergyCalculator.CoolingFuel)
+            .GarageSize = CShort(hm.ShellComponents.GarageSize)
+            .AvgR = hm.ShellComponents.RvalueSummary
+            .WinWallRatio = hm.ShellComponents.WinWallRatio
+            .SouthWinArea = hm.ShellComponents.SouthWindowArea
+            .NaturalACH = mEnergyCalculator.NaturalACH
+            .HtgSysEffic = hm.SpaceHeaters(0).Output.EfficiencyTotal
+            ' A certified energy factor wins over the library default, as in the DHW calculation.
+            .DHWenergyFactor = If(hm.DHWheaters(0).EnergyFactor > 0, hm.DHWheaters(0).EnergyFactor, hm.DHWheaters(0).Output.EFDefault)
+            .VentMsgGiven = mEnergyCalculator.EnergyMessages.VengMsgGiven
+            .EnergyMessages = mEnergyCalculator.EnergyMessages.Message
+        End With
+
+        With _Proj.Hm.RateResults
+            .RatingPoints = mRatingCalculator.RatingPoints
+            .RatingStars = mRatingCalculator.RatingStars
+            .FailsBEES = mRatingCalculator.RatingMessages.FailsBEES
+            .RatingMessages = mRatingCalculator.RatingMessages.Message
+        End With
+
+        ' The analysis works on its own copy of the inputs and reports back only through its
+        ' events, so it can run while the results are shown.
+        mImprovementCalculator.Home = hm
+        Dim worker As New Threading.Thread(AddressOf mImprovementCalculator.AnalyzeImprovements)
+        worker.IsBackground = True
+        worker.Start()
+    End Sub
+
+#End Region
+
 #Region "Energy Calc"
 
     Private mEnergyCalculator As New EnergyCalc

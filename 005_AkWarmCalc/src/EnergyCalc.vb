@@ -1637,13 +1637,12 @@ End Function
             retVal += cost * factors.PVGas
           Case HomeInputs.FuelType.Propane
             retVal += cost * factors.PVPropane
-          Case HomeInputs.FuelType.Oil1
+          Case HomeInputs.FuelType.Oil_No_1
             retVal += cost * factors.PVOil1
-          Case HomeInputs.FuelType.Oil2
+          Case HomeInputs.FuelType.Oil_No_2
             retVal += cost * factors.PVOil2
           Case HomeInputs.FuelType.Birch
             retVal += cost * factors.PVBirch
-          Case HomeInputs.FuelType.Wood
           Case HomeInputs.FuelType.Coal
             retVal += cost * factors.PVCoal
           Case HomeInputs.FuelType.Spruce

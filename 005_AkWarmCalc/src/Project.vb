@@ -31,6 +31,19 @@ Public Class Project : Inherits SmartObject
     Public Property LastSaveOfficialDate As DateTime
 
     Public Property Hm As Home
+
+    ''' <summary>
+    ''' A new project holds a new home with default inputs, both version infos stamped with the
+    ''' running program and library, and today's creation date. Deserialization then overwrites
+    ''' them with the saved values.
+    ''' </summary>
+    Public Sub New()
+        Hm = New Home
+        OriginalVersionInfo = New VersionInfo
+        ModifiedVersionInfo = New VersionInfo
+        FileCreationDate = Now()
+    End Sub
+
     ''' <summary>
     ''' The extension is the lowercased text after the last dot, and anything but hm2 or hom throws.
     ''' Whichever reader runs, the project then records fname, upgrades its inputs and takes the
