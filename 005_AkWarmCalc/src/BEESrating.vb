@@ -272,7 +272,7 @@ Partial Public Class BEESrating
         Next
 
         'Air leakage at the BEES limit, for the standard home's volume
-        hmRef.CFM50 = REF_ACH50 * hmRef.EnVolumeExpression.Value / 60
+        hmRef.CFM50 = CType(REF_ACH50 * hmRef.EnVolumeExpression.Value / 60, Single)
 
         'Space heaters keep their fuel and distribution; the plant is electric resistance or a
         'minimum-efficiency fuel-fired unit
