@@ -231,7 +231,7 @@ Public Class AreaCalculatorShape
 
             ' Static, so one counter is shared by every call of this method. It tracks nesting
             ' depth and is decremented on the way out.
-            Static recursivecount As Int64 = 0
+            Static recursivecount As Int64
             recursivecount += 1
             Try
                 For Each CS In Me
