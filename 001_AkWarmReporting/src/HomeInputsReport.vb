@@ -120,13 +120,13 @@ Public Class HomeInputsReport
             ' separate-wall multifamily gets only the unit count. Any other type adds nothing
             ' here.
             Select Case qHomeInputs.HouseType
-                Case HomeInputs.HomeType.MobileHome
+                Case HomeInputs.HomeType.Mobile_Home
                     AppendPropertyText("Serial Number", qHomeInputs.MobileSN, "", 1)
-                Case HomeInputs.HomeType.MultiFamilyCommonWall
+                Case HomeInputs.HomeType.Multi_Family_One_Unit
                     AppendPropertyText("Unit Location", GetEnumDescription(qHomeInputs.UnitLoc), "", 1)
                     AppendArithExpressionText("Common Wall Area, sq.ft.", qHomeInputs.CommonWallArea, 1)
                     AppendPropertyText("# of units in building", qHomeInputs.LivingUnits, "", 1)
-                Case HomeInputs.HomeType.MultiFamilySeparateWalls
+                Case HomeInputs.HomeType.Multi_Family_Whole_Building
                     AppendPropertyText("# of units in building", qHomeInputs.LivingUnits, "", 1)
             End Select
             AppendPropertyText("Year Built", qHomeInputs.YearBuilt, "", 1)
@@ -179,11 +179,11 @@ Public Class HomeInputsReport
             ' Ventilation details are skipped when no system is present. A controllable system
             ' prints only the "Yes" line. Otherwise a supply-and-exhaust system adds the
             ' balanced-flow answer, and every non-controllable system shows its maximum flow.
-            If qHomeInputs.VentilationSys.VentType <> VentilationSystem.VentilationType.NotPresent Then
+            If qHomeInputs.VentilationSys.VentType <> VentilationSystem.VentilationType.None Then
                 If qHomeInputs.VentilationSys.IsControllable Then
                     AppendPropertyText("System has controls to operate at less than maximum flow", "Yes", "", 2)
                 Else
-                    If qHomeInputs.VentilationSys.VentType = VentilationSystem.VentilationType.SupplyAndExhaust Then
+                    If qHomeInputs.VentilationSys.VentType = VentilationSystem.VentilationType.Mechancial_with_no_Heat_Recovery Then
                         AppendPropertyText("System is Balanaced Type with Supply and Exhaust Fans", IIf(qHomeInputs.VentilationSys.BalancedFlowSys, "Yes", "No"), "", 2)
                     End If
                     AppendPropertyText("Maximum Flow Rate, cfm", qHomeInputs.VentilationSys.MaxFlow, "###", 2)
@@ -221,16 +221,16 @@ Public Class HomeInputsReport
 
             AppendHeading("Cooling", 0)
             ' Cooling details print only when a system is present. The in-conditioned-space
-            ' question applies to any distribution type except NotPresent, and the IECC leakage
+            ' question applies to any distribution type except Direct_to_Space, and the IECC leakage
             ' question applies only to forced air.
             If qHomeInputs.CoolingSys.IsPresent Then
                 AppendPropertyText("Cooling Thermostat Setpoint", qHomeInputs.CoolingSetpoint.SetpointTemp, "##.#", 1)
                 AppendPropertyText("Seasonal Energy Efficiency Ratio", qHomeInputs.CoolingSys.PlantSEER, "", 1)
                 AppendPropertyText("Distribution Type", GetEnumDescription(qHomeInputs.CoolingSys.Distribution.DistribType), "", 1)
-                If qHomeInputs.CoolingSys.Distribution.DistribType <> HtrDistribution.DistributionType.NotPresent Then
+                If qHomeInputs.CoolingSys.Distribution.DistribType <> HtrDistribution.DistributionType.Direct_to_Space Then
                     AppendPropertyText("Distribution is entirely in conditioned space", IIf(qHomeInputs.CoolingSys.Distribution.InCondxSpace, "Yes", "No"), "", 2)
                 End If
-                If qHomeInputs.CoolingSys.Distribution.DistribType = HtrDistribution.DistributionType.ForcedAir Then
+                If qHomeInputs.CoolingSys.Distribution.DistribType = HtrDistribution.DistributionType.Forced_Air Then
                     AppendPropertyText("Distribution Meets IECC Reduced Leakage Spec", IIf(qHomeInputs.CoolingSys.Distribution.MeetsIECCreducedLeakage, "Yes", "No"), "", 2)
                 End If
             Else
@@ -266,8 +266,8 @@ Public Class HomeInputsReport
             ' array are never printed.
             Dim OrderedShellCompTypes() As ShellComponentList.ShellCategory = _
                             {ShellComponentList.ShellCategory.Floor, ShellComponentList.ShellCategory.Wall,
-                             ShellComponentList.ShellCategory.Roof, ShellComponentList.ShellCategory.Opening,
-                            ShellComponentList.ShellCategory.Foundation}
+                             ShellComponentList.ShellCategory.Ceiling, ShellComponentList.ShellCategory.Window,
+                            ShellComponentList.ShellCategory.Door}
             For Each Categ As ShellComponentList.ShellCategory In OrderedShellCompTypes
                 ' The category heading pluralizes the enum description and adds that category's
                 ' total area from AreaSummary. For example, "Wall" with 1234.5 square feet gives
@@ -345,14 +345,14 @@ Public Class HomeInputsReport
             AppendPropertyText("Temperature", GetEnumDescription(.Temp), "", 3)
             ' A below-grade wall's Size is a length, so it gets a length caption. Its area is
             ' printed later from GrossArea.
-            If .CompTypeID = ShellComponent.ShellCompType.BelowWall Then
+            If .CompTypeID = ShellComponent.ShellCompType.Below_grade_Wall Then
                 AppendArithExpressionText("Wall Length, Ft.", .Size, 3)
             Else
                 AppendArithExpressionText("Gross Area, Sq. Ft.", .Size, 3)
             End If
 
             Select Case .CompTypeID
-                Case ShellComponent.ShellCompType.Floor
+                Case ShellComponent.ShellCompType.Above_grade_Floor
 
                     ' Floors print "2 x Lumber" for standard framing and "I-Joist (TJI)" for
                     ' anything else.
@@ -371,7 +371,7 @@ Public Class HomeInputsReport
                         AppendPropertyText("Insulation Quality", GetEnumDescription(CType(theShellComponent, ShellComponent).InsulQuality), "", 3)
 
                     End With
-                Case ShellComponent.ShellCompType.Wall
+                Case ShellComponent.ShellCompType.Above_grade_Wall
                     With CType(theShellComponent, Sh_AboveWall)
                         AppendPropertyText("Wall Type", GetEnumDescription(.WallType), "", 3)
                         ' Which layers are listed depends on the wall type. Frame variants share
@@ -380,7 +380,7 @@ Public Class HomeInputsReport
                         ' diameter and, with furring, the furring layer. Other walls show only
                         ' their library name, and SIPs show the panel insulation.
                         Select Case .WallType
-                            Case Sh_AboveWall.AboveWallType.WoodFrame_StiffoamD
+                            Case Sh_AboveWall.AboveWallType.Double_Wall
                                 AppendPropertyText("Siding Configuration", GetEnumDescription(.SidingConfig), "", 3)
                                 AppendPropertyText("Insul. Sheathing", GetInsulationDescription(.InsulSheathing), "", 3)
                                 ' Structural wall text is the framing name from the library
@@ -396,18 +396,18 @@ Public Class HomeInputsReport
                                 AppendPropertyText("", GetInsulationDescription(.OtherWall.Insulation), "", 4)
                                 AppendPropertyText("Window and door headers are insulated", If(.HasHeaderInsul, "Yes", "No"), "", 3)
 
-                            Case Sh_AboveWall.AboveWallType.LogWall
+                            Case Sh_AboveWall.AboveWallType.Log
                                 AppendPropertyText("Log Diameter", .LogDiameter & " inches", "", 3)
-                            Case Sh_AboveWall.AboveWallType.OtherAboveWall
+                            Case Sh_AboveWall.AboveWallType.Other
                                 AppendPropertyText("Wall Construction", LookupLibraryValue(.OtherID, "OtherAboveWall", "Name"), "", 3)
-                            Case Sh_AboveWall.AboveWallType.WoodFrame_Fiberglass
+                            Case Sh_AboveWall.AboveWallType.Single_Stud
                                 AppendPropertyText("Siding Configuration", GetEnumDescription(.SidingConfig), "", 3)
                                 AppendPropertyText("Insul. Sheathing", GetInsulationDescription(.InsulSheathing), "", 3)
                                 AppendPropertyText("Structural Wall", LookupLibraryValue(.MainWall.FrameType, "Framing", "Name") & _
                                                    ", " & .MainWall.Spacing & " inches on center", "", 3)
                                 AppendPropertyText("", GetInsulationDescription(.MainWall.Insulation), "", 4)
                                 AppendPropertyText("Window and door headers are insulated", If(.HasHeaderInsul, "Yes", "No"), "", 3)
-                            Case Sh_AboveWall.AboveWallType.WoodFrame_StandOff
+                            Case Sh_AboveWall.AboveWallType.Standoff
                                 AppendPropertyText("Siding Configuration", GetEnumDescription(.SidingConfig), "", 3)
                                 AppendPropertyText("Insul. Sheathing", GetInsulationDescription(.InsulSheathing), "", 3)
                                 AppendPropertyText("Structural Wall", LookupLibraryValue(.MainWall.FrameType, "Framing", "Name") & _
@@ -416,11 +416,11 @@ Public Class HomeInputsReport
                                 AppendPropertyText("Stand-Off Wall", LookupLibraryValue(.OtherWall.FrameType, "Framing", "Name"), "", 3)
                                 AppendPropertyText("", GetInsulationDescription(.OtherWall.Insulation), "", 4)
                                 AppendPropertyText("Window and door headers are insulated", If(.HasHeaderInsul, "Yes", "No"), "", 3)
-                            Case Sh_AboveWall.AboveWallType.LogWall_Furring
+                            Case Sh_AboveWall.AboveWallType.Strapped_Log
                                 AppendPropertyText("Log Diameter", .LogDiameter & " inches", "", 3)
                                 AppendPropertyText("Furring Layer", LookupLibraryValue(.OtherWall.FrameType, "Framing", "Name"), "", 3)
                                 AppendPropertyText("", GetInsulationDescription(.OtherWall.Insulation), "", 4)
-                            Case Sh_AboveWall.AboveWallType.WoodFrame_Furring
+                            Case Sh_AboveWall.AboveWallType.Strapped_Stud
                                 AppendPropertyText("Siding Configuration", GetEnumDescription(.SidingConfig), "", 3)
                                 AppendPropertyText("Insul. Sheathing", GetInsulationDescription(.InsulSheathing), "", 3)
                                 AppendPropertyText("Structural Wall", LookupLibraryValue(.MainWall.FrameType, "Framing", "Name") & _
@@ -429,14 +429,14 @@ Public Class HomeInputsReport
                                 AppendPropertyText("Furring Layer", LookupLibraryValue(.OtherWall.FrameType, "Framing", "Name"), "", 3)
                                 AppendPropertyText("", GetInsulationDescription(.OtherWall.Insulation), "", 4)
                                 AppendPropertyText("Window and door headers are insulated", If(.HasHeaderInsul, "Yes", "No"), "", 3)
-                            Case Sh_AboveWall.AboveWallType.SIPs
+                            Case Sh_AboveWall.AboveWallType.Stressed_Skin_Panel
                                 AppendPropertyText("Siding Configuration", GetEnumDescription(.SidingConfig), "", 3)
                                 AppendPropertyText("Panel Insulation", GetInsulationDescription(.InsulSheathing), "", 3)
 
                         End Select
                         AppendPropertyText("Insulation Quality", GetEnumDescription(CType(theShellComponent, ShellComponent).InsulQuality), "", 3)
                     End With
-                Case ShellComponent.ShellCompType.BelowFloorCenter
+                Case ShellComponent.ShellCompType.Below_grade_Floor_Center
                     With CType(theShellComponent, Sh_BelowFloorCenter)
                         ' A distance of 0 prints "On Grade". Any other value prints as stored,
                         ' e.g. 3 gives "3 feet below".
@@ -448,7 +448,7 @@ Public Class HomeInputsReport
                         AppendPropertyText("Center Insulation", GetInsulationDescription(.Insul), "", 3)
                         AppendPropertyText("Insulation Quality", GetEnumDescription(CType(theShellComponent, ShellComponent).InsulQuality), "", 3)
                     End With
-                Case ShellComponent.ShellCompType.BelowFloorPerim
+                Case ShellComponent.ShellCompType.Below_grade_Floor_Perimeter
                     With CType(theShellComponent, Sh_BelowFloorPerim)
                         ' The slab-edge insulation question appears only for a slab on grade. Both
                         ' perimeter bands (0-2 ft and 2-4 ft) are always listed.
@@ -464,7 +464,7 @@ Public Class HomeInputsReport
                         AppendPropertyText("Insulation Quality", GetEnumDescription(CType(theShellComponent, ShellComponent).InsulQuality), "", 3)
 
                     End With
-                Case ShellComponent.ShellCompType.BelowWall
+                Case ShellComponent.ShellCompType.Below_grade_Wall
                     With CType(theShellComponent, Sh_BelowWall)
                         AppendPropertyText("Average Wall Height", .WallHeight, "", 3)
                         ' The top of the wall is described by the sign of GradeDistance, and the
@@ -480,12 +480,12 @@ Public Class HomeInputsReport
                         AppendPropertyText("Is a Crawlspace Wall", If(.IsCrawlWall, "Yes", "No"), "", 3)
                         AppendPropertyText("Wall Type", GetEnumDescription(.WallType), "", 3)
                         AppendPropertyText("Insul. Sheathing", GetInsulationDescription(.InsulSheathing), "", 3)
-                        ' Masonry details print for Masonry or Both, and framed details print for
-                        ' FramedOnly or Both. So Both lists the two sections.
-                        If .WallType = Sh_BelowWall.BelowWallType.Masonry Or .WallType = Sh_BelowWall.BelowWallType.Both Then
+                        ' Masonry details print for Masonry or Strapped_Masonry, and framed details print for
+                        ' All_Weather_Wood or Strapped_Masonry. So Strapped_Masonry lists the two sections.
+                        If .WallType = Sh_BelowWall.BelowWallType.Masonry Or .WallType = Sh_BelowWall.BelowWallType.Strapped_Masonry Then
                             AppendPropertyText("Masonry Wall", LookupLibraryValue(.Masonry, "Masonry", "Name"), "", 3)
                         End If
-                        If .WallType = Sh_BelowWall.BelowWallType.FramedOnly Or .WallType = Sh_BelowWall.BelowWallType.Both Then
+                        If .WallType = Sh_BelowWall.BelowWallType.All_Weather_Wood Or .WallType = Sh_BelowWall.BelowWallType.Strapped_Masonry Then
                             ' The doubled quote is an inch mark, so spacing 16 prints as `<name>,
                             ' 16" on center`.
                             AppendPropertyText("Framed Wall", LookupLibraryValue(.FrameSection.FrameType, "Framing", "Name") & ", " & .FrameSection.Spacing & """ on center", "", 3)
@@ -497,7 +497,7 @@ Public Class HomeInputsReport
                         ' input holds a length.
                         AppendPropertyText("Calculated Area, Sq. Ft.", .GrossArea, "#,###.#", 3)
                     End With
-                Case ShellComponent.ShellCompType.CeilingCathedral
+                Case ShellComponent.ShellCompType.Cathedral_Ceiling
                     With CType(theShellComponent, Sh_CeilingCathedral)
                         ' Framing fields for a cathedral ceiling are read through a
                         ' Sh_CeilingAttic cast, so the object must be castable to both classes.
@@ -513,7 +513,7 @@ Public Class HomeInputsReport
                         AppendPropertyText("Top Insulation Layer", GetInsulationDescription(CType(theShellComponent, Sh_CeilingAttic).OutsideInsul), "", 3)
                         AppendPropertyText("Insulation Quality", GetEnumDescription(CType(theShellComponent, ShellComponent).InsulQuality), "", 3)
                     End With
-                Case ShellComponent.ShellCompType.CeilingAttic
+                Case ShellComponent.ShellCompType.Ceiling_with_Attic
                     With CType(theShellComponent, Sh_CeilingAttic)
                         ' The same fields as the cathedral case, but here non-standard framing is
                         ' labeled "Energy Truss".
@@ -528,11 +528,11 @@ Public Class HomeInputsReport
                         AppendPropertyText("Top Insulation Layer", GetInsulationDescription(.OutsideInsul), "", 3)
                         AppendPropertyText("Insulation Quality", GetEnumDescription(CType(theShellComponent, ShellComponent).InsulQuality), "", 3)
                     End With
-                Case ShellComponent.ShellCompType.ExternalDoor
+                Case ShellComponent.ShellCompType.External_Door
                     With CType(theShellComponent, Sh_ExternalDoor)
                         AppendPropertyText("Door Type", LookupLibraryValue(.DoorID, "Door", "Name"), "", 3)
                     End With
-                Case ShellComponent.ShellCompType.GarageDoor
+                Case ShellComponent.ShellCompType.Garage_Door
                     With CType(theShellComponent, Sh_GarageDoor)
                         AppendPropertyText("Door Type", LookupLibraryValue(.DoorID, "Door", "Name"), "", 3)
                         ' Prints "Installed" when the insulating blanket flag is set, otherwise
@@ -622,7 +622,7 @@ Public Class HomeInputsReport
             ' Forced air and hydronic systems report the share of distribution in unconditioned
             ' and semi-conditioned space, each with its insulation state. A location of 30 that is
             ' insulated prints "30% in Un-conditioned Space, Insulated".
-            If theHeatingSystem.Distribution.DistribType = HtrDistribution.DistributionType.ForcedAir _
+            If theHeatingSystem.Distribution.DistribType = HtrDistribution.DistributionType.Forced_Air _
             Or theHeatingSystem.Distribution.DistribType = HtrDistribution.DistributionType.Hydronic Then
                 AppendPropertyText("", theHeatingSystem.Distribution.LocationPctUnCondx & "% in Un-conditioned Space, " & _
                                    If(theHeatingSystem.Distribution.InsulatedUnCondx, "Insulated", "Not Insulated"), "", BaseIndentLevel + 1)
@@ -631,7 +631,7 @@ Public Class HomeInputsReport
             End If
             ' Duct quality and the IECC answer apply only to forced air, and the tested leakage
             ' line appears only when a positive test value is stored.
-            If theHeatingSystem.Distribution.DistribType = HtrDistribution.DistributionType.ForcedAir Then
+            If theHeatingSystem.Distribution.DistribType = HtrDistribution.DistributionType.Forced_Air Then
                 AppendPropertyText("Duct Quality", GetEnumDescription(theHeatingSystem.Distribution.DuctQuality), "", BaseIndentLevel + 1)
                 If theHeatingSystem.Distribution.DuctLeakTest > 0 Then
                     AppendPropertyText("Tested duct leakage (cfm)", theHeatingSystem.Distribution.DuctLeakTest, "", BaseIndentLevel + 1)
@@ -647,9 +647,9 @@ Public Class HomeInputsReport
             ' upgrade lists every device with a non-zero improvement ID, whether or not that
             ' device is installed.
             Select Case theHeatingSystem.ImproveType
-                Case Heater.HtrImproveType.Replace
+                Case Heater.HtrImproveType.New_System
                     AppendImprovementText(LookupLibraryValue(theHeatingSystem.ImprovementNew.ImproveID, "HeaterReplacement", "Name"), theHeatingSystem.ImprovementNew, BaseIndentLevel)
-                Case Heater.HtrImproveType.Upgrade
+                Case Heater.HtrImproveType.Uprade_Existing
                     For Each tDevice As HtrUpgradeDevice In theHeatingSystem.UpgradeDevices
                         With tDevice
                             If .ImprovementInfo.ImproveID <> 0 Then

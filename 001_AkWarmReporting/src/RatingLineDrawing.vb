@@ -44,7 +44,7 @@ Public Class RatingLineDrawing
         mYoffset = Yoffset
         ' The record with key 1 is loaded once here, so an instance keeps the thresholds that
         ' were loaded when it was built.
-        mRatingInfo = EnergyLibrary().GetEnergyLibraryObject(Of RatingInfo)(1)
+        mRatingInfo = EnergyUtil.EnergyLibrary().GetEnergyLibraryObject(Of RatingInfo)(1)
     End Sub
 
     Public Enum ColorChoice

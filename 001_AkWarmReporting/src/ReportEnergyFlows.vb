@@ -55,7 +55,7 @@ Public Class ReportEnergyFlows
         'Print the header
         With mEnergyCalc.Home
             SDR.CurFont = New Font("Arial", 0.15F, FontStyle.Bold, GraphicsUnit.Inch)
-            SDR.Draw("Client:  ", 1.5)
+            SDR.Draw("Client:  ", 1.5F)
             ' Each label is drawn at 1.5 and its value at LabelX (2.3), so the header values
             ' line up in one column.
             SDR.Draw(.ClientString, FontStyle.Regular, LabelX)
@@ -109,7 +109,7 @@ Public Class ReportEnergyFlows
 
         ' The rule sits 0.05 inch above the first data row. It runs from the left margin to
         ' XInfil, the right edge of the last right-aligned column.
-        G.DrawLine(New Pen(Color.Black, 0.015F), 1.5, SDR.CurY - 0.05, XInfil, SDR.CurY - 0.05)
+        G.DrawLine(New Pen(Color.Black, 0.015F), 1.5F, SDR.CurY - 0.05F, XInfil, SDR.CurY - 0.05F)
 
 
         'Data for the months
@@ -153,28 +153,28 @@ Public Class ReportEnergyFlows
         SDR.Draw(String.Format("Gross Loss:  {0:#,##0.0} MMBtu", (Loss.TotalHourly) / 1000000), FontStyle.Regular, 1.5)
 
         SDR.IncrementLine(0.5)
-        SDR.Draw(String.Format("Gross Internal:  {0:#,##0.0} MMBtu", (IntGain.TotalHourly) / 1000000), 1.5)
-        SDR.Draw(String.Format("Useable Internal:  {0:#,##0.0} MMBtu", (IntGainNet.TotalHourly) / 1000000), 1.5)
+        SDR.Draw(String.Format("Gross Internal:  {0:#,##0.0} MMBtu", (IntGain.TotalHourly) / 1000000), 1.5F)
+        SDR.Draw(String.Format("Useable Internal:  {0:#,##0.0} MMBtu", (IntGainNet.TotalHourly) / 1000000), 1.5F)
         ' Utilization is useable gain over gross gain; for example, 15.0 of 20.0 MMBtu gives
         ' 0.750. A zero gross gain would mean dividing by zero, so 1 is printed instead.
         Dim intergalUtil As Single = IIf(IntGain.TotalHourly <> 0, IntGainNet.TotalHourly / IntGain.TotalHourly, 1)
-        SDR.Draw(String.Format("Internal Utilization:  {0:0.000}", intergalUtil), 1.5)
+        SDR.Draw(String.Format("Internal Utilization:  {0:0.000}", intergalUtil), 1.5F)
 
         SDR.IncrementLine(0.5)
-        SDR.Draw(String.Format("Gross Solar:  {0:#,##0.0} MMBtu", (SolGain.TotalHourly) / 1000000), 1.5)
-        SDR.Draw(String.Format("Useable Solar:  {0:#,##0.0} MMBtu", (SolGainNet.TotalHourly) / 1000000), 1.5)
+        SDR.Draw(String.Format("Gross Solar:  {0:#,##0.0} MMBtu", (SolGain.TotalHourly) / 1000000), 1.5F)
+        SDR.Draw(String.Format("Useable Solar:  {0:#,##0.0} MMBtu", (SolGainNet.TotalHourly) / 1000000), 1.5F)
         Dim sorlarUtil As Single = IIf(SolGain.TotalHourly <> 0, SolGainNet.TotalHourly / SolGain.TotalHourly, 1)
-        SDR.Draw(String.Format("Solar Utilization:  {0:0.000}", sorlarUtil), 1.5)
+        SDR.Draw(String.Format("Solar Utilization:  {0:0.000}", sorlarUtil), 1.5F)
 
         SDR.IncrementLine(0.5)
         ' Net load subtracts the useable internal and solar gains from the gross loss, not the
         ' gross gains.
-        SDR.Draw(String.Format("Net Heat Load:  {0:#,##0.0} MMBtu", (Loss.TotalHourly - IntGainNet.TotalHourly - SolGainNet.TotalHourly) / 1000000), 1.5)
+        SDR.Draw(String.Format("Net Heat Load:  {0:#,##0.0} MMBtu", (Loss.TotalHourly - IntGainNet.TotalHourly - SolGainNet.TotalHourly) / 1000000), 1.5F)
 
         'Calculate the design heat load.
         '   Calculate Garage and Living UAs for 12th month
-        Dim dUALiving As Single = mEnergyCalc.UAShell(ShellComponent.IndoorTemp.Living).Sum() + mEnergyCalc.UAAir(ShellComponent.IndoorTemp.Living)(12)
-        Dim dUAGarage As Single = mEnergyCalc.UAShell(ShellComponent.IndoorTemp.Garage).Sum() + mEnergyCalc.UAAir(ShellComponent.IndoorTemp.Garage)(12)
+        Dim dUALiving As Single = mEnergyCalc.UAShell(ShellComponent.IndoorTemp.Living_Space).Sum() + mEnergyCalc.UAAir(ShellComponent.IndoorTemp.Living_Space)(12)
+        Dim dUAGarage As Single = mEnergyCalc.UAShell(ShellComponent.IndoorTemp.Cool).Sum() + mEnergyCalc.UAAir(ShellComponent.IndoorTemp.Cool)(12)
         Dim dDesignT As Single = mEnergyCalc.Wx.HtDesignTemp
         Dim dDesignHL As Single
 
@@ -182,27 +182,27 @@ Public Class ReportEnergyFlows
         SDR.Draw("December UA Values and Design Heat Loss", FontStyle.Bold, 1.5)
         SDR.IncrementLine(0.5)
         SDR.Draw(String.Format("Living Space UA:  {0:#,##0.0} Btu/hr/deg-F", dUALiving), FontStyle.Regular, 1.5)
-        SDR.Draw(String.Format("Garage UA:  {0:#,##0.0} Btu/hr/deg-F", dUAGarage), 1.5)
+        SDR.Draw(String.Format("Garage UA:  {0:#,##0.0} Btu/hr/deg-F", dUAGarage), 1.5F)
 
         ' Both UAs are multiplied by the same difference between 70 and the design
         ' temperature, so the garage is treated as held at 70 like the living space. For
         ' example, UAs of 300 and 50 with a -20 design temperature give 350 × 90 = 31,500
         ' Btu/hour.
         dDesignHL = (dUALiving + dUAGarage) * (70 - dDesignT)
-        SDR.Draw(String.Format("Design Heat Loss of Conditioned Space (70 deg F Indoor and Garage): {0:#,##0} Btu/hour", dDesignHL), 1.5)
+        SDR.Draw(String.Format("Design Heat Loss of Conditioned Space (70 deg F Indoor and Garage): {0:#,##0} Btu/hour", dDesignHL), 1.5F)
 
         SDR.IncrementLine(1)
-        SDR.Draw("The above value is the required amount of heat delivered to the conditioned spaces.", 1.5)
-        SDR.Draw("If you need to determine the required Input Rating of the heating system, you must ", 1.5)
-        SDR.Draw("increase this figure to account for the inefficiency of the heating distribution system,", 1.5)
-        SDR.Draw("the inefficiency of the furnace or boiler, and an appropriate sizing safety margin.", 1.5)
+        SDR.Draw("The above value is the required amount of heat delivered to the conditioned spaces.", 1.5F)
+        SDR.Draw("If you need to determine the required Input Rating of the heating system, you must ", 1.5F)
+        SDR.Draw("increase this figure to account for the inefficiency of the heating distribution system,", 1.5F)
+        SDR.Draw("the inefficiency of the furnace or boiler, and an appropriate sizing safety margin.", 1.5F)
 
         ' Stamps the page with the current calculation version and library date.
         Dim versionInfo As New VersionInfo
         versionInfo.SetToCurrent()
         SDR.IncrementLine(1)
         SDR.CurFont = New System.Drawing.Font("Arial", 0.12F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Inch)
-        SDR.Draw(String.Format("AkWarmCalc ver. {0}, Energy Library ver. {1:M/d/yyyy}", versionInfo.AkWarmCalcVersion, versionInfo.LibraryVersion), 1.5)
+        SDR.Draw(String.Format("AkWarmCalc ver. {0}, Energy Library ver. {1:M/d/yyyy}", versionInfo.AkWarmCalcVersion, versionInfo.LibraryVersion), 1.5F)
 
         'Done!
         e.HasMorePages = False

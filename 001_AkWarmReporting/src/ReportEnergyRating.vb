@@ -318,7 +318,7 @@ Public Class ReportEnergyRating
                                                    Color.Black, Color.White)
             bc.Series.Add(s1)
             ' Placed at 6.65, just below the graph heading at 6.25.
-            bc.Draw(G, 6.5, 1, 6.65)
+            bc.Draw(G, 6.5, 1, 6.65F)
         End With
 
         '----- The remainder of data should be kept out of the "dirty" state.
@@ -408,7 +408,7 @@ Public Class ReportEnergyRating
         Dim m3 As Single = 5.25
         With _Proj.Hm.HmInputs
             st.CurY = 1.0
-            st.Draw("Property:", 1.0)
+            st.Draw("Property:", 1.0F)
             s = .ClientString & vbCrLf & .HomeAddr & vbCrLf & .HomeCity & ", " & _
                 IIf(.HomeState.ToUpper = "AK", "Alaska", .HomeState)
             st.Draw(s, FontStyle.Regular, m1)
@@ -471,7 +471,7 @@ Public Class ReportEnergyRating
             st.CurY = y
             ' An extra half-line gap is added only when at least one message was printed above.
             If xPrint Then st.IncrementLine(0.5)
-            st.Draw("Envelope Efficiency", 1.0)
+            st.Draw("Envelope Efficiency", 1.0F)
             st.IncrementLine(1)
             st.Draw("Floor Insulation", FontStyle.Regular, m1)
             ' An asterisk marks an R-value that includes ground contact. The footnote below prints
@@ -534,7 +534,7 @@ Public Class ReportEnergyRating
             st.IncrementLine(1)
             ' A first water heater with no fuel is treated as no water heater, and its details are
             ' skipped.
-            If _Proj.Hm.HmInputs.DHWheaters(0).Fuel = EnergyLibraryBase.CommonFuelType.None Then
+            If _Proj.Hm.HmInputs.DHWheaters(0).Fuel = HomeInputs.FuelType.None Then
                 st.Draw("None Present", FontStyle.Regular, m1)
             Else
                 st.Draw("Efficiency", FontStyle.Regular, m1)

@@ -59,7 +59,7 @@ Public Class ReportTaxCredit
             ' as stored. The rating date prints as M/d/yyyy.
             str = .HomeAddr & vbCrLf & .HomeCity & ", " & IIf(.HomeState.ToUpper = "AK", "Alaska", .HomeState) & " " & .HomeZip & vbCrLf _
              & "Rating Date: " & Format(.RatingDateTime, "M/d/yyyy")
-            SD.Draw(str, , LeftM)
+            SD.Draw(str, LeftM)
 
             SD.Draw("Certifier: ", FontStyle.Bold, ColL3)
             str = .Rater.FirstLastName
@@ -70,7 +70,7 @@ Public Class ReportTaxCredit
             StringDrawer.AddToString(.Rater.CityStateZip, str)
             StringDrawer.AddToString(.Rater.Phone, str)
             StringDrawer.AddToString(.Rater.Email, str)
-            SD.Draw(str, , ColR)
+            SD.Draw(str, ColR)
 
             Dim ver As New VersionInfo
             ' Moves down four font heights to clear the multi-line dwelling and certifier blocks
@@ -81,7 +81,7 @@ Public Class ReportTaxCredit
                   "Calculation ver. " & ver.AkWarmCalcVersion & vbCrLf & _
                   "Energy Library " & Format(ver.LibraryVersion, "M/d/yyyy") & vbCrLf & _
                   "File Name: " & IO.Path.GetFileName(_Proj.FileName)
-            SD.Draw(str, , LeftM)
+            SD.Draw(str, LeftM)
             ' The rule under the header is placed four font heights below the software block.
             Dim curY As Single = SD.CurY + SD.FontHeight * 4.0
             G.DrawLine(New System.Drawing.Pen(Color.Black, 0.015), 0.75F, curY, 7.75F, curY)
@@ -95,7 +95,7 @@ Public Class ReportTaxCredit
             If dt < minLibDate Then
                 Errors.Add("You must use an Energy Library more current than 10/1/2009 in order to determine Tax Credit Compliance.")
             End If
-            If h.HouseType = HomeInputs.HomeType.Building Then
+            If h.HouseType = HomeInputs.HomeType.Multi_Family_Whole_Building Then
                 Errors.Add("The Tax Credit can only apply to a single dwelling, not an entire multi-family building.")
             End If
             If Errors.Count <> 0 Then
@@ -171,7 +171,7 @@ Public Class ReportTaxCredit
                 SD.CurY = curY + 0.2
                 SD.CurFont = New Font("Arial", 0.2, FontStyle.Bold, GraphicsUnit.Inch)
                 SD.Alignment = StringAlignment.Center
-                SD.Draw("Dwelling does Not Qualify for Tax Credit.", 4.25)
+                SD.Draw("Dwelling does Not Qualify for Tax Credit.", 4.25F)
                 Exit Sub
             End If
             SD.CurFont = New Font("Arial", 0.11, FontStyle.Regular, GraphicsUnit.Inch)
@@ -194,7 +194,7 @@ Public Class ReportTaxCredit
             SD.CurY += S3.Height
             ' Leaves three lines of blank space to sign above the signature and date labels.
             SD.IncrementLine(3)
-            SD.Draw("Certifier Signature", 1.15)
+            SD.Draw("Certifier Signature", 1.15F)
             SD.Draw("Date", ColR)
             ' Both lines sit just above the labels. The signature line runs from 1.15 to ColR -
             ' 0.5 = 5.07 inches, and the date line runs from 5.57 to 7.35 inches.
