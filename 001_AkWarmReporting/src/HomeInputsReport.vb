@@ -799,7 +799,7 @@ Public Class HomeInputsReport
     Public Function LookupLibraryValue(ByVal ID As Long, ByVal LibraryClassName As String, ByVal FieldName As String) As String
         Try
             ' The whole library table is fetched on each call. Nothing is cached between lookups.
-            Dim tTable As Object = EnergyUtil.EnergyLibrary().GetEnergyLibraryObjectAllByName(LibraryClassName, LibraryEnumerations.IncludeTestObjectsOption.ExcludeTestObjects)
+            Dim tTable As Object = EnergyUtil.EnergyLibrary().GetEnergyLibraryObjectAllByName(LibraryClassName, AkWarmEnergyLibraryEntities.LibraryEnumerations.IncludeTestObjectsOption.ExcludeTestObjects)
             Dim tRow As Object = FindByID(tTable, ID)
             Return CType(tRow.GetType().GetProperty(FieldName).GetValue(tRow, Nothing), String)
         Catch

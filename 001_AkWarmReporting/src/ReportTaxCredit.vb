@@ -102,7 +102,7 @@ Public Class ReportTaxCredit
                 SD.CurY = curY + 0.2
                 SD.CurFont = New Font("Arial", 0.17, FontStyle.Bold, GraphicsUnit.Inch)
                 SD.Draw("The following Errors occurred during the Tax Credit analysis:", FontStyle.Bold, 0.75)
-                SD.ChangeFontStyle()
+                SD.ChangeFontStyle(0)
                 SD.IncrementLine(2.0)
 
                 For i As Integer = 0 To Errors.Count - 1
@@ -134,7 +134,7 @@ Public Class ReportTaxCredit
             ' or more, which is the 0.5 argument.
             PrintSavingsTable(SD, "Energy Use Savings", _
               ourTaxCredit.TaxCrLoad(AkWarmCalc.IECCrating.TaxCrLoadType.Reference), _
-              ourTaxCredit.TaxCrLoad(AkWarmCalc.IECCrating.TaxCrLoadType.[New]), _
+              ourTaxCredit.TaxCrLoad(AkWarmCalc.IECCrating.TaxCrLoadType.QualifyingNormalized), _
               ourTaxCredit.TotalSavingsFrac, _
               ourTaxCredit.TotalSavingsPass, 0.5)
 
@@ -144,7 +144,7 @@ Public Class ReportTaxCredit
             ' percent threshold.
             PrintSavingsTable(SD, "Envelope Load Savings", _
               ourTaxCredit.TaxCrLoad(AkWarmCalc.IECCrating.TaxCrLoadType.Reference), _
-              ourTaxCredit.TaxCrLoad(AkWarmCalc.IECCrating.TaxCrLoadType.EnvTarget), _
+              ourTaxCredit.TaxCrLoad(AkWarmCalc.IECCrating.TaxCrLoadType.Qualifying), _
               ourTaxCredit.EnvelopeSavingsFrac, _
               ourTaxCredit.EnvelopeSavingsPass, 0.1)
 
@@ -199,8 +199,8 @@ Public Class ReportTaxCredit
             ' Both lines sit just above the labels. The signature line runs from 1.15 to ColR -
             ' 0.5 = 5.07 inches, and the date line runs from 5.57 to 7.35 inches.
             curY = SD.CurY - 0.05
-            G.DrawLine(New System.Drawing.Pen(Color.Black, 0.01), 1.15F, curY, ColR - 0.5, curY)
-            G.DrawLine(New System.Drawing.Pen(Color.Black, 0.01), ColR, curY, 7.35, curY)
+            G.DrawLine(New System.Drawing.Pen(Color.Black, 0.01), 1.15F, curY, ColR - 0.5F, curY)
+            G.DrawLine(New System.Drawing.Pen(Color.Black, 0.01), ColR, curY, 7.35F, curY)
 
             SD.IncrementLine(3)
             SD.Draw("Attachments:", FontStyle.Bold, 0.75)
@@ -245,18 +245,18 @@ Public Class ReportTaxCredit
 
         Dim Dotline As Single = sd.CurY - 0.025
         ' Underlines the column headings from 4.4 to 6.0 inches when ColL is 2.3.
-        G.DrawLine(New System.Drawing.Pen(Color.Black, 0.01), ColL2 - 0.7, Dotline, ColR, Dotline)
-        sd.Draw(Format(thisLoad(AkWarmCalc.IECCrating.TaxCrEndUse.HtPri), "0.00"), ColL2)
-        sd.Draw(Format(thisLoad(AkWarmCalc.IECCrating.TaxCrEndUse.HtSec), "0.00"), ColL2)
-        sd.Draw(Format(thisLoad(AkWarmCalc.IECCrating.TaxCrEndUse.ColPri), "0.00"), ColL2)
+        G.DrawLine(New System.Drawing.Pen(Color.Black, 0.01), ColL2 - 0.7F, Dotline, ColR, Dotline)
+        sd.Draw(Format(thisLoad(AkWarmCalc.IECCrating.TaxCrEndUse.SpaceHeatingPrimary), "0.00"), ColL2)
+        sd.Draw(Format(thisLoad(AkWarmCalc.IECCrating.TaxCrEndUse.SpaceHeatingSecondary), "0.00"), ColL2)
+        sd.Draw(Format(thisLoad(AkWarmCalc.IECCrating.TaxCrEndUse.SpaceCooling), "0.00"), ColL2)
         ' The total row shows the sum of every end use in the dictionary.
         sd.Draw(Format(thisLoad.Sum, "0.00"), ColL2)
         sd.CurY = top
         sd.Draw("Reference", ColR)
         sd.Draw("Home", ColR)
-        sd.Draw(Format(refLoad(AkWarmCalc.IECCrating.TaxCrEndUse.HtPri), "0.00"), ColR)
-        sd.Draw(Format(refLoad(AkWarmCalc.IECCrating.TaxCrEndUse.HtSec), "0.00"), ColR)
-        sd.Draw(Format(refLoad(AkWarmCalc.IECCrating.TaxCrEndUse.ColPri), "0.00"), ColR)
+        sd.Draw(Format(refLoad(AkWarmCalc.IECCrating.TaxCrEndUse.SpaceHeatingPrimary), "0.00"), ColR)
+        sd.Draw(Format(refLoad(AkWarmCalc.IECCrating.TaxCrEndUse.SpaceHeatingSecondary), "0.00"), ColR)
+        sd.Draw(Format(refLoad(AkWarmCalc.IECCrating.TaxCrEndUse.SpaceCooling), "0.00"), ColR)
         ' After the three reference rows, a full-width line is drawn above the totals, from ColL
         ' to ColR.
         Dotline = sd.CurY - 0.022
