@@ -59,7 +59,7 @@ Public Class ReportTaxCredit
             ' as stored. The rating date prints as M/d/yyyy.
             str = .HomeAddr & vbCrLf & .HomeCity & ", " & IIf(.HomeState.ToUpper = "AK", "Alaska", .HomeState) & " " & .HomeZip & vbCrLf _
              & "Rating Date: " & Format(.RatingDateTime, "M/d/yyyy")
-            SD.Draw(str, , LeftM)
+            SD.Draw(str, LeftM)
 
             SD.Draw("Certifier: ", FontStyle.Bold, ColL3)
             str = .Rater.FirstLastName
@@ -70,7 +70,7 @@ Public Class ReportTaxCredit
             StringDrawer.AddToString(.Rater.CityStateZip, str)
             StringDrawer.AddToString(.Rater.Phone, str)
             StringDrawer.AddToString(.Rater.Email, str)
-            SD.Draw(str, , ColR)
+            SD.Draw(str, ColR)
 
             Dim ver As New VersionInfo
             ' Moves down four font heights to clear the multi-line dwelling and certifier blocks
@@ -81,7 +81,7 @@ Public Class ReportTaxCredit
                   "Calculation ver. " & ver.AkWarmCalcVersion & vbCrLf & _
                   "Energy Library " & Format(ver.LibraryVersion, "M/d/yyyy") & vbCrLf & _
                   "File Name: " & IO.Path.GetFileName(_Proj.FileName)
-            SD.Draw(str, , LeftM)
+            SD.Draw(str, LeftM)
             ' The rule under the header is placed four font heights below the software block.
             Dim curY As Single = SD.CurY + SD.FontHeight * 4.0
             G.DrawLine(New System.Drawing.Pen(Color.Black, 0.015), 0.75F, curY, 7.75F, curY)
@@ -95,14 +95,14 @@ Public Class ReportTaxCredit
             If dt < minLibDate Then
                 Errors.Add("You must use an Energy Library more current than 10/1/2009 in order to determine Tax Credit Compliance.")
             End If
-            If h.HouseType = HomeInputs.HomeType.Building Then
+            If h.HouseType = HomeInputs.HomeType.Multi_Family_Whole_Building Then
                 Errors.Add("The Tax Credit can only apply to a single dwelling, not an entire multi-family building.")
             End If
             If Errors.Count <> 0 Then
                 SD.CurY = curY + 0.2
                 SD.CurFont = New Font("Arial", 0.17, FontStyle.Bold, GraphicsUnit.Inch)
                 SD.Draw("The following Errors occurred during the Tax Credit analysis:", FontStyle.Bold, 0.75)
-                SD.ChangeFontStyle()
+                SD.ChangeFontStyle(0)
                 SD.IncrementLine(2.0)
 
                 For i As Integer = 0 To Errors.Count - 1
@@ -134,7 +134,7 @@ Public Class ReportTaxCredit
             ' or more, which is the 0.5 argument.
             PrintSavingsTable(SD, "Energy Use Savings", _
               ourTaxCredit.TaxCrLoad(AkWarmCalc.IECCrating.TaxCrLoadType.Reference), _
-              ourTaxCredit.TaxCrLoad(AkWarmCalc.IECCrating.TaxCrLoadType.[New]), _
+              ourTaxCredit.TaxCrLoad(AkWarmCalc.IECCrating.TaxCrLoadType.QualifyingNormalized), _
               ourTaxCredit.TotalSavingsFrac, _
               ourTaxCredit.TotalSavingsPass, 0.5)
 
@@ -144,7 +144,7 @@ Public Class ReportTaxCredit
             ' percent threshold.
             PrintSavingsTable(SD, "Envelope Load Savings", _
               ourTaxCredit.TaxCrLoad(AkWarmCalc.IECCrating.TaxCrLoadType.Reference), _
-              ourTaxCredit.TaxCrLoad(AkWarmCalc.IECCrating.TaxCrLoadType.EnvTarget), _
+              ourTaxCredit.TaxCrLoad(AkWarmCalc.IECCrating.TaxCrLoadType.Qualifying), _
               ourTaxCredit.EnvelopeSavingsFrac, _
               ourTaxCredit.EnvelopeSavingsPass, 0.1)
 
@@ -171,7 +171,7 @@ Public Class ReportTaxCredit
                 SD.CurY = curY + 0.2
                 SD.CurFont = New Font("Arial", 0.2, FontStyle.Bold, GraphicsUnit.Inch)
                 SD.Alignment = StringAlignment.Center
-                SD.Draw("Dwelling does Not Qualify for Tax Credit.", 4.25)
+                SD.Draw("Dwelling does Not Qualify for Tax Credit.", 4.25F)
                 Exit Sub
             End If
             SD.CurFont = New Font("Arial", 0.11, FontStyle.Regular, GraphicsUnit.Inch)
@@ -194,13 +194,13 @@ Public Class ReportTaxCredit
             SD.CurY += S3.Height
             ' Leaves three lines of blank space to sign above the signature and date labels.
             SD.IncrementLine(3)
-            SD.Draw("Certifier Signature", 1.15)
+            SD.Draw("Certifier Signature", 1.15F)
             SD.Draw("Date", ColR)
             ' Both lines sit just above the labels. The signature line runs from 1.15 to ColR -
             ' 0.5 = 5.07 inches, and the date line runs from 5.57 to 7.35 inches.
             curY = SD.CurY - 0.05
-            G.DrawLine(New System.Drawing.Pen(Color.Black, 0.01), 1.15F, curY, ColR - 0.5, curY)
-            G.DrawLine(New System.Drawing.Pen(Color.Black, 0.01), ColR, curY, 7.35, curY)
+            G.DrawLine(New System.Drawing.Pen(Color.Black, 0.01), 1.15F, curY, ColR - 0.5F, curY)
+            G.DrawLine(New System.Drawing.Pen(Color.Black, 0.01), ColR, curY, 7.35F, curY)
 
             SD.IncrementLine(3)
             SD.Draw("Attachments:", FontStyle.Bold, 0.75)
@@ -245,18 +245,18 @@ Public Class ReportTaxCredit
 
         Dim Dotline As Single = sd.CurY - 0.025
         ' Underlines the column headings from 4.4 to 6.0 inches when ColL is 2.3.
-        G.DrawLine(New System.Drawing.Pen(Color.Black, 0.01), ColL2 - 0.7, Dotline, ColR, Dotline)
-        sd.Draw(Format(thisLoad(AkWarmCalc.IECCrating.TaxCrEndUse.HtPri), "0.00"), ColL2)
-        sd.Draw(Format(thisLoad(AkWarmCalc.IECCrating.TaxCrEndUse.HtSec), "0.00"), ColL2)
-        sd.Draw(Format(thisLoad(AkWarmCalc.IECCrating.TaxCrEndUse.ColPri), "0.00"), ColL2)
+        G.DrawLine(New System.Drawing.Pen(Color.Black, 0.01), ColL2 - 0.7F, Dotline, ColR, Dotline)
+        sd.Draw(Format(thisLoad(AkWarmCalc.IECCrating.TaxCrEndUse.SpaceHeatingPrimary), "0.00"), ColL2)
+        sd.Draw(Format(thisLoad(AkWarmCalc.IECCrating.TaxCrEndUse.SpaceHeatingSecondary), "0.00"), ColL2)
+        sd.Draw(Format(thisLoad(AkWarmCalc.IECCrating.TaxCrEndUse.SpaceCooling), "0.00"), ColL2)
         ' The total row shows the sum of every end use in the dictionary.
         sd.Draw(Format(thisLoad.Sum, "0.00"), ColL2)
         sd.CurY = top
         sd.Draw("Reference", ColR)
         sd.Draw("Home", ColR)
-        sd.Draw(Format(refLoad(AkWarmCalc.IECCrating.TaxCrEndUse.HtPri), "0.00"), ColR)
-        sd.Draw(Format(refLoad(AkWarmCalc.IECCrating.TaxCrEndUse.HtSec), "0.00"), ColR)
-        sd.Draw(Format(refLoad(AkWarmCalc.IECCrating.TaxCrEndUse.ColPri), "0.00"), ColR)
+        sd.Draw(Format(refLoad(AkWarmCalc.IECCrating.TaxCrEndUse.SpaceHeatingPrimary), "0.00"), ColR)
+        sd.Draw(Format(refLoad(AkWarmCalc.IECCrating.TaxCrEndUse.SpaceHeatingSecondary), "0.00"), ColR)
+        sd.Draw(Format(refLoad(AkWarmCalc.IECCrating.TaxCrEndUse.SpaceCooling), "0.00"), ColR)
         ' After the three reference rows, a full-width line is drawn above the totals, from ColL
         ' to ColR.
         Dotline = sd.CurY - 0.022
