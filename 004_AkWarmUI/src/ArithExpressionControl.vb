@@ -3,24 +3,6 @@ Public Class ArithExpressionControl
 
 #Region " Class Variables "
     ''' <summary>
-    ''' These are rich edit messages offset from WM_USER; they read and set a rich text box's scroll
-    ''' position through a Point passed as lParam.
-    ''' </summary>
-    Const WM_USER As Int32 = &H400
-    Const EM_GETSCROLLPOS As Int32 = WM_USER + 29
-    Const EM_SETSCROLLPOS As Int32 = WM_USER + 30
-
-    ''' <summary>
-    ''' lParam is declared ByRef so that EM_GETSCROLLPOS can write the scroll position back into the
-    ''' caller's Point variable.
-    ''' </summary>
-    Declare Function SendMessage Lib "user32.dll" Alias "SendMessageW" ( _
-       ByVal hWnd As IntPtr, _
-       ByVal msg As Int32, _
-       ByVal wParam As Int32, _
-       ByRef lParam As System.Drawing.Point) As Int32
-
-    ''' <summary>
     ''' The format is used both for the total and for every numeric subtotal line. Changing
     ''' FormatString does not reformat text already shown; the new format applies from the next
     ''' assignment of ArithExpression.
@@ -155,11 +137,14 @@ Public Class ArithExpressionControl
     End Sub
 
     Private Sub SynchronizeTextBoxesScroll()
-        Dim ptScroll As System.Drawing.Point
-        ' The expression's scroll position is read into ptScroll, and only its Y is applied to the
-        ' subtotals. Both boxes use the same font, so their lines stay level.
-        SendMessage(Me.RichTextBoxExpression.Handle, EM_GETSCROLLPOS, 0, ptScroll)
-        SendMessage(Me.RichTextBoxSubTotals.Handle, EM_SETSCROLLPOS, 0, New System.Drawing.Point(0, ptScroll.Y))
+        ' The expression's first visible line is made the first visible subtotal line: the caret goes
+        ' to the end and then back to that line, which scrolls it to the top. Both boxes use the same
+        ' font, so their lines stay level.
+        Dim iLine As Integer = Me.RichTextBoxExpression.GetLineFromCharIndex(Me.RichTextBoxExpression.GetCharIndexFromPosition(New Point(1, 1)))
+        With Me.RichTextBoxSubTotals
+            .Select(.TextLength, 0) : .ScrollToCaret()
+            If .GetFirstCharIndexFromLine(iLine) >= 0 Then .Select(.GetFirstCharIndexFromLine(iLine), 0) : .ScrollToCaret()
+        End With
     End Sub
 
     Private Sub RichTextBoxSubTotals_ModifiedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RichTextBoxSubTotals.ModifiedChanged
