@@ -13,7 +13,7 @@ Public Class ShapeContainer
 
     Private ReadOnly mShapes As ShapeCollection
     Private mHost As Control
-    Private mRefSize As Size = Size.Empty
+    Private mRefSize As Size
     Private mFocused As Shape
     Private mHostCursor As Cursor
 
@@ -46,6 +46,7 @@ Public Class ShapeContainer
             RemoveHandler mHost.MouseMove, AddressOf Host_MouseMove
             RemoveHandler mHost.MouseDown, AddressOf Host_MouseDown
             RemoveHandler mHost.MouseDoubleClick, AddressOf Host_MouseDoubleClick
+            mHost.Cursor = mHostCursor
             mHost.Invalidate()
         End If
         mHost = Parent
