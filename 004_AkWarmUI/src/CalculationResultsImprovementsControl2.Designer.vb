@@ -22,6 +22,7 @@ Partial Class CalculationResultsImprovementsControl2
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Dim DataGridViewCellStyleHeader As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyleMoney As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyleSavings As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyleRatio As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
@@ -46,8 +47,8 @@ Partial Class CalculationResultsImprovementsControl2
         Me.LabelTitle.Name = "LabelTitle"
         Me.LabelTitle.Size = New System.Drawing.Size(574, 36)
         Me.LabelTitle.TabIndex = 1
-        Me.LabelTitle.Text = "Improvements in order of their savings-to-investment ratio.  Rating points are th" & _
-            "ose of the home with that improvement and all above it.  Click a Location to edit it."
+        Me.LabelTitle.Text = "Improvements in order of their savings-to-investment ratio (SIR).  Points After are" & _
+            " the rating points of the home with that improvement and all above it.  Click a Location to edit it."
         '
         'DataGridViewImprovements
         '
@@ -58,6 +59,8 @@ Partial Class CalculationResultsImprovementsControl2
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.DataGridViewImprovements.BackgroundColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyleHeader.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DataGridViewImprovements.ColumnHeadersDefaultCellStyle = DataGridViewCellStyleHeader
         Me.DataGridViewImprovements.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridViewImprovements.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColumnRank, Me.ColumnDescription, Me.ColumnLocation, Me.ColumnInstalledCost, Me.ColumnAnnualSavings, Me.ColumnSIR, Me.ColumnRatingPoints})
         Me.DataGridViewImprovements.Location = New System.Drawing.Point(3, 42)
@@ -97,37 +100,39 @@ Partial Class CalculationResultsImprovementsControl2
         Me.ColumnInstalledCost.HeaderText = "Installed Cost"
         Me.ColumnInstalledCost.Name = "ColumnInstalledCost"
         Me.ColumnInstalledCost.ReadOnly = True
-        Me.ColumnInstalledCost.Width = 85
+        Me.ColumnInstalledCost.Width = 90
         '
         'ColumnAnnualSavings
         '
         DataGridViewCellStyleSavings.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyleSavings.Format = "$#,##0"
         Me.ColumnAnnualSavings.DefaultCellStyle = DataGridViewCellStyleSavings
-        Me.ColumnAnnualSavings.HeaderText = "Annual Energy Savings"
+        Me.ColumnAnnualSavings.HeaderText = "Annual Savings"
         Me.ColumnAnnualSavings.Name = "ColumnAnnualSavings"
         Me.ColumnAnnualSavings.ReadOnly = True
-        Me.ColumnAnnualSavings.Width = 85
+        Me.ColumnAnnualSavings.Width = 100
         '
         'ColumnSIR
         '
         DataGridViewCellStyleRatio.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyleRatio.Format = "0.00"
         Me.ColumnSIR.DefaultCellStyle = DataGridViewCellStyleRatio
-        Me.ColumnSIR.HeaderText = "Savings to Investment Ratio"
+        Me.ColumnSIR.HeaderText = "SIR"
+        Me.ColumnSIR.ToolTipText = "Savings-to-investment ratio"
         Me.ColumnSIR.Name = "ColumnSIR"
         Me.ColumnSIR.ReadOnly = True
-        Me.ColumnSIR.Width = 85
+        Me.ColumnSIR.Width = 60
         '
         'ColumnRatingPoints
         '
         DataGridViewCellStylePoints.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStylePoints.Format = "0.0"
         Me.ColumnRatingPoints.DefaultCellStyle = DataGridViewCellStylePoints
-        Me.ColumnRatingPoints.HeaderText = "Rating Points After"
+        Me.ColumnRatingPoints.HeaderText = "Points After"
+        Me.ColumnRatingPoints.ToolTipText = "Rating points of the home with this improvement and all above it"
         Me.ColumnRatingPoints.Name = "ColumnRatingPoints"
         Me.ColumnRatingPoints.ReadOnly = True
-        Me.ColumnRatingPoints.Width = 80
+        Me.ColumnRatingPoints.Width = 90
         '
         'CalculationResultsImprovementsControl2
         '

@@ -176,8 +176,12 @@ Public Class ImprovementInputsControl
 #End Region
 
 #Region "Handlers"
-    Private Sub ComboBoxImprovement_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxImprovement.SelectionChangeCommitted
-        If mRefreshing Then Return
+    ''' <summary>
+    ''' Only a change made while the combo has focus is the user's; a list that fills itself when
+    ''' the control gets its binding context selects without focus and writes nothing.
+    ''' </summary>
+    Private Sub ComboBoxImprovement_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxImprovement.SelectedIndexChanged
+        If mRefreshing OrElse Not Me.ComboBoxImprovement.Focused Then Return
         If mImprovementInputs IsNot Nothing AndAlso Me.ComboBoxImprovement.SelectedIndex >= 0 Then
             mImprovementInputs.ImproveID = CShort(SelectedID)
         End If
