@@ -78,7 +78,7 @@ Public MustInherit Class PrintableReport
     ''' Finds the constant's field by name and returns its EnumDescriptionAttribute text. If it has
     ''' none, the name comes back with underscores as spaces, so Heat_Pump gives "Heat Pump".
     ''' </summary>
-    Protected Function GetEnumDescription(ByVal theValue As [Enum]) As String
+    Public Shared Function GetEnumDescription(ByVal theValue As [Enum]) As String
         Dim objType As System.Type = theValue.GetType
         Dim theName As String = System.Enum.GetName(objType, theValue)
 

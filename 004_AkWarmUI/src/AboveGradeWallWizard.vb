@@ -16,6 +16,22 @@ Friend Class AboveGradeWallWizard
     ''' </summary>
     Public SelectedWall As New Sh_AboveWall
 
+    ''' <summary>
+    ''' Library Framing records of the standard walls (the Garage Wizard uses the same IDs).
+    ''' </summary>
+    Private Enum FramingType As Short
+        Studs2x4 = 3
+        Studs2x6 = 4
+    End Enum
+
+    ''' <summary>
+    ''' Library Insulation records of the standard walls: R-11 and R-19 batts.
+    ''' </summary>
+    Private Enum InsulationType As Short
+        Batt2x4_at_16in_oc = 2
+        Batt2x6_at_16in_oc = 5
+    End Enum
+
 	Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
 		' Esc also lands here, because the form's CancelButton is cmdCancel.
 		Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
@@ -32,36 +48,36 @@ Friend Class AboveGradeWallWizard
 	Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
 		With SelectedWall
 			.HasHeaderInsul = False
-			.WallType = Sh_AboveWall.AboveWallType.GradeI
+			.WallType = Sh_AboveWall.AboveWallType.Single_Stud
 			With .InsulSheathing
                 .InsulID = -9
 				.Thickness = 0
 			End With
-			.InsulQuality = EnergyUtil.InsulationQuality.GradeI
+			.InsulQuality = EnergyUtil.InsulationQuality.OK
 
 			'Siding type
 			If optSidingSheathing.Checked Then
-				.SidingConfig = Sh_AboveWall.SidingConfiguration.SidingWithPlyWoodSheathing
+				.SidingConfig = Sh_AboveWall.SidingConfiguration.Siding_and_Sheathing
 			Else
-				.SidingConfig = Sh_AboveWall.SidingConfiguration.SidingWithoutPlyWoodSheathing
+				.SidingConfig = Sh_AboveWall.SidingConfiguration.Just_Siding
 			End If
 
 			'Wall type (frame, studs and insulation)
 			With .MainWall
 				If optWallType_2x4_16in_R11.Checked Then
-                    .FrameType = EnergyUtil.FramingType.Studs2x4
+                    .FrameType = FramingType.Studs2x4
 					.Spacing = 16
-					.Insulation.InsulID = EnergyUtil.InsulationType.Batt2x4_at_16in_oc
+					.Insulation.InsulID = InsulationType.Batt2x4_at_16in_oc
                     .Insulation.Thickness = EnergyLibrary.GetEnergyLibraryObject(Of AkWarmEnergyLibraryEntities.Insulation)(.Insulation.InsulID).BattThickness
 				ElseIf optWallType_2x6_16in_R19.Checked Then
-                    .FrameType = EnergyUtil.FramingType.Studs2x6
+                    .FrameType = FramingType.Studs2x6
 					.Spacing = 16
-					.Insulation.InsulID = EnergyUtil.InsulationType.Batt2x6_at_16in_oc
+					.Insulation.InsulID = InsulationType.Batt2x6_at_16in_oc
                     .Insulation.Thickness = EnergyLibrary.GetEnergyLibraryObject(Of AkWarmEnergyLibraryEntities.Insulation)(.Insulation.InsulID).BattThickness
 				ElseIf optWallType_2x6_24in_R19.Checked Then
-                    .FrameType = EnergyUtil.FramingType.Studs2x6
+                    .FrameType = FramingType.Studs2x6
 					.Spacing = 24
-					.Insulation.InsulID = EnergyUtil.InsulationType.Batt2x6_at_16in_oc
+					.Insulation.InsulID = InsulationType.Batt2x6_at_16in_oc
                     .Insulation.Thickness = EnergyLibrary.GetEnergyLibraryObject(Of AkWarmEnergyLibraryEntities.Insulation)(.Insulation.InsulID).BattThickness
 				Else
 					' Reached only when no wall radio is checked. The header, sheathing, quality

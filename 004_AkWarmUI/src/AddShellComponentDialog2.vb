@@ -54,19 +54,19 @@ Public Class AddShellComponentDialog2
     ''' caller sees the type just set.
     ''' </summary>
     Private Sub btnCeilingAttic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCeilingAttic.Click
-        Me._ComponentType = ShellComponent.ShellCompType.Ceiling
+        Me._ComponentType = ShellComponent.ShellCompType.Ceiling_with_Attic
     End Sub
 
     Private Sub btnCathedralCeiling_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCathedralCeiling.Click
-        Me._ComponentType = ShellComponent.ShellCompType.SlopedCeiling
+        Me._ComponentType = ShellComponent.ShellCompType.Cathedral_Ceiling
     End Sub
 
     Private Sub btnAboveWall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAboveWall.Click
-        Me._ComponentType = ShellComponent.ShellCompType.Wall
+        Me._ComponentType = ShellComponent.ShellCompType.Above_grade_Wall
     End Sub
 
     Private Sub btnBelowWall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBelowWall.Click
-        Me._ComponentType = ShellComponent.ShellCompType.BlwGradeWall
+        Me._ComponentType = ShellComponent.ShellCompType.Below_grade_Wall
     End Sub
 
     Private Sub btnWindow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWindow.Click
@@ -74,25 +74,25 @@ Public Class AddShellComponentDialog2
     End Sub
 
     Private Sub btnDoor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDoor.Click
-        Me._ComponentType = ShellComponent.ShellCompType.ExteriorDoor
+        Me._ComponentType = ShellComponent.ShellCompType.External_Door
     End Sub
 
     Private Sub btnGarageDoor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGarageDoor.Click
-        Me._ComponentType = ShellComponent.ShellCompType.GarageDoor
+        Me._ComponentType = ShellComponent.ShellCompType.Garage_Door
     End Sub
 
     Private Sub btnAboveFloor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAboveFloor.Click
-        Me._ComponentType = ShellComponent.ShellCompType.Floor
+        Me._ComponentType = ShellComponent.ShellCompType.Above_grade_Floor
     End Sub
 
     ''' <summary>
     ''' The two below-grade floor buttons map to different types, perimeter versus area.
     ''' </summary>
     Private Sub btnBlwFloorPerim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBlwFloorPerim.Click
-        Me._ComponentType = ShellComponent.ShellCompType.BlwGradeFlrPerimeter
+        Me._ComponentType = ShellComponent.ShellCompType.Below_grade_Floor_Perimeter
     End Sub
 
     Private Sub btnBlwFloorCenter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBlwFloorCenter.Click
-        Me._ComponentType = ShellComponent.ShellCompType.BlwGradeFlrArea
+        Me._ComponentType = ShellComponent.ShellCompType.Below_grade_Floor_Center
     End Sub
 End Class

@@ -102,7 +102,7 @@ Public Class CalculationResultsControl
     Private Sub FillEnergyRatingTab()
 
         'Construct Costs, Fuel use table
-        Dim h As Home = Me.CalcResults.Proj.Hm
+        Dim h As AkWarmCalc.Home = Me.CalcResults.Proj.Hm
         Dim strCost, strFuel As String
 
         'Get the energy library object
@@ -120,10 +120,11 @@ Public Class CalculationResultsControl
 
         'Rating Messages
         Dim s As String = ""
-        ' Messages are joined with a comma. For example, a tight home on an Energy rating that
-        ' fails BEES gives "Tight Home, BEES Fails"; other rating types never show a BEES result.
+        ' Messages are joined with a comma. For example, a tight home on a BEES rating that fails
+        ' BEES gives "Tight Home, BEES Fails"; only BEES and From Plans ratings are checked against
+        ' BEES, so other rating types never show a BEES result.
         If h.EnrgResults.VentMsgGiven Then s = "Tight Home"
-        If h.HmInputs.RatingType = HomeInputs.RateType.Energy Or h.HmInputs.RatingType = HomeInputs.RateType.EnergyRehab Then
+        If h.HmInputs.RatingType = HomeInputs.RateType.BEES Or h.HmInputs.RatingType = HomeInputs.RateType.From_Plans Then
             If s.Length <> 0 Then s &= ", "
             If h.RateResults.FailsBEES Then
                 s &= "BEES Fails"
@@ -181,7 +182,7 @@ Public Class CalculationResultsControl
     Private Sub ButtonMoreMessages_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMoreMessages.Click
 
         Dim msgs As String = ""
-        Dim h As Home = mCalcResults.Proj.Hm
+        Dim h As AkWarmCalc.Home = mCalcResults.Proj.Hm
 
         msgs = h.RateResults.RatingMessages
         If h.EnrgResults.EnergyMessages.Length <> 0 Then
@@ -206,11 +207,11 @@ Public Class CalculationResultsControl
 
         Select Case cboPrintSelector.SelectedIndex
             Case 0
-                rep.WhatToPrint = AkWarmReporting.ReportEnergyRating.PrintRange.PrintAll
+                rep.WhatToPrint = AkWarmReporting.ReportEnergyRating.PrintRange.All
             Case 1
-                rep.WhatToPrint = AkWarmReporting.ReportEnergyRating.PrintRange.RatingCertificateOnly
+                rep.WhatToPrint = AkWarmReporting.ReportEnergyRating.PrintRange.Rating_Certificate
             Case 2
-                rep.WhatToPrint = AkWarmReporting.ReportEnergyRating.PrintRange.FeaturesOnly
+                rep.WhatToPrint = AkWarmReporting.ReportEnergyRating.PrintRange.Features_Report
         End Select
 
         frm = New AkWarmReporting.PrintPreviewForm
@@ -289,7 +290,7 @@ Public Class CalculationResultsControl
             End If
             starOffset = (widthIn - perStarWidth) / 2
             Dim ratingDraw As New AkWarmReporting.RatingLineDrawing(e.Graphics, perStarWidth, starOffset, (heightIn - starHeight) / 2)
-            ratingDraw.Draw(CalcResults.Proj.Hm.RateResults.RatingPoints, AkWarmReporting.RatingLineDrawing.ColorChoice.Static)
+            ratingDraw.Draw(CalcResults.Proj.Hm.RateResults.RatingPoints, AkWarmReporting.RatingLineDrawing.ColorChoice.Color)
 
         End If
 
@@ -520,8 +521,8 @@ Public Class CalculationResultsControl
 
     ''' <summary>
     ''' Improvement results are refreshed from the user's inputs first, so the report reflects
-    ''' current selections. Renew rating types always use the earlier report class; other types use
-    ''' it only when the energy library version is older than the cutoff.
+    ''' current selections. The earlier report class is used when the energy library version is
+    ''' older than the cutoff.
     ''' </summary>
     Private Sub btnWordImpReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWordImpReport.Click
 
@@ -533,10 +534,6 @@ Public Class CalculationResultsControl
         Dim improveRep As AkWarmReporting.IImprovementsReport
 
         Select Case CalcResults.Proj.Hm.HmInputs.RatingType
-            Case HomeInputs.RateType.Renew_2_MF, HomeInputs.RateType.Renew_2_SF, HomeInputs.RateType.Renew_2_SFA
-                'Only one version of this report exists
-                improveRep = New AkWarmReporting.ReportImprovementsWord_20090411(CalcResults.Proj)
-
             Case Else
                 Select Case EnergyUtil.EnergyLibraryVersion
                     Case Is < New DateTime(2009, 9, 5)
@@ -564,11 +561,11 @@ Public Class CalculationResultsControl
         Dim reps As New List(Of AkWarmReporting.PrintableReport)
 
         Dim r1 As New AkWarmReporting.ReportEnergyRating(CalcResults.Proj)
-        r1.WhatToPrint = AkWarmReporting.ReportEnergyRating.PrintRange.RatingCertificateOnly
+        r1.WhatToPrint = AkWarmReporting.ReportEnergyRating.PrintRange.Rating_Certificate
         reps.Add(r1)
 
         Dim r2 As New AkWarmReporting.ReportEnergyRating(CalcResults.Proj)
-        r2.WhatToPrint = AkWarmReporting.ReportEnergyRating.PrintRange.FeaturesOnly
+        r2.WhatToPrint = AkWarmReporting.ReportEnergyRating.PrintRange.Features_Report
         reps.Add(r2)
 
         Dim r3 As New AkWarmReporting.ReportEnergyFlows(CalcResults.EnergyCalculator)

@@ -35,8 +35,8 @@ Friend Class CathedralCeilingWizard
     Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
 
         With SelectedCeiling
-            .FrameType = FramingType.TwoInchNominal
-            .InsulQuality = InsulationQuality.Standard
+            .FrameType = FramingType.Standard
+            .InsulQuality = InsulationQuality.OK
 
             'Frame spacing
             If optCeiling_MobileHome_A.Checked Or optCeiling_MobileHome_C.Checked Then

@@ -26,7 +26,7 @@ Public Class DialogHeatDistribution
             CheckBoxSemiConditionedInsulation.Checked = value.InsulatedSemiCondx
             ' For piping, the duct inputs are hidden and the object's duct fields are neither
             ' loaded nor changed.
-            If value.DistribType = DistributionType.DuctWork Then
+            If value.DistribType = DistributionType.Forced_Air Then
                 PanelAdditionalDuctInputs.Visible = True
                 NumericTextBoxLeakageTestResults.Value = value.DuctLeakTest
                 ' This selection works only because the constructor bound the combo to the

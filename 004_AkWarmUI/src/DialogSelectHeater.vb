@@ -162,9 +162,9 @@ Public Class DialogSelectHeater
         With lHeaterNode
             .Text = "None"
             .ToolTipText = ""
-            ' The None node is tagged with the None distribution value rather than a library ID;
-            ' AfterSelect treats that tag as a number like any other.
-            .Tag = AkWarmCalc.HtrDistribution.DistributionType.None
+            ' Tagged -9 (none) like the DHW tree's None node; AfterSelect treats that tag as a
+            ' number like any other.
+            .Tag = CShort(-9)
         End With
 
         Me.TreeViewHeaters.Nodes.Add(lHeaterNode)

@@ -42,8 +42,8 @@ Public Class FuelPrices
 
         _CtrlPairs = New Dictionary(Of AkWarmCalc.HomeInputs.FuelType, ControlPair)
 
-        Call AddPair(HomeInputs.FuelType.Oil1, lblOil1, txtOil1)
-        Call AddPair(HomeInputs.FuelType.Oil2, lblOil2, txtOil2)
+        Call AddPair(HomeInputs.FuelType.Oil_No_1, lblOil1, txtOil1)
+        Call AddPair(HomeInputs.FuelType.Oil_No_2, lblOil2, txtOil2)
         Call AddPair(HomeInputs.FuelType.Propane, lblPropane, txtPropane)
         Call AddPair(HomeInputs.FuelType.Birch, lblBirch, txtBirch)
         Call AddPair(HomeInputs.FuelType.Spruce, lblSpruce, txtSpruce)

@@ -17,7 +17,7 @@ Friend Class GarageWizard
 	''' <summary>
 	''' All created components share this temperature setting.
 	''' </summary>
-	Const defaultTemp As ShellComponent.IndoorTemp = ShellComponent.IndoorTemp.FullHeat
+	Const defaultTemp As ShellComponent.IndoorTemp = ShellComponent.IndoorTemp.Living_Space
 
 	''' <summary>
 	''' Created with the form, so the OK handler can append even when no caller has set the
@@ -236,7 +236,7 @@ Friend Class GarageWizard
 			End With
 
 			' Insulation quality
-			.InsulQuality = EnergyUtil.InsulationQuality.Standard
+			.InsulQuality = EnergyUtil.InsulationQuality.OK
 		End With
 		ShellComponents.Add(GarageFloorPerim)
 
@@ -260,7 +260,7 @@ Friend Class GarageWizard
 			End With
 
 			'Insulation quality
-			.InsulQuality = EnergyUtil.InsulationQuality.Standard
+			.InsulQuality = EnergyUtil.InsulationQuality.OK
 		End With
 		ShellComponents.Add(GarageFloorCenter)
 
@@ -277,9 +277,9 @@ Friend Class GarageWizard
 			.Size.Expression = tmp
 
 			' Construction options
-			.WallType = Sh_AboveWall.AboveWallType.Standard '0
+			.WallType = Sh_AboveWall.AboveWallType.Single_Stud '0
 			.HasHeaderInsul = False
-			.SidingConfig = Sh_AboveWall.SidingConfiguration.Standard '0
+			.SidingConfig = Sh_AboveWall.SidingConfiguration.Just_Siding '0
 
 			' Sheathing
 			With .InsulSheathing
@@ -310,7 +310,7 @@ Friend Class GarageWizard
 			End With
 
 			' Insulation quality
-			.InsulQuality = EnergyUtil.InsulationQuality.Standard
+			.InsulQuality = EnergyUtil.InsulationQuality.OK
 
 		End With
 		ShellComponents.Add(GarageWall)
@@ -330,7 +330,7 @@ Friend Class GarageWizard
 
 			' Garage door
 			.InsulBlanket = False
-			.InsulQuality = EnergyUtil.InsulationQuality.Standard
+			.InsulQuality = EnergyUtil.InsulationQuality.OK
 			.Leakage = ShellComponent.LeakageAmount.Average
 			.DoorID = 32
 
@@ -358,7 +358,7 @@ Friend Class GarageWizard
 				tmp = CeilingArea(ccsNum, ceilFrac)
 				.Size.Expression = tmp
 
-				.FrameType = ShellComponent.FramingType.Fr_conventional
+				.FrameType = ShellComponent.FramingType.Standard
 				.FrameSpacing = 24
 				With .InsulSheathing
 					.InsulID = -9

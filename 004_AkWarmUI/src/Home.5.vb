@@ -12,7 +12,7 @@ Partial Public Class Home
     ''' A single area calculator dialog is created as a field initializer, so it already exists when
     ''' the constructor body below starts running.
     ''' </summary>
-    Private AreaCalculatorDialog As New AreaCalculator2
+    Friend AreaCalculatorDialog As New AreaCalculator2
 
     ''' <summary>
     ''' Builds the window around an existing project in this order: choose the energy library, call
@@ -47,10 +47,10 @@ Partial Public Class Home
                 'Use this function to find the closest match
                 Dim libInfo As LibraryUtil.EnergyLibraryInfo = LibraryUtil.BestAvailableLibrary(projectLibDate, ThisAkWarmProject.ModifiedVersionInfo.AkWarmCalcVersion)
 
-                ' LibOutOfOrder is the only match quality that produces a warning without a
-                ' choice. Every other match quality goes to the dialog branch and lets the user
-                ' pick.
-                If libInfo.MatchQuality = LibraryUtil.LibMatch.LibOutOfOrder Then
+                ' RequestedIsNewer (saved with a newer library than any installed) is the only
+                ' match quality that produces a warning without a choice. Every other match
+                ' quality goes to the dialog branch and lets the user pick.
+                If libInfo.MatchQuality = LibraryUtil.LibMatch.RequestedIsNewer Then
                     'This would indicate a version of warm saved the file. If a newer AkWarm was released after this library was created
                     'warm files saved to the newer library would require a version of AkWarm aware of the library
                     Application.UseWaitCursor = False

@@ -326,25 +326,25 @@ Partial Public Class Home
                 cboHouseType.DataBindings(0).WriteValue()
             End If
             ' Each house type sets which extra inputs are shown. Mobile homes get the serial
-            ' panel, multifamily gets unit location, unit count and common wall area, and
-            ' commercial space gets only the unit count.
+            ' panel, one multifamily unit gets unit location, unit count and common wall area,
+            ' and a whole multifamily building gets only the unit count.
             Select Case cboHouseType.SelectedItem.Value
-                Case HouseType.MobileHome '2
+                Case HomeInputs.HomeType.Mobile_Home '2
                     PanelUnitLocation.Visible = False
                     PanelMobileHomeSN.Visible = True
                     PanelNumLivingUnits.Visible = False
                     ArithExpressionControlCommonWallArea.Visible = False
-                Case HouseType.MultiFamily '1
+                Case HomeInputs.HomeType.Multi_Family_One_Unit '1
                     PanelUnitLocation.Visible = True
                     PanelMobileHomeSN.Visible = False
                     PanelNumLivingUnits.Visible = True
                     ArithExpressionControlCommonWallArea.Visible = True
-                Case HouseType.CommercialSpace '3
+                Case HomeInputs.HomeType.Multi_Family_Whole_Building '3
                     PanelUnitLocation.Visible = False
                     PanelMobileHomeSN.Visible = False
                     PanelNumLivingUnits.Visible = True
                     ArithExpressionControlCommonWallArea.Visible = False
-                Case HouseType.None
+                Case HomeInputs.HomeType.Missing
                     'None selected.
                     PanelUnitLocation.Visible = False
                     PanelMobileHomeSN.Visible = False
@@ -388,7 +388,7 @@ Partial Public Class Home
         ' the grid as it is.
         If TabControlHomeInputs.SelectedTab.Name = "TabShell" Then
             Me.UseWaitCursor = True
-            Dim theCategories() As AkWarmCalc.ShellComponentList.ShellCategory = {AkWarmCalc.ShellComponentList.ShellCategory.Basement, _
+            Dim theCategories() As AkWarmCalc.ShellComponentList.ShellCategory = {AkWarmCalc.ShellComponentList.ShellCategory.Door, _
                                                                                   AkWarmCalc.ShellComponentList.ShellCategory.Ceiling, _
                                                                                   AkWarmCalc.ShellComponentList.ShellCategory.Floor, _
                                                                                   AkWarmCalc.ShellComponentList.ShellCategory.Wall, _
@@ -417,8 +417,8 @@ Partial Public Class Home
                 DataGridViewShellComponentsByCategory.Rows.Add(theRow)
                 DataGridViewShellComponentsByCategory.Rows(DataGridViewShellComponentsByCategory.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightGray
 
-                'add a row for each component that falls within or equals the category
-                For Each aComponent In ThisAkWarmProject.Hm.HmInputs.ShellComponents.FindAll(Function(sc) sc.CompType.EnergyLibraryCategory.HasFlag(aCategory))
+                'add a row for each component of the category
+                For Each aComponent In ThisAkWarmProject.Hm.HmInputs.ShellComponents.FindAll(Function(sc) sc.ShellCateg = aCategory)
                     With aComponent
                         Try
                             ' A component whose calculation throws is still listed, with its total
@@ -441,7 +441,7 @@ Partial Public Class Home
                     End With
                 Next
             Next
-            ' Row 0 is always the Basement header, because the five header rows are added on every
+            ' Row 0 is always the Door header, because the five header rows are added on every
             ' rebuild. The current cell is placed on its text column.
             DataGridViewShellComponentsByCategory.CurrentCell = DataGridViewShellComponentsByCategory.Rows(0).Cells(2)
             Me.UseWaitCursor = False

@@ -170,23 +170,23 @@ Partial Public Class Home
         ' CompTypeID is cast to the enum. This mapping parallels the one in
         ' CreateNewShellComponentObject, so a new component type needs an entry in both.
         Select Case CType(SelectedShellComponent.CompTypeID, ShellComponent.ShellCompType)
-            Case ShellComponent.ShellCompType.AboveGroundFloor
+            Case ShellComponent.ShellCompType.Above_grade_Floor
                 NewShellComponentControl = New ShellAboveGradeFloorControl
-            Case ShellComponent.ShellCompType.AboveGradeWall
+            Case ShellComponent.ShellCompType.Above_grade_Wall
                 NewShellComponentControl = New ShellAboveGradeWallControl
-            Case ShellComponent.ShellCompType.BelowGradeFloorCenter
+            Case ShellComponent.ShellCompType.Below_grade_Floor_Center
                 NewShellComponentControl = New ShellBelowGradeFloorCenter
-            Case ShellComponent.ShellCompType.BelowGradeFloorPerimeter
+            Case ShellComponent.ShellCompType.Below_grade_Floor_Perimeter
                 NewShellComponentControl = New ShellBelowGradeFloorPerimeter
-            Case ShellComponent.ShellCompType.BelowGradeWall
+            Case ShellComponent.ShellCompType.Below_grade_Wall
                 NewShellComponentControl = New ShellBelowGradeWallControl
-            Case ShellComponent.ShellCompType.ATRFRF
+            Case ShellComponent.ShellCompType.Cathedral_Ceiling
                 NewShellComponentControl = New ShellCeilingCathedralControl
-            Case ShellComponent.ShellCompType.Attic
+            Case ShellComponent.ShellCompType.Ceiling_with_Attic
                 NewShellComponentControl = New ShellCeilingAtticControl
-            Case ShellComponent.ShellCompType.ExternalDoor
+            Case ShellComponent.ShellCompType.External_Door
                 NewShellComponentControl = New ShellDoorControl
-            Case ShellComponent.ShellCompType.GarageDoor
+            Case ShellComponent.ShellCompType.Garage_Door
                 NewShellComponentControl = New ShellGarageDoorControl
             Case ShellComponent.ShellCompType.Window
                 NewShellComponentControl = New ShellWindowControl
@@ -243,23 +243,23 @@ Partial Public Class Home
         Dim ShellComponentObject As ShellComponent
 
         Select Case ComponentType
-            Case ShellComponent.ShellCompType.AboveGroundFloor
+            Case ShellComponent.ShellCompType.Above_grade_Floor
                 ShellComponentObject = New Sh_AboveFloor
-            Case ShellComponent.ShellCompType.AboveGradeWall
+            Case ShellComponent.ShellCompType.Above_grade_Wall
                 ShellComponentObject = New Sh_AboveWall
-            Case ShellComponent.ShellCompType.BelowGradeFloorCenter
+            Case ShellComponent.ShellCompType.Below_grade_Floor_Center
                 ShellComponentObject = New Sh_BelowFloorCenter
-            Case ShellComponent.ShellCompType.BelowGradeFloorPerimeter
+            Case ShellComponent.ShellCompType.Below_grade_Floor_Perimeter
                 ShellComponentObject = New Sh_BelowFloorPerim
-            Case ShellComponent.ShellCompType.BelowGradeWall
+            Case ShellComponent.ShellCompType.Below_grade_Wall
                 ShellComponentObject = New Sh_BelowWall
-            Case ShellComponent.ShellCompType.ATRFRF
+            Case ShellComponent.ShellCompType.Cathedral_Ceiling
                 ShellComponentObject = New Sh_CeilingCathedral
-            Case ShellComponent.ShellCompType.Attic
+            Case ShellComponent.ShellCompType.Ceiling_with_Attic
                 ShellComponentObject = New Sh_CeilingAttic
-            Case ShellComponent.ShellCompType.ExternalDoor
+            Case ShellComponent.ShellCompType.External_Door
                 ShellComponentObject = New Sh_ExternalDoor
-            Case ShellComponent.ShellCompType.GarageDoor
+            Case ShellComponent.ShellCompType.Garage_Door
                 ShellComponentObject = New Sh_GarageDoor
             Case ShellComponent.ShellCompType.Window
                 ShellComponentObject = New Sh_Window
@@ -306,7 +306,7 @@ Partial Public Class Home
         Dim tmp As String = ""
         ' BindingToShellComponents.Current is the component set in
         ' ShowShellComponentControlOfAppropriateType.
-        Dim Messages As MessageList = v.Validate(CType(Me.BindingToShellComponents.Current, ShellComponent).ShellImprovement, Nothing)
+        Dim Messages As MessageList = v.Validate(CType(Me.BindingToShellComponents.Current, ShellComponent).ShellImprovement, CType(Nothing, MessageList))
         For Each msg As ValidationMessage In Messages
             tmp &= "- " & msg.Message & vbCrLf
         Next
@@ -384,10 +384,10 @@ Partial Public Class Home
     ''' <summary>
     ''' Hides all system details when there is no system. Otherwise the max-flow inputs are hidden
     ''' when the system is controllable, and the balanced checkbox appears only for a
-    ''' non-controllable KitchenOrBathVent system.
+    ''' non-controllable mechanical system without heat recovery.
     ''' </summary>
     Private Sub RadioGroupBoxVentilationSystemType_ValueChanged(sender As Object, NewValue As Object) Handles RadioGroupBoxVentilationSystemType.ValueChanged
-        If NewValue = VentilationSystem.VentilationType.NoVentSystem Then
+        If NewValue = VentilationSystem.VentilationType.None Then
             Me.PanelVentSystemDetails.Visible = False
         Else
             Me.PanelVentSystemDetails.Visible = True
@@ -396,7 +396,7 @@ Partial Public Class Home
 
             ' The type check reads VentType from the project rather than NewValue, so it sees
             ' whatever value the radio group's binding has written by this point.
-            If Not (Me.CheckBoxVentSystemIsControllable.Checked) And Me.ThisAkWarmProject.Hm.HmInputs.VentilationSys.VentType = AkWarmCalc.VentilationSystem.VentilationType.KitchenOrBathVent Then
+            If Not (Me.CheckBoxVentSystemIsControllable.Checked) And Me.ThisAkWarmProject.Hm.HmInputs.VentilationSys.VentType = AkWarmCalc.VentilationSystem.VentilationType.Mechancial_with_no_Heat_Recovery Then
                 Me.CheckBoxVentSystemIsBalanced.Visible = True
             Else
                 Me.CheckBoxVentSystemIsBalanced.Visible = False
@@ -415,7 +415,7 @@ Partial Public Class Home
         Me.NumericTextBoxVentSystemMaxFlowRate.Visible = Not Me.CheckBoxVentSystemIsControllable.Checked
         Me.LabelVentSystemMaxFlowRate.Visible = Not Me.CheckBoxVentSystemIsControllable.Checked
 
-        If Not (Me.CheckBoxVentSystemIsControllable.Checked) And Me.ThisAkWarmProject.Hm.HmInputs.VentilationSys.VentType = AkWarmCalc.VentilationSystem.VentilationType.KitchenOrBathVent Then
+        If Not (Me.CheckBoxVentSystemIsControllable.Checked) And Me.ThisAkWarmProject.Hm.HmInputs.VentilationSys.VentType = AkWarmCalc.VentilationSystem.VentilationType.Mechancial_with_no_Heat_Recovery Then
             Me.CheckBoxVentSystemIsBalanced.Visible = True
         Else
             Me.CheckBoxVentSystemIsBalanced.Visible = False
@@ -431,14 +431,14 @@ Partial Public Class Home
 
         ImprovementList.Add(New UI_Helpers.AkWarmListboxValue("None", CShort(-9)))
         Select Case ThisAkWarmProject.Hm.HmInputs.VentilationSys.VentType
-            Case AkWarmCalc.VentilationSystem.VentilationType.NoVentSystem
+            Case AkWarmCalc.VentilationSystem.VentilationType.None
                 ' Item values are VentilationType enum values, so the chosen improvement value is
                 ' the system type to install.
-                ImprovementList.Add(New UI_Helpers.AkWarmListboxValue("Install Mechanical Ventilation, no Heat Recovery", VentilationSystem.VentilationType.KitchenOrBathVent))
-                ImprovementList.Add(New UI_Helpers.AkWarmListboxValue("Install Heat Recovery Ventilation", VentilationSystem.VentilationType.HeatRecoveryVent))
+                ImprovementList.Add(New UI_Helpers.AkWarmListboxValue("Install Mechanical Ventilation, no Heat Recovery", VentilationSystem.VentilationType.Mechancial_with_no_Heat_Recovery))
+                ImprovementList.Add(New UI_Helpers.AkWarmListboxValue("Install Heat Recovery Ventilation", VentilationSystem.VentilationType.HRV))
 
-            Case AkWarmCalc.VentilationSystem.VentilationType.KitchenOrBathVent
-                ImprovementList.Add(New UI_Helpers.AkWarmListboxValue("Install Heat Recovery Ventilation", VentilationSystem.VentilationType.HeatRecoveryVent))
+            Case AkWarmCalc.VentilationSystem.VentilationType.Mechancial_with_no_Heat_Recovery
+                ImprovementList.Add(New UI_Helpers.AkWarmListboxValue("Install Heat Recovery Ventilation", VentilationSystem.VentilationType.HRV))
 
                 ' If existing system is mechanical ventilation no heat recovery, nuke that improvement option.
                 ' The old option is not position dependent. 
@@ -558,7 +558,7 @@ Partial Public Class Home
             Me.GroupBoxHeatDistribution.Visible = False
 
             Me.PanelHeaterImprovements.Visible = False
-            CType(Me.BindingToHeaters.Current, Heater).ImproveType = Heater.HtrImproveType.NotSet
+            CType(Me.BindingToHeaters.Current, Heater).ImproveType = Heater.HtrImproveType.None
         Else
             ' Writing the binding first means Heater.Equip holds the new ID when the distribution
             ' type is copied from that library entry below.
@@ -571,7 +571,7 @@ Partial Public Class Home
                         ' The distribution summary and group appear only when the library entry
                         ' gives a set distribution type; otherwise the group keeps its current
                         ' visibility.
-                        If CType(Me.BindingToHeaters.Current, Heater).Distribution.DistribType <> HtrDistribution.DistributionType.Dist_NotSet Then
+                        If CType(Me.BindingToHeaters.Current, Heater).Distribution.DistribType <> HtrDistribution.DistributionType.Missing Then
                             SetHeatDistributionSummary()
                             Me.GroupBoxHeatDistribution.Visible = True
                         End If
@@ -580,7 +580,7 @@ Partial Public Class Home
                         ' group is hidden and ImproveType is reset.
                         .Distribution.DistribType = CType(-99, HtrDistribution.DistributionType)
                         Me.GroupBoxHeatDistribution.Visible = False
-                        .ImproveType = Heater.HtrImproveType.NotSet
+                        .ImproveType = Heater.HtrImproveType.None
                     End If
                 End With
 

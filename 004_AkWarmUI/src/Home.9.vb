@@ -48,9 +48,9 @@ Partial Public Class Home
             Else
                 aStr = aStr & ", Uninsulated"
             End If
-            ' Duct quality, leakage test and reduced-leakage lines are added only for the WHDuct
+            ' Duct quality, leakage test and reduced-leakage lines are added only for the Forced_Air
             ' distribution type. Other types stop after the two location lines.
-            If .DistribType = HtrDistribution.DistributionType.WHDuct Then
+            If .DistribType = HtrDistribution.DistributionType.Forced_Air Then
                 aStr = aStr & vbCrLf & "Duct Quality: " & .DuctQuality.ToString
                 ' A leak test of 0 or less is treated as absent and gets no line. A value of 45.5
                 ' is shown as "Duct Leakage Test: 45.50 cfm".
@@ -328,13 +328,13 @@ Partial Public Class Home
         PanelCoolingSystemDetails.Visible = CheckBoxCoolingSystemIsPresent.Checked
     End Sub
     ''' <summary>
-    ''' The reduced-leakage checkbox is shown only for WHDuct. The conditioned-space checkbox is
-    ''' hidden only for NoDistribution. Any other type shows the conditioned-space box and hides the
+    ''' The reduced-leakage checkbox is shown only for Forced_Air (ducts). The conditioned-space
+    ''' checkbox is hidden only for Direct_to_Space (no ducts). Any other type shows the conditioned-space box and hides the
     ''' leakage box.
     ''' </summary>
     Private Sub ComboBoxCoolingSystemDistributionType_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxCoolingSystemDistributionType.SelectedValueChanged
         '   If the distribution system is ducts, then display the IECC leakage spec.
-        If ComboBoxCoolingSystemDistributionType.SelectedValue = HtrDistribution.DistributionType.WHDuct Then
+        If ComboBoxCoolingSystemDistributionType.SelectedValue = HtrDistribution.DistributionType.Forced_Air Then
             CheckBoxCoolingSystemDistributionMeetsIECCReducedLeakageSpec.Visible = True
         Else
             CheckBoxCoolingSystemDistributionMeetsIECCReducedLeakageSpec.Visible = False
@@ -342,7 +342,7 @@ Partial Public Class Home
 
         '   If the distribution system is "No Ducts," then hide the "distribution in conditioned space" checkbox;
         '   otherwise, show the checkbox.
-        If ComboBoxCoolingSystemDistributionType.SelectedValue = HtrDistribution.DistributionType.NoDistribution Then
+        If ComboBoxCoolingSystemDistributionType.SelectedValue = HtrDistribution.DistributionType.Direct_to_Space Then
             CheckBoxCoolingSystemDistributionInConditionedSpace.Visible = False
         Else
             CheckBoxCoolingSystemDistributionInConditionedSpace.Visible = True

@@ -131,11 +131,11 @@ Partial Public Class Home
     Public ThisAkWarmProject As Project
     Private StatusText As String
     ''' <summary>
-    ''' Because the event is Private, only code inside Home can attach handlers with AddHandler or
-    ''' raise it. RaiseEvent does nothing when no handler is attached, so raising it early causes no
-    ''' error. The UpdateStatusTextEventHandler delegate fixes the handler signature.
+    ''' MDImain handles it to show the status text. RaiseEvent does nothing when no handler is
+    ''' attached, so raising it early causes no error. The UpdateStatusTextEventHandler delegate
+    ''' fixes the handler signature.
     ''' </summary>
-    Private Event UpdateStatusText As UpdateStatusTextEventHandler
+    Friend Event UpdateStatusText As UpdateStatusTextEventHandler
     ''' <summary>
     ''' Date is a value type, so this field starts at Date.MinValue rather than Nothing. In VB,
     ''' comparing a Date with Nothing compares it against Date.MinValue, which tells an unassigned

@@ -125,7 +125,7 @@ Public Class ShellAboveGradeWallControl
             Exit Sub
         Else
             ' Defaults for any selected type. The captions are restored here because the
-            ' StandOffSheathing, StoneVeneer, StoneVeneerFurring and Structural cases rename them,
+            ' Standoff, Strapped_Log, Strapped_Stud and Stressed_Skin_Panel cases rename them,
             ' and a caption from an earlier type would otherwise remain.
             Me.GroupBoxOtherWallConstruction.Visible = False
             Me.CheckBoxInsulatedHeaders.Visible = True
@@ -136,7 +136,7 @@ Public Class ShellAboveGradeWallControl
             ' The selected item's Value is read late-bound and cast to the wall-type enum.
             Select Case CType(ComboBoxWallType.SelectedItem.Value, Sh_AboveWall.AboveWallType)
                 ' This is the only type that shows the middle layer.
-                Case Sh_AboveWall.AboveWallType.InsulatedSheathing
+                Case Sh_AboveWall.AboveWallType.Double_Wall
                     Me.RadioGroupBoxSheathing.Visible = True
                     Me.GroupBoxStructuralWall.Visible = True
                     Me.GroupBoxMiddleLayer.Visible = True
@@ -160,14 +160,14 @@ Public Class ShellAboveGradeWallControl
                     Me.GroupBoxMiddleLayer.Visible = False
                     Me.GroupBoxLogWall.Visible = False
                     Me.GroupBoxOtherWall.Visible = False
-                Case Sh_AboveWall.AboveWallType.SidingOnly
+                Case Sh_AboveWall.AboveWallType.Single_Stud
                     Me.RadioGroupBoxSheathing.Visible = True
                     Me.GroupBoxStructuralWall.Visible = True
                     Me.GroupBoxMiddleLayer.Visible = False
                     Me.GroupBoxLogWall.Visible = False
                     Me.GroupBoxOtherWall.Visible = False
                 ' The other-wall group is reused and captioned as the stand-off wall.
-                Case Sh_AboveWall.AboveWallType.StandOffSheathing
+                Case Sh_AboveWall.AboveWallType.Standoff
                     Me.RadioGroupBoxSheathing.Visible = True
                     Me.GroupBoxStructuralWall.Visible = True
                     Me.GroupBoxMiddleLayer.Visible = False
@@ -175,7 +175,7 @@ Public Class ShellAboveGradeWallControl
                     Me.GroupBoxOtherWall.Visible = True
                     Me.GroupBoxOtherWall.Text = "Stand-Off Wall"
                 ' Shows the log group together with a furring layer, and hides the headers.
-                Case Sh_AboveWall.AboveWallType.StoneVeneer
+                Case Sh_AboveWall.AboveWallType.Strapped_Log
                     Me.CheckBoxInsulatedHeaders.Visible = False
                     Me.RadioGroupBoxSheathing.Visible = False
                     Me.GroupBoxStructuralWall.Visible = False
@@ -183,7 +183,7 @@ Public Class ShellAboveGradeWallControl
                     Me.GroupBoxLogWall.Visible = True
                     Me.GroupBoxOtherWall.Visible = True
                     Me.GroupBoxOtherWall.Text = "Furring Layer"
-                Case Sh_AboveWall.AboveWallType.StoneVeneerFurring
+                Case Sh_AboveWall.AboveWallType.Strapped_Stud
                     Me.RadioGroupBoxSheathing.Visible = True
                     Me.GroupBoxStructuralWall.Visible = True
                     Me.GroupBoxMiddleLayer.Visible = False
@@ -192,7 +192,7 @@ Public Class ShellAboveGradeWallControl
                     Me.GroupBoxOtherWall.Text = "Furring Layer"
                 ' The sheathing group is reused for the panel and relabelled, while the
                 ' framed-wall sections stay hidden.
-                Case Sh_AboveWall.AboveWallType.Structural
+                Case Sh_AboveWall.AboveWallType.Stressed_Skin_Panel
                     Me.CheckBoxInsulatedHeaders.Visible = False
                     Me.RadioGroupBoxSheathing.Visible = True
                     Me.RadioGroupBoxSheathing.Text = "Panel"

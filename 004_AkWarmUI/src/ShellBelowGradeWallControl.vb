@@ -142,21 +142,21 @@ Public Class ShellBelowGradeWallControl
 
     ''' <summary>
     ''' With no selection, every construction section is hidden. Otherwise sheathing and quality are
-    ''' always shown, and the wall type decides the rest: Framed shows only framing, Masonry shows
-    ''' only masonry, Composite shows both, and any other type shows neither.
+    ''' always shown, and the wall type decides the rest: All_Weather_Wood shows only framing,
+    ''' Masonry shows only masonry, Strapped_Masonry shows both, and any other type shows neither.
     ''' </summary>
     Private Sub ComboBoxWallType_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxWallType.SelectedValueChanged
         If ComboBoxWallType.SelectedIndex >= 0 Then
             GroupBoxInsulatingSheathing.Visible = True
             RadioGroupBoxQuality.Visible = True
             Select Case CType(ComboBoxWallType.SelectedItem.Value, Sh_BelowWall.BelowWallType)
-                Case Sh_BelowWall.BelowWallType.Framed
+                Case Sh_BelowWall.BelowWallType.All_Weather_Wood
                     GroupBoxMasonryLayer.Visible = False
                     GroupBoxFramedWall.Visible = True
                 Case Sh_BelowWall.BelowWallType.Masonry
                     GroupBoxMasonryLayer.Visible = True
                     GroupBoxFramedWall.Visible = False
-                Case Sh_BelowWall.BelowWallType.Composite
+                Case Sh_BelowWall.BelowWallType.Strapped_Masonry
                     GroupBoxMasonryLayer.Visible = True
                     GroupBoxFramedWall.Visible = True
                 Case Else

@@ -14,8 +14,8 @@ Public Class ShellDoorControl
     ''' </summary>
     Private Sub ShellDoorControl_ShellComponentDataSourceChanged() Handles Me.ShellComponentDataSourceChanged
         Me.SetControlProperties(Me.ComboBoxDoorType, "Select the type of door.", "DoorID", , , "html\door_type.htm")
-        ' Offers only active outside-door entries from the Door library; DirectCast throws unless
-        ' DataSource is a Sh_ExternalDoor.
-        ListControl_SetLibraryDatasource(Me.ComboBoxDoorType, "Door", "Active = True And ShellTypeID = " & ShellType.OutsideDoor, , "ValueShort", , (DirectCast(Me.DataSource, Sh_ExternalDoor)).DoorID)
+        ' Offers only active outside-door entries from the Door library (ShellTypeID is the
+        ' component type); DirectCast throws unless DataSource is a Sh_ExternalDoor.
+        ListControl_SetLibraryDatasource(Me.ComboBoxDoorType, "Door", "Active = True And ShellTypeID = " & CInt(ShellComponent.ShellCompType.External_Door), , "ValueShort", , (DirectCast(Me.DataSource, Sh_ExternalDoor)).DoorID)
     End Sub
 End Class
