@@ -10,7 +10,7 @@
 ' folder's uploads subfolder.
 ' Usage: mono UpdateServer.exe [port] [folder]; the port defaults to UPDATESERVER_PORT or 8642,
 ' the folder to www beside the exe.
-Module UpdateServer
+Public Module UpdateServer
 
     Sub Main(ByVal args As String())
         Dim port As Integer = 8642
