@@ -537,7 +537,7 @@ Public Class CalculationResultsControl
             Case Else
                 Select Case EnergyUtil.EnergyLibraryVersion
                     Case Is < New DateTime(2009, 9, 5)
-                        improveRep = New AkWarmReporting.ReportImprovementsWord_20090411(CalcResults.Proj)
+                        improveRep = New AkWarmReporting.ReportImprovementsWord_20100324(CalcResults.Proj)
                     Case Else
                         improveRep = New AkWarmReporting.ReportImprovementsWord_20100324(CalcResults.Proj)
                 End Select
