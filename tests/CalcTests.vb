@@ -20,7 +20,7 @@ Public Class CalcTests
     End Function
 
     ''' <summary>An electrically heated single-family home with an attic, a wall, a window and a door.</summary>
-    Private Shared Function NewHome(ByVal atticInches As Single, ByVal windowU As Single) As Project
+    Friend Shared Function NewHome(ByVal atticInches As Single, ByVal windowU As Single) As Project
         Dim proj As New Project
         Dim city As City = EnergyUtil.EnergyLibrary.GetEnergyLibraryObjectAll(Of City)().First(Function(c) c.Active AndAlso Not c.FuelOnly)
         With proj.Hm.HmInputs
@@ -63,7 +63,7 @@ Public Class CalcTests
     End Function
 
     ''' <summary>Runs Calculate and waits for the improvement analysis to report 100 or an error.</summary>
-    Private Shared Function CalculateAll(ByVal proj As Project) As CalcController
+    Friend Shared Function CalculateAll(ByVal proj As Project) As CalcController
         Dim done As New ManualResetEventSlim
         Dim failure As String = Nothing
         Dim ctl As New CalcController(proj)
