@@ -1,4 +1,5 @@
 Imports System.IO
+Imports AkWarmCalc
 Imports AkWarmEnergyLibrary
 Imports AkWarmEnergyLibraryEntities
 Imports Xunit
@@ -8,17 +9,21 @@ Imports Xunit
 ''' LibraryFiles beside the program and beside these tests.
 ''' </summary>
 Public Class LibraryFileTests
-    Private Shared ReadOnly Shipped As EnergyLibrary = New EnergyLibrary(Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "LibraryFiles"), "*.lib").Max())
+    Private Shared ReadOnly Newest As LibraryUtil.EnergyLibraryInfo = LibraryUtil.NewestEnergyLibrary()
+    Private Shared ReadOnly Shipped As New EnergyLibrary(Newest.FileName)
 
     <Fact>
-    Public Sub Shipped_library_has_the_records_the_calculation_looks_up_by_fixed_ID()
+    Public Sub Newest_library_is_the_shipped_file_with_the_records_looked_up_by_fixed_ID()
+        Assert.Equal(Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "LibraryFiles"), "*.lib").Max(), Newest.FileName)
+        ' A cooling system is accepted only with a library dated after 2010-03-24.
+        Assert.True(Newest.LibDate > New DateTime(2010, 3, 24))
         Assert.NotNull(Shipped.GetEnergyLibraryObject(Of RatingInfo)(1))
         Assert.NotNull(Shipped.GetEnergyLibraryObject(Of MiscellaneousInformation)(1))
         Dim months = Shipped.GetEnergyLibraryObjectAll(Of MonthlyWeatherItem)()
         Dim cities = Shipped.GetEnergyLibraryObjectAll(Of City)()
         Assert.True(cities.Count >= 2)
         For Each city In cities
-            Assert.NotNull(Shipped.GetEnergyLibraryObject(Of Weather)(city.WeatherID))
+            Assert.NotNull(Shipped.GetEnergyLibraryObject(Of AkWarmEnergyLibraryEntities.Weather)(city.WeatherID))
             Assert.Equal(Enumerable.Range(1, 12), months.Where(Function(m) m.WeatherID = city.WeatherID).Select(Function(m) m.Month).OrderBy(Function(m) m))
             Dim types = Shipped.GetUtilitiesInCity(city.ID).Select(Function(u) CInt(u.Type)).OrderBy(Function(t) t)
             Assert.Equal({Utility.UTILITY_ELECTRIC, Utility.UTILITY_GAS}, types)
@@ -51,25 +56,25 @@ Public Class LibraryFileTests
         missing.AddRange(From id In ids Where Shipped.GetEnergyLibraryObject(Of T)(id) Is Nothing Select GetType(T).Name & " " & id)
     End Sub
 
-    ''' <summary>EnergyUtil.WindowComboUvalue throws when a chosen make-up has no row.</summary>
+    ''' <summary>EnergyUtil.WindowComboUvalue throws when a window make-up has no row.</summary>
     <Fact>
     Public Sub Every_window_make_up_has_a_U_value()
-        Dim combos = Shipped.GetEnergyLibraryObjectAll(Of WindowCombination)()
-        Dim missing As New List(Of String)
-        For Each glass In Shipped.GetEnergyLibraryObjectAll(Of WindowGlass)()
-            Dim fills = If(glass.Layers = 1, {0}, {0, 1})
-            For Each frame In Shipped.GetEnergyLibraryObjectAll(Of WindowFrame)()
-                For Each skylight In {False, True}
-                    For Each gas In fills
-                        For Each gap In fills
-                            If Not combos.Exists(Function(c) c.FrameID = frame.ID AndAlso c.GlassID = glass.ID AndAlso c.IsSkylight = skylight AndAlso c.GasID = gas AndAlso c.GapID = gap AndAlso c.UValue > 0) Then
-                                missing.Add(String.Join(",", frame.ID, glass.ID, skylight, gas, gap))
-                            End If
-                        Next
-                    Next
-                Next
-            Next
-        Next
+        EnergyUtil.SetEnergyLibrary(Shipped)
+        Dim missing = From glass In Shipped.GetEnergyLibraryObjectAll(Of WindowGlass)()
+                      From frame In Shipped.GetEnergyLibraryObjectAll(Of WindowFrame)()
+                      From skylight In {False, True}
+                      From gas In {Sh_Window.GasType.Air, Sh_Window.GasType.Argon}
+                      From gap In {Sh_Window.GasGap.Quarter_Inch, Sh_Window.GasGap.Half_Inch}
+                      Where UValue(frame.ID, skylight, glass.ID, gas, gap) <= 0
+                      Select String.Join(",", frame.Name, glass.Name, skylight, gas, gap)
         Assert.Empty(missing)
     End Sub
+
+    Private Shared Function UValue(ByVal frame As Short, ByVal skylight As Boolean, ByVal glass As Short, ByVal gas As Sh_Window.GasType, ByVal gap As Sh_Window.GasGap) As Single
+        Try
+            Return EnergyUtil.WindowComboUvalue(frame, skylight, glass, gas, gap)
+        Catch ex As NullReferenceException
+            Return 0
+        End Try
+    End Function
 End Class
