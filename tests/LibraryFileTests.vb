@@ -56,6 +56,17 @@ Public Class LibraryFileTests
         missing.AddRange(From id In ids Where Shipped.GetEnergyLibraryObject(Of T)(id) Is Nothing Select GetType(T).Name & " " & id)
     End Sub
 
+    ''' <summary>The heater dialogs and replacement lists offer the records of the fuel's category.</summary>
+    <Fact>
+    Public Sub Every_fuel_has_equipment_and_replacements()
+        Dim empty = From fuel In [Enum].GetValues(GetType(HomeInputs.FuelType)).Cast(Of HomeInputs.FuelType)()
+                    Where fuel > 0 AndAlso fuel < HomeInputs.FuelType.Special_Hydro
+                    From cls In {"SpaceHeatingEquipment", "DHWEquipment", "HeaterReplacement", "DHWReplacement"}
+                    Where CType(Shipped.GetEnergyLibraryObjects(cls, "Active = True And EquipTypeID = " & EnergyUtil.FuelData(fuel).Category), IList).Count = 0
+                    Select cls & " " & fuel.ToString()
+        Assert.Empty(empty)
+    End Sub
+
     ''' <summary>EnergyUtil.WindowComboUvalue throws when a window make-up has no row.</summary>
     <Fact>
     Public Sub Every_window_make_up_has_a_U_value()
