@@ -521,8 +521,7 @@ Public Class CalculationResultsControl
 
     ''' <summary>
     ''' Improvement results are refreshed from the user's inputs first, so the report reflects
-    ''' current selections. The earlier report class is used when the energy library version is
-    ''' older than the cutoff.
+    ''' current selections. The report is the same for either side of the library version cutoff.
     ''' </summary>
     Private Sub btnWordImpReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWordImpReport.Click
 
