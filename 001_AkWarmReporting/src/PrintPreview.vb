@@ -20,7 +20,11 @@ Public Class PrintPreview
         mPrintSettings.Collate = True
         mPrintSettings.Copies = CType(1, Short)
         'This one forces a call to the function
-        mPrintSettings.PrinterName = "Junk"
+        ' (Mono's printing throws for a printer name it doesn't know; the default printer then stays.)
+        Try
+            mPrintSettings.PrinterName = "Junk"
+        Catch ex As NullReferenceException
+        End Try
 
     End Sub
 

@@ -388,7 +388,7 @@ Public Class AreaCalculator2
                     .EndPoint = PointFtoPoint(c1)
                     .SelectionColor = Color.FromKnownColor(KnownColor.Highlight)
                     ' Highlighting takes priority over the grey auto-closure styling.
-                    If mIndex = DataGridViewSegments.CurrentRow.Index Then
+                    If mIndex = DataGridViewSegments.CurrentCellAddress.Y Then
                         .BorderColor = Color.FromKnownColor(KnownColor.Highlight)
                         .BorderWidth = 2
                     ElseIf CurrentShape(mIndex).IsAutoClosure Then
