@@ -118,12 +118,14 @@ Public Module UI_Helpers
 
     ''' <summary>
     ''' Gives the items to a ListControl or an ImprovementInputsControl; both have DataSource,
-    ''' DisplayMember and ValueMember (the latter reached late-bound).
+    ''' DisplayMember and ValueMember (the latter reached late-bound). A bound control then shows
+    ''' its bound value again, which the new list would otherwise replace by its first item.
     ''' </summary>
     Private Sub SetDatasource(ByVal ctl As Object, ByVal items As List(Of AkWarmListboxValue), ByVal ValueMember As String)
         ctl.DataSource = items
         ctl.DisplayMember = "Name"
         ctl.ValueMember = ValueMember
+        If ctl.DataBindings.Count > 0 Then ctl.DataBindings(0).ReadValue()
     End Sub
 
 End Module
