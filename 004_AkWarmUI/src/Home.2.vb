@@ -684,7 +684,8 @@ Partial Public Class Home
         Me.TableLayoutPanelHouseType.Controls.Add(Me.PanelYearBuilt, 0, 4)
         Me.TableLayoutPanelHouseType.Controls.Add(Me.PanelNumLivingUnits, 0, 3)
         Me.TableLayoutPanelHouseType.Controls.Add(Me.PanelUnitLocation, 0, 1)
-        Me.TableLayoutPanelHouseType.GrowStyle = System.Windows.Forms.TableLayoutPanelGrowStyle.FixedSize
+        ' Mono's ErrorProvider adds its icon to the control's parent, so the table must be able to grow
+        Me.TableLayoutPanelHouseType.GrowStyle = System.Windows.Forms.TableLayoutPanelGrowStyle.AddRows
         Me.TableLayoutPanelHouseType.Location = New System.Drawing.Point(9, 60)
         Me.TableLayoutPanelHouseType.Margin = New System.Windows.Forms.Padding(0)
         Me.TableLayoutPanelHouseType.Name = "TableLayoutPanelHouseType"

@@ -109,11 +109,12 @@ Partial Public Class Home
             ' The "Home" entries below name HmInputs members; for example, RatingType is also read
             ' directly as .RatingType.
             BindingToHome.DataSource = ThisAkWarmProject.Hm.HmInputs
-            ' The hot water heaters and space heaters are lists with sources of their own. This
-            ' lets the "DHWheater" and "Heater" controls below work against those lists instead of
-            ' against the single HmInputs object.
+            ' The hot water heaters, space heaters and shell components are lists with sources of
+            ' their own. This lets the "DHWheater", "Heater" and "ShellComponent" controls below
+            ' work against those lists instead of against the single HmInputs object.
             BindingToDHWHeaters.DataSource = .DHWheaters
             BindingToHeaters.DataSource = .SpaceHeaters
+            BindingToShellComponents.DataSource = .ShellComponents
 
             ' Each call passes the control, its help text, a source name, a property path, an
             ' optional "Enum" marker, an enum type name, a help page and a current value. These

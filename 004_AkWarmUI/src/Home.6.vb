@@ -61,6 +61,9 @@ Partial Public Class Home
             BindingToObject = Nothing
             Stop
         End Select
+        ' Mono's BindingContext has no manager for a member two levels below a BindingSource
+        ' ("CoolingSys.Distribution.DistribType"), so such a member binds to the source's current item.
+        If DataBindingMember.Split("."c).Length > 2 Then BindingToObject = BindingToObject.Current
 
         'Set the PropertyToBind - default is to bind to the Text property
         Dim PropertyToBind As String
