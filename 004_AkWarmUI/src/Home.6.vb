@@ -243,6 +243,7 @@ Partial Public Class Home
   Private Sub Home_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     'Let's do this validation when things are loading.  Maybe we can tidy up some things
     ValidateAllHomeInputs()
+    ZipLookedUp = ThisAkWarmProject.Hm.HmInputs.HomeZip
   End Sub
 
   Private Sub Home_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

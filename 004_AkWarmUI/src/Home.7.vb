@@ -132,11 +132,15 @@ Partial Public Class Home
     End Sub
 
 
+    Private ZipLookedUp As String
+
     Private Sub txtHomeZip_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtHomeZip.Validating
         ' Lookup runs only when the masked zip is fully typed and differs from the stored HomeZip.
         ' Leaving the box with an unchanged zip therefore does not re-prompt or reset the city
         ' list.
-        If (txtHomeZip.MaskCompleted = True) And (txtHomeZip.Text <> ThisAkWarmProject.Hm.HmInputs.HomeZip) Then
+        ' Mono's binding has already stored the typed zip in HomeZip here, so the zip last looked up is kept apart.
+        If (txtHomeZip.MaskCompleted = True) And (txtHomeZip.Text <> ZipLookedUp) Then
+            ZipLookedUp = txtHomeZip.Text
             ' Collects every library ZipCode whose Name matches the typed text. One zip can yield
             ' several records, each pointing at a different city.
             Dim theZipCode = EnergyUtil.EnergyLibrary.GetEnergyLibraryObjectAll(Of ZipCode).FindAll(Function(z) z.Name = sender.Text)
