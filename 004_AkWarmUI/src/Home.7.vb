@@ -348,14 +348,12 @@ Partial Public Class Home
                     PanelMobileHomeSN.Visible = False
                     PanelNumLivingUnits.Visible = True
                     ArithExpressionControlCommonWallArea.Visible = False
-                Case HomeInputs.HomeType.Missing
-                    'None selected.
+                Case HomeInputs.HomeType.Missing, HomeInputs.HomeType.Single_Family
+                    'None selected, or SF: no extra inputs.
                     PanelUnitLocation.Visible = False
                     PanelMobileHomeSN.Visible = False
                     PanelNumLivingUnits.Visible = False
                     ArithExpressionControlCommonWallArea.Visible = False
-                Case Else
-                    'SF
             End Select
         End If
     End Sub
