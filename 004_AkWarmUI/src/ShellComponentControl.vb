@@ -158,7 +158,9 @@ Public Class ShellComponentControl
         Dim theBinding As Binding
         ' Every binding goes through BindingToShellComponent, so changing that source's DataSource
         ' retargets all of them at once.
-        theBinding = New Binding(theBoundProperty, BindingToShellComponent, theDatabindingMember, True)
+        ' Mono's BindingContext has no manager for a member two levels below a BindingSource
+        ' ("MainWall.Insulation.InsulID"), so such a member binds to the source's current item.
+        theBinding = New Binding(theBoundProperty, If(theDatabindingMember.Split("."c).Length > 2, BindingToShellComponent.Current, BindingToShellComponent), theDatabindingMember, True)
         AddHandler theBinding.BindingComplete, AddressOf Me.Control_BindingComplete
         theControl.DataBindings.Add(theBinding)
     End Sub
