@@ -390,7 +390,8 @@ FoundBinding:
     ''' it cancels and refocuses the control so the user stays on the component.
     ''' </summary>
     Private Sub ShellComponentControl_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles MyBase.Validating
-        If Not ValidateShellComponentInputs(True) Then
+        ' Mono also validates a focused editor that the Home form has just removed from its panel.
+        If Parent IsNot Nothing AndAlso Not ValidateShellComponentInputs(True) Then
             e.Cancel = True
             Me.Focus()
         End If
