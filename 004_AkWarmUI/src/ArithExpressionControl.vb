@@ -121,6 +121,9 @@ Public Class ArithExpressionControl
         ' written here.
         If Me.DataBindings.Count > 0 Then
             Me.DataBindings(0).WriteValue()
+            ' Mono's binding doesn't read a written value back as .NET's formatting binding does,
+            ' so the subtotals and total are read back here.
+            Me.DataBindings(0).ReadValue()
         End If
     End Sub
 
