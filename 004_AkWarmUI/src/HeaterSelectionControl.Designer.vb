@@ -73,6 +73,7 @@ Partial Class HeaterSelectionControl
         Me.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Name = "HeaterSelectionControl"
         Me.Size = New System.Drawing.Size(251, 28)
+        Me.MinimumSize = Me.Size ' Mono's auto-size shrinks a control whose children are anchored right down to nothing
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -461,7 +461,7 @@ Partial Class Home
         '
         Me.HeaterSelectionControlSpaceHeater.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.HeaterSelectionControlSpaceHeater.AutoSize = False ' Mono shrinks an auto-sized control whose children are anchored right down to nothing
+        Me.HeaterSelectionControlSpaceHeater.AutoSize = True
         Me.HeaterSelectionControlSpaceHeater.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.HeaterSelectionControlSpaceHeater.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.HeaterSelectionControlSpaceHeater.HeaterType = AkWarmUI.DialogSelectHeater.HeaterType.Space

@@ -295,7 +295,7 @@ Partial Class Home
         '
         'HeaterSelectionControlDHW
         '
-        Me.HeaterSelectionControlDHW.AutoSize = False ' as the space heater's
+        Me.HeaterSelectionControlDHW.AutoSize = True
         Me.HeaterSelectionControlDHW.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.HeaterSelectionControlDHW.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.HeaterSelectionControlDHW.HeaterType = DialogSelectHeater.HeaterType.DHW

@@ -78,6 +78,7 @@ Partial Class InsulationInputControl
         Me.Margin = New System.Windows.Forms.Padding(4)
         Me.Name = "InsulationInputControl"
         Me.Size = New System.Drawing.Size(338, 31)
+        Me.MinimumSize = Me.Size ' Mono's auto-size shrinks a control whose children are anchored right down to nothing
         CType(Me.NumericUpDownInches, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
