@@ -342,12 +342,13 @@ Public Class AreaCalculatorShape
 
 
     ''' <summary>
-    ''' Measures a region by summing its scan rectangles. Scaling by 1000 first takes the scans at a
+    ''' Measures a region by summing its scan rectangles. Scaling by 10 first takes the scans at a
     ''' finer step, and each rectangle is scaled back before multiplying, so a 10 by 10 square sums
-    ''' to 100. Nothing gives 0.
+    ''' to 100. Nothing gives 0. (libgdiplus under Mono returns no scans for a region over about
+    ''' 1400 by 1400 steps, so a finer step would give 0 for a house.)
     ''' </summary>
     Private Function GetRegionArea(ByVal theRegion As Region) As Double
-        Dim precision As Single = 1000
+        Dim precision As Single = 10
         Dim retValue As Double = 0
         If theRegion Is Nothing = False Then
             Dim m As New Drawing2D.Matrix
