@@ -162,6 +162,8 @@ Public Class ShellComponentControl
         ' ("MainWall.Insulation.InsulID"), so such a member binds to the source's current item.
         theBinding = New Binding(theBoundProperty, If(theDatabindingMember.Split("."c).Length > 2, BindingToShellComponent.Current, BindingToShellComponent), theDatabindingMember, True)
         AddHandler theBinding.BindingComplete, AddressOf Me.Control_BindingComplete
+        ' Mono raises no BindingComplete; its Parse comes just before the write, so the same handler runs once the write is done.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler theBinding.Parse, Sub(b, pe) BeginInvoke(New BindingCompleteEventHandler(AddressOf Me.Control_BindingComplete), b, New BindingCompleteEventArgs(b, BindingCompleteState.Success, BindingCompleteContext.DataSourceUpdate))
         theControl.DataBindings.Add(theBinding)
     End Sub
 
