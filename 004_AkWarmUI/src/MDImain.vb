@@ -32,6 +32,8 @@ Public Class MDImain
             HomeForm.Text = "Home " & m_ChildFormNumber
         End If
         PanelStartupOptions.Visible = False
+        ' Mono raises no MdiChildActivate when a child closes; its FormClosed updates the start panel and the active home
+        AddHandler HomeForm.FormClosed, Sub() MDImain_MdiChildActivate(Me, EventArgs.Empty)
         HomeForm.Show()
         HomeForm.WindowState = FormWindowState.Maximized
         ActiveChildHomeForm = HomeForm
