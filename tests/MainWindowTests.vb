@@ -1,0 +1,45 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports AkWarmUI
+Imports Xunit
+
+''' <summary>
+''' The program's main window, created as the program creates it (not shown: its Shown handler
+''' checks the update site and opens the test host's first command-line argument as a home file).
+''' </summary>
+Public Class MainWindowTests
+
+    ''' <summary>A Friend or Private member of a form, found by reflection.</summary>
+    Private Shared Function Member(ByVal form As Object, ByVal name As String) As Object
+        Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+        Dim prop As PropertyInfo = form.GetType.GetProperty(name, flags)
+        If prop IsNot Nothing Then Return prop.GetValue(form)
+        Return form.GetType.GetMethod(name, flags).CreateDelegate(GetType(Action(Of String)), form)
+    End Function
+
+    <Fact>
+    Public Sub New_home_is_saved_as_hm2_and_opened_again()
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".hm2")
+        Dim main As New MDImain
+        Try
+            CType(Member(main, "NewToolStripMenuItem"), ToolStripMenuItem).PerformClick()
+            Dim home As Home = Assert.IsType(Of Home)(Assert.Single(main.MdiChildren))
+            ' Without a file name, Save would ask for one in the Save As dialog.
+            home.ThisAkWarmProject.FileName = file
+            home.ThisAkWarmProject.Hm.HmInputs.ClientLast = "Saved"
+            CType(Member(home, "SaveToolStripMenuItem"), ToolStripMenuItem).PerformClick()
+            Assert.False(home.ThisAkWarmProject.IsDirty)
+
+            CType(Member(main, "OpenHomeFile"), Action(Of String))(file)
+            Dim opened As Home = CType(main.MdiChildren.Single(Function(f) f IsNot home), Home)
+            Assert.Equal(file, opened.Text)
+            Assert.Equal("Saved", opened.ThisAkWarmProject.Hm.HmInputs.ClientLast)
+            Assert.Equal(file, CType(Member(main, "RecentFilesToolStripMenuItem"), ToolStripMenuItem).DropDownItems(0).Text)
+        Finally
+            main.Dispose()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+End Class
