@@ -245,13 +245,18 @@ Partial Public Class Home
     ValidateAllHomeInputs()
   End Sub
 
+  ''' <summary>
+  ''' Mono's close validates every control and is cancelled by any untouched one that fails (an
+  ''' empty utility list); .NET validates only the active control, as this does.
+  ''' </summary>
+  Public Overrides Function ValidateChildren() As Boolean
+    Return Validate(True)
+  End Function
+
   Private Sub Home_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
     ' The prompt appears only for unsaved changes, and only if nothing has already cancelled the
     ' close. Yes closes only when the save succeeds, and a cancelled Save As dialog counts as
     ' failure. Cancel keeps the window open, and No closes without saving.
-    ' The close is cancelled by the active control's validation, as .NET does it; Mono cancels it
-    ' when any untouched control (an empty utility list) fails its binding's validation.
-    e.Cancel = Not Me.Validate(True)
     If ThisAkWarmProject.IsDirty And Not e.Cancel Then
       Select Case MsgBox("Do you want to save changes to " & Me.Text, MsgBoxStyle.YesNoCancel)
         Case MsgBoxResult.Yes

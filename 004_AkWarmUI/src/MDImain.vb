@@ -68,6 +68,14 @@ Public Class MDImain
         End If
     End Sub
 
+    ''' <summary>
+    ''' Mono's close validates every control of every home and is cancelled by any untouched one that
+    ''' fails (an empty utility list); .NET validates only the active control, as this does.
+    ''' </summary>
+    Public Overrides Function ValidateChildren() As Boolean
+        Return Validate(True)
+    End Function
+
     Private Sub ExitToolsStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Me.Close()
     End Sub
