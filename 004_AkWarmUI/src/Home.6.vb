@@ -331,14 +331,27 @@ Partial Public Class Home
     ' Validate makes the focused control push its pending edit into the bound data, because
     ' bindings update their source on validation by default. A value still being typed is
     ' therefore included in the file.
-    Me.Validate()
+    ValidateFocusedControl()
     SaveProject()
   End Sub
 
   Private Sub SaveAsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveAsToolStripMenuItem.Click
     ' As with Save, the pending edit is committed before the dialog opens.
-    Me.Validate()
+    ValidateFocusedControl()
     SaveProjectAs()
+  End Sub
+
+  ''' <summary>
+  ''' Validate commits the focused control's edit under .NET; under Mono it does nothing, so the
+  ''' focused control's bindings are also written here.
+  ''' </summary>
+  Private Sub ValidateFocusedControl()
+    Me.Validate()
+    Dim c As Control = Me.ActiveControl
+    While TypeOf c Is ContainerControl AndAlso CType(c, ContainerControl).ActiveControl IsNot Nothing
+      c = CType(c, ContainerControl).ActiveControl
+    End While
+    If c IsNot Nothing Then c.DataBindings.Cast(Of Binding).ToList.ForEach(Sub(b) b.WriteValue())
   End Sub
 
   Private Sub ShowFormSizeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShowFormSizeToolStripMenuItem.Click
