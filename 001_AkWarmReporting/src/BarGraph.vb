@@ -63,7 +63,7 @@ Public Class BarGraph
         ' Measurements come back in inches because PageUnit was set earlier; the widest
         ' category name sets the width of the label column.
         For Each Category As String In Categories
-            Dim labelSz As SizeF = g.MeasureString(Category, CategoryFont)
+            Dim labelSz As SizeF = g.MeasureText(Category, CategoryFont)
             If labelSz.Width > maxCategoryWidth Then maxCategoryWidth = labelSz.Width
         Next
 
@@ -113,7 +113,7 @@ Public Class BarGraph
         End If
 
         ' Draw category labels
-        Dim labelFontHeight As Single = g.MeasureString("X", CategoryFont).Height
+        Dim labelFontHeight As Single = g.MeasureText("X", CategoryFont).Height
         Dim sFormat As New StringFormat()
         ' With Far alignment and a point origin, each label ends at the x given to DrawString
         ' rather than starting there.
@@ -122,7 +122,7 @@ Public Class BarGraph
         ' (totHeight minus text height) / 2, and each later label moves down one full slice.
         yPos = (totHeight - labelFontHeight) / 2
         For Each Category As String In Categories
-            g.DrawString(Category, CategoryFont, Brushes.Black, barGraphXpos - 0.05F, yPos, sFormat)
+            g.DrawText(Category, CategoryFont, Brushes.Black, barGraphXpos - 0.05F, yPos, sFormat)
             yPos += totHeight
         Next
 
@@ -213,7 +213,7 @@ Public Class BarGraphSeries
             Dim maxLabelWidth As Single = Nothing
             For Each val As Single In Values
                 Dim labelStr As String = String.Format(ValueLabelFormat, val)
-                Dim labelSz As SizeF = G.MeasureString(labelStr, ValueLabelFont)
+                Dim labelSz As SizeF = G.MeasureText(labelStr, ValueLabelFont)
                 If labelSz.Width > maxLabelWidth Then maxLabelWidth = labelSz.Width
             Next
             Return maxLabelWidth + LBL_MARGIN
@@ -245,12 +245,12 @@ Public Class BarGraphSeries
         If ShowValueLabels Then
             ' Draw the text value as a string
             Dim labelFontHeight As Single
-            labelFontHeight = G.MeasureString("X", ValueLabelFont).Height
+            labelFontHeight = G.MeasureText("X", ValueLabelFont).Height
 
             Dim labelStr As String = String.Format(ValueLabelFormat, v)
             ' For positive bars the label follows the bar end; for negative bars Math.Max
             ' places it just right of xPos. Either way it is centered vertically on the bar.
-            G.DrawString(labelStr, ValueLabelFont, Brushes.Black, xPos + Math.Max(w, 0) + LBL_MARGIN, yPos + (BarHeight - labelFontHeight) / 2)
+            G.DrawText(labelStr, ValueLabelFont, Brushes.Black, xPos + Math.Max(w, 0) + LBL_MARGIN, yPos + (BarHeight - labelFontHeight) / 2)
         End If
     End Sub
 
@@ -263,7 +263,7 @@ Public Class BarGraphSeries
 
         ' Legend text is 80% of the bar height, so a 0.17-inch bar gives 0.136-inch text.
         Dim legFont As New Font(ValueLabelFont.FontFamily, BarHeight * 0.8F, FontStyle.Regular, GraphicsUnit.Inch)
-        Dim nameSz As SizeF = G.MeasureString(Name, legFont)
+        Dim nameSz As SizeF = G.MeasureText(Name, legFont)
         ' The gap between the sample bar and the name is half the text height.
         Dim nameMargin As Single = nameSz.Height * 0.5F
         Dim addlWidth As Single = BAR_WIDTH + nameMargin + nameSz.Width
@@ -273,7 +273,7 @@ Public Class BarGraphSeries
             G.FillRectangle(BarBrush, xPos, yPos, BAR_WIDTH, BarHeight)
             G.DrawRectangle(New Pen(BarBorderColor, PEN_WIDTH), xPos, yPos, BAR_WIDTH, BarHeight)
 
-            G.DrawString(Name, legFont, Brushes.Black, xPos + BAR_WIDTH + nameMargin, yPos + (BarHeight - nameSz.Height) / 2)
+            G.DrawText(Name, legFont, Brushes.Black, xPos + BAR_WIDTH + nameMargin, yPos + (BarHeight - nameSz.Height) / 2)
         End If
 
         ' Return how much horizontal space we used that can be divided amongst a series of these objects

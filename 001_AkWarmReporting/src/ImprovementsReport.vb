@@ -46,7 +46,7 @@ Public Class StringDrawer
             mCurFont = value
             ' The line height comes from measuring the single character "X" with the new font, and
             ' IncrementLine uses it.
-            mFontHeight = mG.MeasureString("X", CurFont).Height
+            mFontHeight = mG.MeasureText("X", CurFont).Height
         End Set
     End Property
 
@@ -126,11 +126,11 @@ Public Class StringDrawer
     End Sub
 
     Public Sub Draw(ByVal s As String)
-        mG.DrawString(s, CurFont, CurBrush, CurX, CurY, mSF)
+        mG.DrawText(s, CurFont, CurBrush, CurX, CurY, mSF)
         ' Only Near alignment moves X along, so with Center or Far alignment repeated draws stay
         ' anchored at the same CurX.
         If Alignment = StringAlignment.Near Then
-            CurX = CurX + mG.MeasureString(s, CurFont).Width
+            CurX = CurX + mG.MeasureText(s, CurFont).Width
         End If
         ' Moving down a line leaves CurX unchanged, so callers must reset X themselves for a new
         ' row.

@@ -110,7 +110,7 @@ Public Class RatingLineDrawing
         sb = New SolidBrush(C)
         Dim sf As New StringFormat()
         sf.Alignment = StringAlignment.Center
-        mG.DrawString("Your Home", f, sb, p, 0.16, sf)
+        mG.DrawText("Your Home", f, sb, p, 0.16, sf)
 
         'Draw the lines for the levels
         Dim x As Single
@@ -130,7 +130,7 @@ Public Class RatingLineDrawing
 
             'Print the "+" between levels
             Dim x2 As Single = nl(mRatingInfo.MinPointsForLevel(dLevel + 0.5))
-            mG.DrawString("+", f, Brushes.Black, (x + x2) / 2, 0.26, sf)
+            mG.DrawText("+", f, Brushes.Black, (x + x2) / 2, 0.26, sf)
         Next
 
 
@@ -140,7 +140,7 @@ Public Class RatingLineDrawing
             ' Each star label is centered between the thresholds of level s and level s + 1.
             x = (nl(mRatingInfo.MinPointsForLevel(s)) + nl(mRatingInfo.MinPointsForLevel(s + 1))) / 2
             Dim str As String = String.Format("{0} star", s)
-            mG.DrawString(str, f, Brushes.Black, x, 0, sf)
+            mG.DrawText(str, f, Brushes.Black, x, 0, sf)
         Next
 
 
@@ -170,6 +170,6 @@ Public Class RatingLineDrawing
         Center.Alignment = StringAlignment.Center
 
         Dim f As New Font("Arial", 0.12, FontStyle.Regular, GraphicsUnit.Inch)
-        mG.DrawString(str, f, Brushes.Black, x, mLineY + 0.02, Center)
+        mG.DrawText(str, f, Brushes.Black, x, mLineY + 0.02, Center)
     End Sub
 End Class

@@ -174,7 +174,7 @@ Public Class ReportEnergyRating
             ' Rotates the drawing surface so the watermark runs at an angle. It covers both a
             ' project that is not official and one that is official but has unsaved changes.
             G.RotateTransform(-20)
-            G.DrawString("UNOFFICIAL", _
+            G.DrawText("UNOFFICIAL", _
                          New Font("Courier New", 0.9, FontStyle.Bold, GraphicsUnit.Inch), _
                          New SolidBrush(Color.FromArgb(150, 150, 150)), 0.2, 3.5)
             ' Undoes the rotation. Without it, every later element on the certificate would also
@@ -186,7 +186,7 @@ Public Class ReportEnergyRating
         G.DrawImage(My.Resources.SOLNORIA_logo, 0.85F, 0.75F, 1.7F, 1.2F)
 
         ' Left-aligned title placed to the right of the logo, which spans x 0.85 to 2.55.
-        G.DrawString("HOME ENERGY RATING CERTIFICATE", _
+        G.DrawText("HOME ENERGY RATING CERTIFICATE", _
                      New Font("Arial", 0.24, FontStyle.Bold, GraphicsUnit.Inch), Brushes.Black, _
                      3.1, 1)
 
@@ -196,29 +196,29 @@ Public Class ReportEnergyRating
         ' The height of one line in this font is measured once and reused. It places the address
         ' block directly under the caption.
         Dim f As New Font("Times New Roman", 0.17, FontStyle.Regular, GraphicsUnit.Inch)
-        Dim w As SizeF = G.MeasureString(s, f)
+        Dim w As SizeF = G.MeasureText(s, f)
         Dim lineheight As Single = w.Height
-        G.DrawString(s, f, Brushes.Black, 4.25, 1.67, sf)
+        G.DrawText(s, f, Brushes.Black, 4.25, 1.67, sf)
 
         ' Street, then city and state on a second line. A state of "AK" in any letter case is
         ' spelled out as Alaska; any other state prints as entered.
         s = _Proj.Hm.HmInputs.HomeAddr & vbCrLf & _
             _Proj.Hm.HmInputs.HomeCity & ", " & _
             IIf(_Proj.Hm.HmInputs.HomeState.ToUpper = "AK", "Alaska", _Proj.Hm.HmInputs.HomeState)
-        G.DrawString(s, New Font(f, FontStyle.Italic), Brushes.Black, 4.25, 1.67 + lineheight, sf)
+        G.DrawText(s, New Font(f, FontStyle.Italic), Brushes.Black, 4.25, 1.67 + lineheight, sf)
 
         ' Energy Rating STARS:
         s = "Has Been Energy-Rated As:"
         ' From here on, f is the bold version. It serves all the following headings and the two
         ' boxed values.
         f = New Font(f, FontStyle.Bold)
-        G.DrawString(s, f, Brushes.Black, 4.25, 2.42, sf)
+        G.DrawText(s, f, Brushes.Black, 4.25, 2.42, sf)
 
         ' Only the whole number of stars is drawn as repeated characters. For example, a
         ' RatingStars of 4.5 gives NumStars = 4, and the fraction is handled below.
         Dim NumStars As Integer = CInt(Math.Truncate(_Proj.Hm.RateResults.RatingStars))
         Dim FontStars As New Font("Wingdings", 0.28, FontStyle.Bold, GraphicsUnit.Inch)
-        w = G.MeasureString(StrDup(NumStars, Chr(171)), FontStars)
+        w = G.MeasureText(StrDup(NumStars, Chr(171)), FontStars)
         Dim StarsWidth As Single = w.Width
         ' Any fractional part, not only .5, adds a single "+" after the stars.
         Dim HalfStar As Boolean = (_Proj.Hm.RateResults.RatingStars <> Int(_Proj.Hm.RateResults.RatingStars))
@@ -230,7 +230,7 @@ Public Class ReportEnergyRating
         ' with 3.55 is 4.25.
         If HalfStar Then
             Dim xc As Single = 4.25 - StarsWidth / 2
-            w = G.MeasureString("+", FontPlus)
+            w = G.MeasureText("+", FontPlus)
             xPos = xc - w.Width / 2
         Else
             xPos = 4.25 - StarsWidth / 2
@@ -238,13 +238,13 @@ Public Class ReportEnergyRating
         ' The "+" starts where the stars end. It is drawn 0.02 higher than the stars because it
         ' uses a different font.
         xPosPlus = xPos + StarsWidth
-        G.DrawString(StrDup(NumStars, Chr(171)), FontStars, Brushes.Black, xPos, 2.67)
-        If HalfStar Then G.DrawString("+", FontPlus, Brushes.Black, xPosPlus, 2.65)
+        G.DrawText(StrDup(NumStars, Chr(171)), FontStars, Brushes.Black, xPos, 2.67)
+        If HalfStar Then G.DrawText("+", FontPlus, Brushes.Black, xPosPlus, 2.65)
 
         'Rating score
-        G.DrawString(mRatingInfo.RatingStarsDesc(_Proj.Hm.RateResults.RatingPoints), _
+        G.DrawText(mRatingInfo.RatingStarsDesc(_Proj.Hm.RateResults.RatingPoints), _
                      f, Brushes.Black, 4.25, 2.97, sf)
-        G.DrawString("Overall Efficiency of Home" & vbNewLine & _
+        G.DrawText("Overall Efficiency of Home" & vbNewLine & _
                      String.Format("{0:0.0} points", _Proj.Hm.RateResults.RatingPoints), _
                      f, Brushes.Black, 4.25, 3.3, sf)
         ' The same RatingPoints value drives both the text above and this drawing, so the two
@@ -253,14 +253,14 @@ Public Class ReportEnergyRating
         ratinglinedrawing.Draw(_Proj.Hm.RateResults.RatingPoints, RatingLineDrawing.ColorChoice.Black_and_White)
 
         ' Projected annual energy costs
-        G.DrawString("Projected Annual Energy Costs", f, Brushes.Black, 4.25, 4.75, sf)
+        G.DrawText("Projected Annual Energy Costs", f, Brushes.Black, 4.25, 4.75, sf)
 
         ' Shows the cost as whole dollars with thousands separators. For example, 1834.6 prints as
         ' "$1,835 per year".
         s = String.Format("{0:$#,##0} per year", _Proj.Hm.EnrgResults.EnergyCost)
-        w = G.MeasureString(s, f)
+        w = G.MeasureText(s, f)
         Dim boxwidth As Single = w.Width
-        w = G.MeasureString(s, f)
+        w = G.MeasureText(s, f)
         lineheight = w.Height
         ' Pads the shaded box by 0.02 on each side. The box's top is set 0.02 above the text's y,
         ' so the text sits inside the fill and border.
@@ -272,26 +272,26 @@ Public Class ReportEnergyRating
         ' Fill is drawn before the outline and the text, so neither is covered by the gray brush.
         G.FillRectangle(b, 4.25F - boxwidth / 2, 5 - margins, boxwidth, lineheight)
         G.DrawRectangle(p, 4.25F - boxwidth / 2, 5 - margins, boxwidth, lineheight)
-        G.DrawString(s, f, Brushes.Black, 4.25, 5, sf)
+        G.DrawText(s, f, Brushes.Black, 4.25, 5, sf)
 
         'CO2 results:
-        G.DrawString("Amount of CO2 Produced by the Home", f, Brushes.Black, 4.25, 5.4, sf)
+        G.DrawText("Amount of CO2 Produced by the Home", f, Brushes.Black, 4.25, 5.4, sf)
         ' Same boxed layout as the cost value, placed 0.65 lower. The pen, brush and margins are
         ' reused.
         s = String.Format("{0:#,##0} pounds per year", _Proj.Hm.EnrgResults.CO2)
-        w = G.MeasureString(s, f)
+        w = G.MeasureText(s, f)
         boxwidth = w.Width
-        w = G.MeasureString(s, f)
+        w = G.MeasureText(s, f)
         lineheight = w.Height
         boxwidth += 2 * margins
         lineheight += 2 * margins
         G.FillRectangle(b, 4.25F - boxwidth / 2, 5.65F - margins, boxwidth, lineheight)
         G.DrawRectangle(p, 4.25F - boxwidth / 2, 5.65F - margins, boxwidth, lineheight)
-        G.DrawString(s, f, Brushes.Black, 4.25, 5.65, sf)
+        G.DrawText(s, f, Brushes.Black, 4.25, 5.65, sf)
 
         ' Bar graph:
         f = New Font("Arial", 0.17, FontStyle.Bold, GraphicsUnit.Inch)
-        G.DrawString("BREAKDOWN OF HEATING COSTS, $ PER YEAR", f, Brushes.Black, 4.25, 6.25, sf)
+        G.DrawText("BREAKDOWN OF HEATING COSTS, $ PER YEAR", f, Brushes.Black, 4.25, 6.25, sf)
         ' Labels pair with the vals array below by position. Adding or reordering a category means
         ' changing both arrays the same way.
         Dim cats() As String = {"Floor", _
@@ -396,7 +396,7 @@ Public Class ReportEnergyRating
         Dim s As String
         Dim sFmt As New StringFormat
         sFmt.Alignment = StringAlignment.Center
-        G.DrawString("ENERGY COST AND FEATURES REPORT", _
+        G.DrawText("ENERGY COST AND FEATURES REPORT", _
                      New Font("Arial", 0.18, FontStyle.Bold, GraphicsUnit.Inch), _
                      Brushes.Black, 4.25, 0.5, sFmt)
 
@@ -457,8 +457,8 @@ Public Class ReportEnergyRating
         For Each s In {_Proj.Hm.RateResults.RatingMessages, _
                        _Proj.Hm.EnrgResults.EnergyMessages}
             If s.Length <> 0 Then
-                Dim d As SizeF = G.MeasureString(s, sbf, New SizeF(6.5, 4.0))
-                G.DrawString(s, sbf, Brushes.Black, New RectangleF(1.0, y, 6.5, 4.0))
+                Dim d As SizeF = G.MeasureText(s, sbf, New SizeF(6.5, 4.0))
+                G.DrawText(s, sbf, Brushes.Black, New RectangleF(1.0, y, 6.5, 4.0))
                 y += d.Height
                 xPrint = True
             End If
@@ -635,9 +635,9 @@ Public Class ReportEnergyRating
             st.IncrementLine(1)
             ' Wraps the resource text inside a 6.25 by 1.0 box. It is measured with the same size
             ' limit, so the cursor moves by the wrapped height.
-            G.DrawString(My.Resources.actual_use, _
+            G.DrawText(My.Resources.actual_use, _
                          st.CurFont, Brushes.Black, New RectangleF(m1, st.CurY, 6.25, 1.0))
-            Dim d As SizeF = G.MeasureString(My.Resources.actual_use, _
+            Dim d As SizeF = G.MeasureText(My.Resources.actual_use, _
                                      st.CurFont, New SizeF(6.25, 1.0))
             st.CurY += d.Height
 
@@ -666,10 +666,10 @@ Public Class ReportEnergyRating
         ' Small running header with the report name on the left and "Page 2" right-aligned at 7.5
         ' by the Far alignment.
         Dim f As New Font("Arial", 0.14, FontStyle.Italic, GraphicsUnit.Inch)
-        G.DrawString("Energy Features Report", f, Brushes.Black, 1.0, 0.5)
+        G.DrawText("Energy Features Report", f, Brushes.Black, 1.0, 0.5)
         Dim sf As New StringFormat
         sf.Alignment = StringAlignment.Far
-        G.DrawString("Page 2", f, Brushes.Black, 7.5, 0.5, sf)
+        G.DrawText("Page 2", f, Brushes.Black, 7.5, 0.5, sf)
         G.DrawLine(New Pen(Color.Black, 0.015), 1.0F, 0.7F, 7.5F, 0.7F)
         ' Notes start at 0.8, just under the header rule at 0.7.
         PrintRaterNotes(G, 0.8)
@@ -694,13 +694,13 @@ Public Class ReportEnergyRating
         If RaterNotes.Length <> 0 Then
             ' Notes wrap to a width of 5.7 and are drawn starting at x 1.8, beside the "Rater
             ' Notes:" label at 1.0.
-            Dim s As SizeF = G.MeasureString(RaterNotes, f, New SizeF(5.7, 10))
+            Dim s As SizeF = G.MeasureText(RaterNotes, f, New SizeF(5.7, 10))
             Total += 0.08 + s.Height
             If Not (MeasureOnly) Then
                 y_val += 0.08
-                G.DrawString("Rater Notes:", _
+                G.DrawText("Rater Notes:", _
                              New Font(f, FontStyle.Bold), Brushes.Black, 1.0, y_val)
-                G.DrawString(RaterNotes, f, Brushes.Black, _
+                G.DrawText(RaterNotes, f, Brushes.Black, _
                              New RectangleF(1.8, y_val, 5.7, 11.0))
                 ' Moves below the notes so the footer follows them.
                 y_val += s.Height
@@ -715,11 +715,11 @@ Public Class ReportEnergyRating
                                            filename)
         Dim fil As New Font("Times New Roman", 0.13, FontStyle.Regular, GraphicsUnit.Inch)
         ' The footer's measured height is added to Total whether or not the notes were present.
-        Dim s1 As SizeF = G.MeasureString(etxt, f, New SizeF(6.5, 11.0))
+        Dim s1 As SizeF = G.MeasureText(etxt, f, New SizeF(6.5, 11.0))
         Total += 0.07 + s1.Height
         If Not (MeasureOnly) Then
             y_val += 0.07
-            G.DrawString(etxt, fil, Brushes.Black, 1.0, y_val)
+            G.DrawText(etxt, fil, Brushes.Black, 1.0, y_val)
         End If
 
         ' Returns the combined height in both modes. Callers use it only when MeasureOnly is True.

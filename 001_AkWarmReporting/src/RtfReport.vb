@@ -102,14 +102,14 @@ Public Class RtfReport
       ' The header is right-aligned and vertically centered in the top margin.
       theStringFormat.Alignment = StringAlignment.Far
       theStringFormat.LineAlignment = StringAlignment.Center
-      e.Graphics.DrawString(Me.HeaderText, headerFont, Brushes.Black, headerRect, theStringFormat)
+      e.Graphics.DrawText(Me.HeaderText, headerFont, Brushes.Black, headerRect, theStringFormat)
     End If
 
     If Me.PrintPageNumbers Then
       theStringFormat.Alignment = StringAlignment.Center
       theStringFormat.LineAlignment = StringAlignment.Center
       ' Prints Me.PageCount, centered in the bottom margin.
-      e.Graphics.DrawString(Me.PageCount, footerFont, Brushes.Black, footerRect, theStringFormat)
+      e.Graphics.DrawText(Me.PageCount, footerFont, Brushes.Black, footerRect, theStringFormat)
 
     End If
 

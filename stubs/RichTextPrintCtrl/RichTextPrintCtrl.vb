@@ -18,10 +18,18 @@ Public Class RichTextPrintCtrl
         Dim selStart As Integer = SelectionStart, selLength As Integer = SelectionLength
         Dim fmt As New StringFormat(StringFormat.GenericTypographic)
         fmt.FormatFlags = fmt.FormatFlags Or StringFormatFlags.MeasureTrailingSpaces
-        ' Like the DLL, which drew on the device, ignore the caller's transform and draw in
-        ' MarginBounds units (hundredths of an inch).
+        ' Like the DLL, which drew on the device, ignore the caller's transform and lay out in
+        ' MarginBounds units (hundredths of an inch), each word drawn at the origin of a transform
+        ' moved to its place. Under Mono, libgdiplus measures text in the screen's dots and sizes
+        ' fonts in them whatever the page unit, and a printed page (the one surface without clip
+        ' bounds) has 72 points an inch: dots is the surface's dots for one screen dot.
         Dim state As Drawing2D.GraphicsState = g.Save()
-        g.ResetTransform() : g.PageUnit = GraphicsUnit.Inch : g.PageScale = 0.01F
+        g.ResetTransform() : g.PageUnit = GraphicsUnit.Inch : g.PageScale = 1
+        Dim toHundredths As Single = 100, dots As Single = 1
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            toHundredths = 100 / ScreenDpi
+            dots = If(g.VisibleClipBounds.Width = 0, 72, g.DpiX) / ScreenDpi
+        End If
         charTo = Math.Min(charTo, txt.Length)
         Do While pos < charTo
             ' Gather one printed line as (word, font, x) pieces up to a line feed or the right margin.
@@ -38,7 +46,7 @@ Public Class RichTextPrintCtrl
                         j += 1
                     Loop
                     Dim word As String = txt.Substring(i, j - i).Replace(vbCr, "")
-                    Dim w As Single = g.MeasureString(word, f, PointF.Empty, fmt).Width
+                    Dim w As Single = g.MeasureString(word, f, PointF.Empty, fmt).Width * toHundredths
                     If x + w > box.Right AndAlso pieces.Count > 0 Then Exit Do
                     pieces.Add(Tuple.Create(word, f, x))
                     x += w
@@ -50,7 +58,11 @@ Public Class RichTextPrintCtrl
             ' A line that doesn't fit starts the next page, unless it is the page's first.
             If y + lineHeight > box.Bottom AndAlso y > box.Top Then Exit Do
             For Each p In pieces
-                g.DrawString(p.Item1, p.Item2, Brushes.Black, p.Item3, y, fmt)
+                Dim wordState As Drawing2D.GraphicsState = g.Save()
+                g.TranslateTransform(p.Item3 / 100, y / 100)
+                g.ScaleTransform(dots, dots)
+                g.DrawString(p.Item1, p.Item2, Brushes.Black, 0, 0, fmt)
+                g.Restore(wordState)
             Next
             y += lineHeight
             pos = If(i < charTo AndAlso txt(i) = vbLf, i + 1, i)
@@ -59,6 +71,8 @@ Public Class RichTextPrintCtrl
         Me.Select(selStart, selLength)
         Return pos
     End Function
+
+    Private Shared ReadOnly ScreenDpi As Single = Graphics.FromImage(New Bitmap(1, 1)).DpiX
 
     Private Function CharFont(ByVal index As Integer) As Font
         Me.Select(index, 1)
