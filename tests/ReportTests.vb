@@ -45,6 +45,21 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub Report_text_lands_where_the_report_places_it_not_at_the_page_corner()
+        Dim proj = CalcTests.NewHome(4, 0.6F)
+        Dim preview As New PreviewPrintController
+        Dim report As New ReportEnergyFlows(CalcTests.CalculateAll(proj).EnergyCalculator)
+        report.PrinterDoc.PrintController = preview
+        report.PrinterDoc.Print()
+        Dim page As New Drawing.Bitmap(preview.GetPreviewPageInfo()(0).Image)
+        ' The report writes from about an inch in, so the page's top-left tenth holds no ink...
+        Dim ink = Function(x As Integer, y As Integer) page.GetPixel(x, y).GetBrightness < 0.5
+        Assert.False(Enumerable.Range(0, page.Width \ 10).Any(Function(x) Enumerable.Range(0, page.Height \ 10).Any(Function(y) ink(x, y))))
+        ' ... and its monthly table lies a quarter of the way down.
+        Assert.True(Enumerable.Range(0, page.Width).Any(Function(x) Enumerable.Range(page.Height \ 4, page.Height \ 10).Any(Function(y) ink(x, y))))
+    End Sub
+
+    <Fact>
     Public Sub Home_inputs_report_too_long_for_a_page_prints_two_and_starts_over_when_printed_again()
         Dim proj As New Project
         proj.Hm.HmInputs.ClientLast = "Tester"
