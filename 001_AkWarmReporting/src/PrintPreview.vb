@@ -75,6 +75,9 @@ Public Class PrintPreview
 
     Private Sub mReport_PrintFinished() Handles mReport.PrintFinished
         SetPageButtons()
+        ' Mono's print status window takes the keyboard focus with it when it closes, after this
+        ' event, so the preview takes it back then and PageUp and PageDown reach ProcessCmdKey.
+        If IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf prnPvwCtl.Focus))
     End Sub
 
     'UI Access to the zoom factor
@@ -130,6 +133,9 @@ Public Class PrintPreview
                 ' The accepted settings are kept in mPrintSettings so the next dialog opens with
                 ' them, and are applied to the report's document before printing.
                 Report.PrinterDoc.PrinterSettings = mPrintSettings
+                ' Mono's preview control leaves its preview controller on the document, so the
+                ' document gets one that prints (and that the preview replaces again when it renders).
+                Report.PrinterDoc.PrintController = New StandardPrintController
 
                 Report.PrinterDoc.Print()
 
