@@ -32,6 +32,8 @@ Public Class MDImain
             HomeForm.Text = "Home " & m_ChildFormNumber
         End If
         PanelStartupOptions.Visible = False
+        ' Mono raises no MdiChildActivate when a child closes; its FormClosed updates the start panel and the active home
+        AddHandler HomeForm.FormClosed, Sub() MDImain_MdiChildActivate(Me, EventArgs.Empty)
         HomeForm.Show()
         HomeForm.WindowState = FormWindowState.Maximized
         ActiveChildHomeForm = HomeForm
@@ -65,6 +67,14 @@ Public Class MDImain
             OpenHomeFile(OpenFileDialog.FileName)
         End If
     End Sub
+
+    ''' <summary>
+    ''' Mono's close validates every control of every home and is cancelled by any untouched one that
+    ''' fails (an empty utility list); .NET validates only the active control, as this does.
+    ''' </summary>
+    Public Overrides Function ValidateChildren() As Boolean
+        Return Validate(True)
+    End Function
 
     Private Sub ExitToolsStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Me.Close()
