@@ -67,9 +67,9 @@ Partial Public Class Home
 
 
     Private Sub PrintInputsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintInputsToolStripMenuItem.Click
-        ' Validate runs the focused control's validation first, so the value being edited is
-        ' committed before the report reads ThisAkWarmProject.
-        Me.Validate()
+        ' The focused control's validation runs first, so the value being edited is committed
+        ' before the report reads ThisAkWarmProject (under Mono too, see ValidateFocusedControl).
+        ValidateFocusedControl()
         Dim theReport As New AkWarmReporting.HomeInputsReport(ThisAkWarmProject)
         Dim thePrintPreviewForm As New AkWarmReporting.PrintPreviewForm
         thePrintPreviewForm.Report = theReport
