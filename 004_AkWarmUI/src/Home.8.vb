@@ -45,13 +45,14 @@ Partial Public Class Home
                 Me.ButtonDeleteComponent.Visible = False
             Else
                 ' The grid is rebuilt by ShellComponentsGridRefresh after every add and delete in
-                ' this region, so each grid ID has a component in this list.
+                ' this region, so each grid ID has a component in this list (but see below).
                 Dim LocalSelectedShellComponent As ShellComponent = Me.ThisAkWarmProject.Hm.HmInputs.ShellComponents.Find(
                     Function(sh1 As ShellComponent)
                         Return sh1.ID = SelectedShellComponentID
                     End Function)
 
-                Me.ShowShellComponentControlOfAppropriateType(LocalSelectedShellComponent)
+                ' Mono's grid still reports a deleted component's row as selected while the grid is rebuilt.
+                If LocalSelectedShellComponent IsNot Nothing Then Me.ShowShellComponentControlOfAppropriateType(LocalSelectedShellComponent)
                 Me.ButtonDeleteComponent.Visible = True
             End If
         End With
