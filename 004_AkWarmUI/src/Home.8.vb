@@ -54,6 +54,8 @@ Partial Public Class Home
                 ' Mono's grid still reports a deleted component's row as selected while the grid is rebuilt.
                 If LocalSelectedShellComponent IsNot Nothing Then Me.ShowShellComponentControlOfAppropriateType(LocalSelectedShellComponent)
                 Me.ButtonDeleteComponent.Visible = True
+                ' Mono doesn't lay out a hidden anchored button when its panel is resized, so it is put beside Add Garage.
+                Me.ButtonDeleteComponent.Location = New Point(Me.ButtonAddGarage.Right + 8, Me.ButtonAddGarage.Top)
             End If
         End With
     End Sub
