@@ -243,7 +243,16 @@ Partial Public Class Home
   Private Sub Home_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     'Let's do this validation when things are loading.  Maybe we can tidy up some things
     ValidateAllHomeInputs()
+    ZipLookedUp = ThisAkWarmProject.Hm.HmInputs.HomeZip
   End Sub
+
+  ''' <summary>
+  ''' Mono's close validates every control and is cancelled by any untouched one that fails (an
+  ''' empty utility list); .NET validates only the active control, as this does.
+  ''' </summary>
+  Public Overrides Function ValidateChildren() As Boolean
+    Return Validate(True)
+  End Function
 
   Private Sub Home_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
     ' The prompt appears only for unsaved changes, and only if nothing has already cancelled the
@@ -323,14 +332,27 @@ Partial Public Class Home
     ' Validate makes the focused control push its pending edit into the bound data, because
     ' bindings update their source on validation by default. A value still being typed is
     ' therefore included in the file.
-    Me.Validate()
+    ValidateFocusedControl()
     SaveProject()
   End Sub
 
   Private Sub SaveAsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveAsToolStripMenuItem.Click
     ' As with Save, the pending edit is committed before the dialog opens.
-    Me.Validate()
+    ValidateFocusedControl()
     SaveProjectAs()
+  End Sub
+
+  ''' <summary>
+  ''' Validate commits the focused control's edit under .NET; under Mono it does nothing, so the
+  ''' focused control's bindings are also written here.
+  ''' </summary>
+  Private Sub ValidateFocusedControl()
+    Me.Validate()
+    Dim c As Control = Me.ActiveControl
+    While TypeOf c Is ContainerControl AndAlso CType(c, ContainerControl).ActiveControl IsNot Nothing
+      c = CType(c, ContainerControl).ActiveControl
+    End While
+    If c IsNot Nothing Then c.DataBindings.Cast(Of Binding).ToList.ForEach(Sub(b) b.WriteValue())
   End Sub
 
   Private Sub ShowFormSizeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShowFormSizeToolStripMenuItem.Click

@@ -67,9 +67,9 @@ Partial Public Class Home
 
 
     Private Sub PrintInputsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintInputsToolStripMenuItem.Click
-        ' Validate runs the focused control's validation first, so the value being edited is
-        ' committed before the report reads ThisAkWarmProject.
-        Me.Validate()
+        ' The focused control's validation runs first, so the value being edited is committed
+        ' before the report reads ThisAkWarmProject (under Mono too, see ValidateFocusedControl).
+        ValidateFocusedControl()
         Dim theReport As New AkWarmReporting.HomeInputsReport(ThisAkWarmProject)
         Dim thePrintPreviewForm As New AkWarmReporting.PrintPreviewForm
         thePrintPreviewForm.Report = theReport
@@ -132,11 +132,15 @@ Partial Public Class Home
     End Sub
 
 
+    Private ZipLookedUp As String
+
     Private Sub txtHomeZip_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtHomeZip.Validating
         ' Lookup runs only when the masked zip is fully typed and differs from the stored HomeZip.
         ' Leaving the box with an unchanged zip therefore does not re-prompt or reset the city
         ' list.
-        If (txtHomeZip.MaskCompleted = True) And (txtHomeZip.Text <> ThisAkWarmProject.Hm.HmInputs.HomeZip) Then
+        ' Mono's binding has already stored the typed zip in HomeZip here, so the zip last looked up is kept apart.
+        If (txtHomeZip.MaskCompleted = True) And (txtHomeZip.Text <> ZipLookedUp) Then
+            ZipLookedUp = txtHomeZip.Text
             ' Collects every library ZipCode whose Name matches the typed text. One zip can yield
             ' several records, each pointing at a different city.
             Dim theZipCode = EnergyUtil.EnergyLibrary.GetEnergyLibraryObjectAll(Of ZipCode).FindAll(Function(z) z.Name = sender.Text)
@@ -344,14 +348,12 @@ Partial Public Class Home
                     PanelMobileHomeSN.Visible = False
                     PanelNumLivingUnits.Visible = True
                     ArithExpressionControlCommonWallArea.Visible = False
-                Case HomeInputs.HomeType.Missing
-                    'None selected.
+                Case HomeInputs.HomeType.Missing, HomeInputs.HomeType.Single_Family
+                    'None selected, or SF: no extra inputs.
                     PanelUnitLocation.Visible = False
                     PanelMobileHomeSN.Visible = False
                     PanelNumLivingUnits.Visible = False
                     ArithExpressionControlCommonWallArea.Visible = False
-                Case Else
-                    'SF
             End Select
         End If
     End Sub
