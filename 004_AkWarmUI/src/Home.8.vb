@@ -167,7 +167,7 @@ Partial Public Class Home
     ''' swaps it into the inputs panel. It then reloads the improvement list for that type, rebinds
     ''' the improvement control and focuses the editor.
     ''' </summary>
-    Private Sub ShowShellComponentControlOfAppropriateType(ByVal SelectedShellComponent As ShellComponent)
+    Friend Sub ShowShellComponentControlOfAppropriateType(ByVal SelectedShellComponent As ShellComponent)
         Dim NewShellComponentControl As ShellComponentControl
 
         ' CompTypeID is cast to the enum. This mapping parallels the one in

@@ -140,6 +140,8 @@ Public Class ShellCeilingCathedralControl
             ' The reflection writes bypass the binding source, so ResetBindings(True) makes it
             ' reread every value and its metadata, and the controls then show the copied preset.
             BindingToShellComponent.ResetBindings(True)
+            ' Mono's bindings keep the replaced ceiling parts, so the Home window shows it in a new editor.
+            DirectCast(ParentForm, Home).ShowShellComponentControlOfAppropriateType(Me.DataSource)
         End If
     End Sub
 
