@@ -240,7 +240,7 @@ Public Class CalculationResultsControl
 
             If fileSaveDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                 CalcResults.Proj.FileName = fileSaveDialog.FileName
-                My.Settings.AkWarmHomeFileDirectory = CalcResults.Proj.FileName
+                My.Settings.AkWarmHomeFileDirectory = System.IO.Path.GetDirectoryName(CalcResults.Proj.FileName)
             Else
                 Exit Sub
             End If
