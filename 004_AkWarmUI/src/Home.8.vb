@@ -45,14 +45,17 @@ Partial Public Class Home
                 Me.ButtonDeleteComponent.Visible = False
             Else
                 ' The grid is rebuilt by ShellComponentsGridRefresh after every add and delete in
-                ' this region, so each grid ID has a component in this list.
+                ' this region, so each grid ID has a component in this list (but see below).
                 Dim LocalSelectedShellComponent As ShellComponent = Me.ThisAkWarmProject.Hm.HmInputs.ShellComponents.Find(
                     Function(sh1 As ShellComponent)
                         Return sh1.ID = SelectedShellComponentID
                     End Function)
 
-                Me.ShowShellComponentControlOfAppropriateType(LocalSelectedShellComponent)
+                ' Mono's grid still reports a deleted component's row as selected while the grid is rebuilt.
+                If LocalSelectedShellComponent IsNot Nothing Then Me.ShowShellComponentControlOfAppropriateType(LocalSelectedShellComponent)
                 Me.ButtonDeleteComponent.Visible = True
+                ' Mono doesn't lay out a hidden anchored button when its panel is resized, so it is put beside Add Garage.
+                Me.ButtonDeleteComponent.Location = New Point(Me.ButtonAddGarage.Right + 8, Me.ButtonAddGarage.Top)
             End If
         End With
     End Sub
