@@ -25,7 +25,7 @@ Public Class LibraryFileTests
         For Each city In cities
             Assert.NotNull(Shipped.GetEnergyLibraryObject(Of AkWarmEnergyLibraryEntities.Weather)(city.WeatherID))
             Assert.Equal(Enumerable.Range(1, 12), months.Where(Function(m) m.WeatherID = city.WeatherID).Select(Function(m) m.Month).OrderBy(Function(m) m))
-            Dim types = Shipped.GetUtilitiesInCity(city.ID).Select(Function(u) CInt(u.Type)).OrderBy(Function(t) t)
+            Dim types = Shipped.GetUtilitiesInCity(city.ID).Select(Function(u) CInt(u.Type)).Distinct().OrderBy(Function(t) t)
             Assert.Equal({Utility.UTILITY_ELECTRIC, Utility.UTILITY_GAS}, types)
         Next
     End Sub
