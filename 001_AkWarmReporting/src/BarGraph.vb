@@ -115,7 +115,7 @@ Public Class BarGraph
         ' Draw category labels
         Dim labelFontHeight As Single = g.MeasureText("X", CategoryFont).Height
         Dim sFormat As New StringFormat()
-        ' With Far alignment and a point origin, each label ends at the x given to DrawString
+        ' With Far alignment and a point origin, each label ends at the x given to DrawText
         ' rather than starting there.
         sFormat.Alignment = StringAlignment.Far
         ' Each label is centered vertically in its group slice. The first label sits at
