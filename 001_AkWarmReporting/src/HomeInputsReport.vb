@@ -116,8 +116,8 @@ Public Class HomeInputsReport
             AppendHeading("House Type/Size", 0)
             AppendPropertyText("House Type", GetEnumDescription(qHomeInputs.HouseType), "", 1)
             ' Extra size fields depend on the house type. Mobile homes get a serial number,
-            ' common-wall multifamily gets unit location, common wall area and unit count, and
-            ' separate-wall multifamily gets only the unit count. Any other type adds nothing
+            ' one multifamily unit gets unit location, common wall area and unit count, and a
+            ' whole multifamily building gets only the unit count. Any other type adds nothing
             ' here.
             Select Case qHomeInputs.HouseType
                 Case HomeInputs.HomeType.Mobile_Home
@@ -177,8 +177,8 @@ Public Class HomeInputsReport
 
             AppendPropertyText("Ventilation System Type", GetEnumDescription(qHomeInputs.VentilationSys.VentType), "", 1)
             ' Ventilation details are skipped when no system is present. A controllable system
-            ' prints only the "Yes" line. Otherwise a supply-and-exhaust system adds the
-            ' balanced-flow answer, and every non-controllable system shows its maximum flow.
+            ' prints only the "Yes" line. Otherwise a mechanical system without heat recovery adds
+            ' the balanced-flow answer, and every non-controllable system shows its maximum flow.
             If qHomeInputs.VentilationSys.VentType <> VentilationSystem.VentilationType.None Then
                 If qHomeInputs.VentilationSys.IsControllable Then
                     AppendPropertyText("System has controls to operate at less than maximum flow", "Yes", "", 2)
@@ -375,7 +375,7 @@ Public Class HomeInputsReport
                     With CType(theShellComponent, Sh_AboveWall)
                         AppendPropertyText("Wall Type", GetEnumDescription(.WallType), "", 3)
                         ' Which layers are listed depends on the wall type. Frame variants share
-                        ' siding, sheathing and the structural wall, and the stiffoam, stand-off
+                        ' siding, sheathing and the structural wall, and the double, stand-off
                         ' and furring variants add a second wall layer. Log walls show the
                         ' diameter and, with furring, the furring layer. Other walls show only
                         ' their library name, and SIPs show the panel insulation.
