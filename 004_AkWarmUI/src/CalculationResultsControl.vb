@@ -527,7 +527,7 @@ Public Class CalculationResultsControl
 
         Me.Cursor = Cursors.WaitCursor
 
-        'Report contents and layout is dependent on the Library version
+        'Only the 2010-03-24 report is in the build, so every library version gets it
         CalcResults.Proj.Hm.ImpResults.RefreshFromUserInputs(CalcResults.Proj.Hm.HmInputs)
 
         Dim improveRep As AkWarmReporting.IImprovementsReport
