@@ -71,12 +71,9 @@ Public Class NumericTextBox
 
     Private Sub Handle_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Enter
         Me.Text = mValue.ToString
-        ' Pending messages are processed before and after SelectAll, so the click that gave focus
-        ' can't clear the selection afterwards.
-        Threading.Thread.Sleep(25)
-        Application.DoEvents()
-        Me.SelectAll()
-        Application.DoEvents()
+        ' SelectAll runs once the click that gave focus is handled, so that click can't clear the
+        ' selection (DoEvents here, inside the focus change, made Mono drop the click).
+        BeginInvoke(New MethodInvoker(AddressOf Me.SelectAll))
     End Sub
 
     Private Sub Handle_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
