@@ -51,11 +51,15 @@ Partial Public Class Home
             Dim txtbox As RichTextBox = sender.Owner.SourceControl
             ' Zoom toggles between two levels. A box at 1 goes to 1.5, and any other factor,
             ' including 1.5, goes back to 1.
+            Dim before As Single = txtbox.ZoomFactor
             If txtbox.ZoomFactor = 1 Then
                 txtbox.ZoomFactor = 1.5
             Else
                 txtbox.ZoomFactor = 1
             End If
+            ' Mono's RichTextBox keeps ZoomFactor without drawing with it; there the shown font is
+            ' scaled by the same step instead (the notes are bound to Text, so nothing stored changes).
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then txtbox.Font = New Drawing.Font(txtbox.Font.FontFamily, txtbox.Font.Size * txtbox.ZoomFactor / before, txtbox.Font.Style)
         Catch ex As Exception
             'do nothing.
         End Try
