@@ -27,7 +27,9 @@ Public Class HomeInputsTests
         Application.DoEvents()
         hm.txtClientLast.Focus()
         hm.txtClientLast.Text = "Tester"
+        hm.cboReferenceCity.Focus()   ' nothing chosen yet: leaving it must not hold the focus
         hm.txtHomeZip.Focus()
+        Assert.True(hm.txtHomeZip.Focused)
         hm.txtHomeZip.Text = "99701"
         hm.txtHomeAddr.Focus()   ' leaving the zip looks it up
         Application.DoEvents()

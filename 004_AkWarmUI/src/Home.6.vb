@@ -118,6 +118,7 @@ Partial Public Class Home
           AddHandler myBinding.BindingComplete, AddressOf Control_BindingComplete
           ' Mono raises no BindingComplete; its Parse comes just before the write, so the same handler runs once the write is done.
           If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler myBinding.Parse, Sub(b, pe) BeginInvoke(New BindingCompleteEventHandler(AddressOf Control_BindingComplete), b, New BindingCompleteEventArgs(b, BindingCompleteState.Success, BindingCompleteContext.DataSourceUpdate))
+          If PropertyToBind = "SelectedValue" Then KeepStoredValueWhenNothingSelected(myBinding)
 
           ' Adding the binding is where a missing source member or a missing control property
           ' shows up. The failure is reported only by the control's name, and the control is left

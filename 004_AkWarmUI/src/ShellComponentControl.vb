@@ -164,9 +164,7 @@ Public Class ShellComponentControl
         AddHandler theBinding.BindingComplete, AddressOf Me.Control_BindingComplete
         ' Mono raises no BindingComplete; its Parse comes just before the write, so the same handler runs once the write is done.
         If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler theBinding.Parse, Sub(b, pe) BeginInvoke(New BindingCompleteEventHandler(AddressOf Me.Control_BindingComplete), b, New BindingCompleteEventArgs(b, BindingCompleteState.Success, BindingCompleteContext.DataSourceUpdate))
-        ' Mono writes an empty list's Nothing back on every Validating (.NET only writes a value the user changed);
-        ' an enum can't take it and the cancelled Validating kept the focus, so an empty choice keeps the stored value.
-        If theBoundProperty = "SelectedValue" Then AddHandler theBinding.Parse, Sub(b, pe) If pe.Value Is Nothing OrElse IsDBNull(pe.Value) Then pe.Value = System.ComponentModel.TypeDescriptor.GetProperties(b.BindingManagerBase.Current).Find(b.BindingMemberInfo.BindingField, True).GetValue(b.BindingManagerBase.Current)
+        If theBoundProperty = "SelectedValue" Then KeepStoredValueWhenNothingSelected(theBinding)
         theControl.DataBindings.Add(theBinding)
     End Sub
 

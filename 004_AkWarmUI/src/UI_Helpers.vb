@@ -104,6 +104,21 @@ Public Module UI_Helpers
         Return EnergyUtil.EnergyLibrary.GetEnergyLibraryObjects(ClassName, WhereClause, OrderBy)
     End Function
 
+    ''' <summary>
+    ''' Mono writes a list control's SelectedValue back on every Validating (.NET only writes a value
+    ''' the user changed); with nothing selected that is Nothing, which an enum or a number can't
+    ''' take, and the cancelled Validating kept the focus. So a Nothing keeps the stored value.
+    ''' </summary>
+    Public Sub KeepStoredValueWhenNothingSelected(ByVal theBinding As Binding)
+        AddHandler theBinding.Parse,
+            Sub(sender As Object, pe As ConvertEventArgs)
+                If pe.Value IsNot Nothing AndAlso Not IsDBNull(pe.Value) Then Return
+                Dim current As Object = theBinding.BindingManagerBase.Current
+                Dim stored = System.ComponentModel.TypeDescriptor.GetProperties(current).Find(theBinding.BindingMemberInfo.BindingField, True)
+                If stored IsNot Nothing Then pe.Value = stored.GetValue(current)
+            End Sub
+    End Sub
+
     Public Function GetEnumDescription(ByVal Value As [Enum]) As String
         Return AkWarmReporting.PrintableReport.GetEnumDescription(Value)
     End Function
