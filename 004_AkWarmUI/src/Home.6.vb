@@ -61,9 +61,7 @@ Partial Public Class Home
             BindingToObject = Nothing
             Stop
         End Select
-        ' Mono's BindingContext has no manager for a member two levels below a BindingSource
-        ' ("CoolingSys.Distribution.DistribType"), so such a member binds to the source's current item.
-        If DataBindingMember.Split("."c).Length > 2 Then BindingToObject = BindingToObject.Current
+        BindingToObject = BindingTarget(BindingToObject, DataBindingMember)
 
         'Set the PropertyToBind - default is to bind to the Text property
         Dim PropertyToBind As String
@@ -116,9 +114,7 @@ Partial Public Class Home
           ' marks and revalidation.
           Dim myBinding As New System.Windows.Forms.Binding(PropertyToBind, BindingToObject, DataBindingMember, True)
           AddHandler myBinding.BindingComplete, AddressOf Control_BindingComplete
-          ' Mono raises no BindingComplete; its Parse comes just before the write, so the same handler runs once the write is done.
-          If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler myBinding.Parse, Sub(b, pe) BeginInvoke(New BindingCompleteEventHandler(AddressOf Control_BindingComplete), b, New BindingCompleteEventArgs(b, BindingCompleteState.Success, BindingCompleteContext.DataSourceUpdate))
-          If PropertyToBind = "SelectedValue" Then KeepStoredValueWhenNothingSelected(myBinding)
+          AddMonoBindingHandlers(myBinding, Me, AddressOf Control_BindingComplete)
 
           ' Adding the binding is where a missing source member or a missing control property
           ' shows up. The failure is reported only by the control's name, and the control is left

@@ -158,13 +158,9 @@ Public Class ShellComponentControl
         Dim theBinding As Binding
         ' Every binding goes through BindingToShellComponent, so changing that source's DataSource
         ' retargets all of them at once.
-        ' Mono's BindingContext has no manager for a member two levels below a BindingSource
-        ' ("MainWall.Insulation.InsulID"), so such a member binds to the source's current item.
-        theBinding = New Binding(theBoundProperty, If(theDatabindingMember.Split("."c).Length > 2, BindingToShellComponent.Current, BindingToShellComponent), theDatabindingMember, True)
+        theBinding = New Binding(theBoundProperty, BindingTarget(BindingToShellComponent, theDatabindingMember), theDatabindingMember, True)
         AddHandler theBinding.BindingComplete, AddressOf Me.Control_BindingComplete
-        ' Mono raises no BindingComplete; its Parse comes just before the write, so the same handler runs once the write is done.
-        If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler theBinding.Parse, Sub(b, pe) BeginInvoke(New BindingCompleteEventHandler(AddressOf Me.Control_BindingComplete), b, New BindingCompleteEventArgs(b, BindingCompleteState.Success, BindingCompleteContext.DataSourceUpdate))
-        If theBoundProperty = "SelectedValue" Then KeepStoredValueWhenNothingSelected(theBinding)
+        AddMonoBindingHandlers(theBinding, Me, AddressOf Me.Control_BindingComplete)
         theControl.DataBindings.Add(theBinding)
     End Sub
 

@@ -105,11 +105,24 @@ Public Module UI_Helpers
     End Function
 
     ''' <summary>
-    ''' Mono writes a list control's SelectedValue back on every Validating (.NET only writes a value
-    ''' the user changed); with nothing selected that is Nothing, which an enum or a number can't
-    ''' take, and the cancelled Validating kept the focus. So a Nothing keeps the stored value.
+    ''' What a binding to Member of Source binds to: Mono's BindingContext has no manager for a member
+    ''' two levels below a BindingSource ("MainWall.Insulation.InsulID"), so such a member binds to
+    ''' the source's current item.
     ''' </summary>
-    Public Sub KeepStoredValueWhenNothingSelected(ByVal theBinding As Binding)
+    Public Function BindingTarget(ByVal Source As BindingSource, ByVal Member As String) As Object
+        Return If(Member.Split("."c).Length > 2, Source.Current, Source)
+    End Function
+
+    ''' <summary>
+    ''' Mono raises no BindingComplete; its Parse comes just before the write, so there OnComplete
+    ''' runs through owner once the write is done. Mono also writes a list control's SelectedValue
+    ''' back on every Validating (.NET only writes a value the user changed); with nothing selected
+    ''' that is Nothing, which an enum or a number can't take, and the cancelled Validating kept the
+    ''' focus. So a Nothing keeps the stored value.
+    ''' </summary>
+    Public Sub AddMonoBindingHandlers(ByVal theBinding As Binding, ByVal owner As Control, ByVal OnComplete As BindingCompleteEventHandler)
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler theBinding.Parse, Sub(b, pe) owner.BeginInvoke(OnComplete, b, New BindingCompleteEventArgs(theBinding, BindingCompleteState.Success, BindingCompleteContext.DataSourceUpdate))
+        If theBinding.PropertyName <> "SelectedValue" Then Return
         AddHandler theBinding.Parse,
             Sub(sender As Object, pe As ConvertEventArgs)
                 If pe.Value IsNot Nothing AndAlso Not IsDBNull(pe.Value) Then Return
