@@ -39,4 +39,23 @@ Public Class ErrorReportTests
         Assert.True(captionDrawn, "OK has no caption")
     End Sub
 
+    <Fact>
+    Public Sub EmailFile_link_hands_its_mailto_address_to_the_desktop()
+        ' xdg-open hands an address to the command in BROWSER when no desktop is set up.
+        Dim log As String = IO.Path.GetTempFileName(), browser As String = log & ".sh"
+        IO.File.WriteAllText(browser, "#!/bin/sh" & vbLf & "echo ""$1"" > '" & log & "'" & vbLf)
+        Process.Start("chmod", "+x """ & browser & """").WaitForExit()
+        Environment.SetEnvironmentVariable("BROWSER", browser)
+        Using dia As New EmailFile
+            Dim link = CType(Member(dia, "LinkLabelEmail"), LinkLabel)
+            link.GetType.GetMethod("OnLinkClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+        End Using
+        Dim until As Date = Now.AddSeconds(20)
+        Do While New IO.FileInfo(log).Length = 0 AndAlso Now < until
+            Threading.Thread.Sleep(100)
+        Loop
+        Environment.SetEnvironmentVariable("BROWSER", Nothing)
+        Assert.StartsWith("mailto:errors@developers.example?subject=AkWarm Error&body=", IO.File.ReadAllText(log))
+    End Sub
+
 End Class

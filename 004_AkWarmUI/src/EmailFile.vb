@@ -12,6 +12,6 @@ Public Class EmailFile
     Private Sub LinkLabelEmail_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelEmail.LinkClicked
         ' Hands the mailto URI to the shell, which opens the default mail program; no file is
         ' attached, so the body asks the user to attach it.
-        System.Diagnostics.Process.Start("mailto:errors@developers.example?subject=AkWarm Error&body=[Please save the AkWarm file and attach it to this message.]")
+        OpenAddress("mailto:errors@developers.example?subject=AkWarm Error&body=[Please save the AkWarm file and attach it to this message.]")
     End Sub
 End Class

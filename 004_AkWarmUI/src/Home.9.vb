@@ -309,7 +309,7 @@ Partial Public Class Home
         '   GAMA link
         targetURL = "http://www.ahridirectory.org/ahridirectory/pages/home.aspx"
         Try
-            System.Diagnostics.Process.Start(targetURL)
+            OpenAddress(targetURL)
         Catch Win32ex As System.ComponentModel.Win32Exception When Win32ex.ErrorCode = -2147467259
             MessageBox.Show(Win32ex.Message)
         Catch ex As System.ComponentModel.Win32Exception

@@ -289,7 +289,7 @@ Public Class MDImain
                         ans = MsgBox("A newer version of AkWarm is available. Would you like to see how to download it now?", _
                                         MsgBoxStyle.Information + MsgBoxStyle.YesNo)
                         If ans = MsgBoxResult.Yes Then
-                            Process.Start("http://updates.example/AkWarm/AkWarm2download.html")
+                            OpenAddress("http://updates.example/AkWarm/AkWarm2download.html")
                         End If
                     Else
                         If ShowInfo Then MsgBox("Your AkWarm version is current.")

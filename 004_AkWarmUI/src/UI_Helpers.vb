@@ -132,6 +132,20 @@ Public Module UI_Helpers
             End Sub
     End Sub
 
+    ''' <summary>
+    ''' Opens a web or mail address (http:, mailto:) through the shell, in the desktop's browser or
+    ''' mail program. Mono (6.8) throws a Win32Exception for any such address even where the desktop
+    ''' can open it, so under Mono it is handed to xdg-open, the desktop's opener; its own errors
+    ''' reach the caller as a Win32Exception too.
+    ''' </summary>
+    Public Sub OpenAddress(ByVal Address As String)
+        Try
+            Process.Start(Address)
+        Catch ex As System.ComponentModel.Win32Exception When Type.GetType("Mono.Runtime") IsNot Nothing
+            Process.Start("xdg-open", """" & Address & """")
+        End Try
+    End Sub
+
     Public Function GetEnumDescription(ByVal Value As [Enum]) As String
         Return AkWarmReporting.PrintableReport.GetEnumDescription(Value)
     End Function
