@@ -607,7 +607,7 @@ Public Class AreaCalculator2
             MsgBox("Unable to find help file: " + helpFilename)
         End If
         Try
-            Help.ShowHelp(Me, helpFilename, HelpNavigator.Topic, "html/area_calculator_3.htm")
+            Help.ShowHelp(Me, helpFilename, "html/area_calculator_3.htm") ' keyword overload: .NET opens the same topic, and Mono (whose Topic overload does nothing) passes it to MONO_HELP_VIEWER
         Catch ex As Exception
             MsgBox("Error opening help file." & Chr(13) & Chr(10) & ex.ToString)
         End Try

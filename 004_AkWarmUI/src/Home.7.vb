@@ -364,7 +364,7 @@ Partial Public Class Home
 
     Private Sub cmdShieldHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShieldHelp.Click
         ' Opens the wind shielding topic from the help file configured on HelpProvider1.
-        System.Windows.Forms.Help.ShowHelp(Me, HelpProvider1.HelpNamespace, Windows.Forms.HelpNavigator.Topic, "html\wind_shielding.htm")
+        System.Windows.Forms.Help.ShowHelp(Me, HelpProvider1.HelpNamespace, "html\wind_shielding.htm") ' keyword overload: .NET opens the same topic, and Mono (whose Topic overload does nothing) passes it to MONO_HELP_VIEWER
     End Sub
 
 #Region "Shell Components stuff"

@@ -354,7 +354,7 @@ Partial Public Class Home
     ''' Opens the average-height topic in the help file configured on HelpProvider1.
     ''' </summary>
     Private Sub cmdHtHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHtHelp.Click
-        Help.ShowHelp(Me, Me.HelpProvider1.HelpNamespace, HelpNavigator.Topic, "html\average_height.htm")
+        Help.ShowHelp(Me, Me.HelpProvider1.HelpNamespace, "html\average_height.htm") ' keyword overload: .NET opens the same topic, and Mono (whose Topic overload does nothing) passes it to MONO_HELP_VIEWER
     End Sub
 
     ''' <summary>
