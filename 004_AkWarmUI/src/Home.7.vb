@@ -364,7 +364,9 @@ Partial Public Class Home
 
     Private Sub cmdShieldHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShieldHelp.Click
         ' Opens the wind shielding topic from the help file configured on HelpProvider1.
-        System.Windows.Forms.Help.ShowHelp(Me, HelpProvider1.HelpNamespace, Windows.Forms.HelpNavigator.Topic, "html\wind_shielding.htm")
+        ' The keyword overload: .NET opens the same topic, and Mono, whose Topic overload does
+        ' nothing, passes it to the viewer named in MONO_HELP_VIEWER.
+        System.Windows.Forms.Help.ShowHelp(Me, HelpProvider1.HelpNamespace, "html\wind_shielding.htm")
     End Sub
 
 #Region "Shell Components stuff"

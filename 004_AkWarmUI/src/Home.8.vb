@@ -354,7 +354,9 @@ Partial Public Class Home
     ''' Opens the average-height topic in the help file configured on HelpProvider1.
     ''' </summary>
     Private Sub cmdHtHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHtHelp.Click
-        Help.ShowHelp(Me, Me.HelpProvider1.HelpNamespace, HelpNavigator.Topic, "html\average_height.htm")
+        ' The keyword overload: .NET opens the same topic, and Mono, whose Topic overload does
+        ' nothing, passes it to the viewer named in MONO_HELP_VIEWER.
+        Help.ShowHelp(Me, Me.HelpProvider1.HelpNamespace, "html\average_height.htm")
     End Sub
 
     ''' <summary>
