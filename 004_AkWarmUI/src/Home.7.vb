@@ -90,7 +90,11 @@ Partial Public Class Home
     ''' so passing the form clears every error icon on the whole control tree.
     ''' </summary>
     Private Sub ClearAllErrors(ByVal theControl As Control)
-        ErrorProvider1.SetError(theControl, "")
+        ' Marks are set only on bound controls and the shell grid (BindingComplete,
+        ' ValidateAllHomeInputs), so only they are cleared. Mono's ErrorProvider adds an icon window
+        ' to the parent of each control it is given: for a TabPage that throws (a TabControl takes
+        ' only TabPages), and each new window joined this loop and got a window of its own.
+        If theControl.DataBindings.Count > 0 OrElse theControl Is DataGridViewShellComponentsByCategory Then ErrorProvider1.SetError(theControl, "")
 
         For Each myControl In theControl.Controls
             ClearAllErrors(myControl)
