@@ -12,6 +12,28 @@ Public Class HomeTabsTests
         EnergyUtil.SetEnergyLibrary(New EnergyLibrary(LibraryUtil.NewestEnergyLibrary().FileName))
     End Sub
 
+    ''' <summary>Acts on the newest visible form that fits, every 100 ms until the timer is stopped (a modal dialog blocks the caller).</summary>
+    Private Shared Function Answer(ByVal fits As Func(Of Form, Boolean), ByVal act As Action(Of Form)) As Timer
+        Dim tmr As New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 Dim dlg = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible)
+                                 If dlg IsNot Nothing AndAlso fits(dlg) Then act(dlg)
+                             End Sub
+        tmr.Start()
+        Return tmr
+    End Function
+
+    ''' <summary>A left click in the middle of the cell, as the mouse gives it to the grid.</summary>
+    Private Shared Sub ClickCell(ByVal cell As DataGridViewCell)
+        Dim grid = cell.DataGridView
+        Dim r = grid.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, False)
+        Dim args As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        For Each name In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(Control).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {args})
+        Next
+        Application.DoEvents()
+    End Sub
+
     <Fact>
     Public Sub Secondary_System_tab_shows_the_heater_inputs_and_Primary_gets_them_back()
         Dim proj As New Project
@@ -26,6 +48,46 @@ Public Class HomeTabsTests
         hm.TabControlHeaters.SelectedIndex = 0
         Assert.Same(hm.TabControlHeaters.TabPages(0), hm.SplitContainerHeatingSystem.Parent)
         Assert.Equal("Electric", hm.cboHeaterFuel.Text)
+        hm.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' An untick, a tick and Edit... each open Improvement Options once or not at all; a second
+    ''' dialog in a row is answered No, which ends any loop.
+    ''' </summary>
+    <Fact>
+    Public Sub Upgrade_grid_tick_and_Edit_each_open_Improvement_Options_once()
+        Dim proj As New Project
+        Dim devices = EnergyUtil.EnergyLibrary.GetEnergyLibraryObjectAll(Of HeaterUpgradeDevice)()
+        Dim info = Function(i As Integer) proj.Hm.HmInputs.SpaceHeaters(0).UpgradeDeviceFromType(CType(devices(i).DeviceID, HtrUpgradeDevice.Upgrade)).ImprovementInfo
+        With proj.Hm.HmInputs.SpaceHeaters(0)
+            .Fuel = HomeInputs.FuelType.Natural_Gas   ' the shipped upgradable heater is a gas boiler with two devices
+            .Equip = CShort(devices(0).HeaterID)
+        End With
+        info(1).ImproveID = -1   ' to be evaluated, as a saved home can hold
+        Dim hm As New AkWarmUI.Home(proj)
+        hm.Show()
+        hm.TabControlHomeInputs.SelectedTab = hm.TabHeater
+        hm.optImproveTypeUpgrade.Checked = True
+        Dim rows = hm.DataGridViewHeaterUpgradeImprovements.Rows
+        Dim shown As Integer
+        Dim tmr = Answer(Function(f) TypeOf f Is ImprovementInputsDialog,
+                         Sub(f)
+                             shown += 1
+                             Dim dlg = CType(f, ImprovementInputsDialog)
+                             dlg.ImprovementInputsControl1.ComboBoxImprovement.Text = If(shown > 1, "No", "Yes")
+                             dlg.OK_Button.PerformClick()
+                         End Sub)
+        ClickCell(rows(1).Cells("ColumnEvaluate"))
+        Assert.Equal(0, shown)
+        Assert.Equal(0S, info(1).ImproveID)
+        ClickCell(rows(0).Cells("ColumnEvaluate"))
+        Assert.Equal(1, shown)
+        shown = 0
+        ClickCell(rows(0).Cells("ColumnDetails"))
+        tmr.Stop()
+        Assert.Equal(1, shown)
+        Assert.Equal(-1S, info(0).ImproveID)
         hm.Hide()
     End Sub
 End Class

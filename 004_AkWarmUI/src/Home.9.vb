@@ -114,10 +114,12 @@ Partial Public Class Home
                 '   Pick the items not installed
                 If Not CType(BindingToHeaters.Current, Heater).UpgradeDevices(UpgradeDevice.UpgradeType).Installed Then
                     ' Values go in column order: the device enum (turned into text by
-                    ' CellFormatting), the ImproveID in the Evaluate position, and the "Edit..."
-                    ' caption for the details button.
+                    ' CellFormatting), whether the ImproveID is set (not 0) in the Evaluate position,
+                    ' and the "Edit..." caption for the details button. The Evaluate value is a
+                    ' Boolean because Mono's check box cell shows only a Boolean ticked (the Short -1
+                    ' of a saved home showed unticked); .NET converts the ImproveID the same way.
                     Dim row() As Object = {UpgradeDevice.UpgradeType, _
-                                           CType(BindingToHeaters.Current, Heater).UpgradeDevices.Find(Function(x) x.UpgradeType = UpgradeDevice.UpgradeType).ImprovementInfo.ImproveID, _
+                                           CType(BindingToHeaters.Current, Heater).UpgradeDevices.Find(Function(x) x.UpgradeType = UpgradeDevice.UpgradeType).ImprovementInfo.ImproveID <> 0, _
                                            "Edit..."}
                     .Rows.Add(row)
                 End If
@@ -128,7 +130,7 @@ Partial Public Class Home
 
     ''' <summary>
     ''' RowIndex below 0 is the header row, which has no button or device. Only clicks in
-    ''' ColumnDetails open the dialog.
+    ''' ColumnDetails open the dialog here; a tick in ColumnEvaluate opens it from CellValueChanged.
     ''' </summary>
     Private Sub DataGridViewHeaterUpgradeImprovements_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewHeaterUpgradeImprovements.CellContentClick
         '   Check to see if the user has clicked on the Details button
@@ -137,10 +139,18 @@ Partial Public Class Home
             If .Columns(e.ColumnIndex).Name = "ColumnDetails" Then
                 '   Show the current HeaterUpgradeImprovementsDialog
                 With .Rows(e.RowIndex)
-                    ' The dialog returns the new Evaluate state. Assigning it to the cell raises
-                    ' CellValueChanged, which then updates the device's ImproveID.
-                    .Cells("ColumnEvaluate").Value = ShowHeaterUpgradeImprovementsDialog(CType(.Cells("ColumnUpgradeDevice").Value, HtrUpgradeDevice.Upgrade), CBool(.Cells("ColumnEvaluate").Value))
+                    ' The dialog returns the new Evaluate state. Assigning a changed state to the cell
+                    ' raises CellValueChanged, which then updates the device's ImproveID. Only a changed
+                    ' state is assigned: .NET raises CellValueChanged only when the value changes (Equals),
+                    ' Mono on every assignment, which reopened the dialog after each OK and Cancel.
+                    Dim Evaluate As Boolean = ShowHeaterUpgradeImprovementsDialog(CType(.Cells("ColumnUpgradeDevice").Value, HtrUpgradeDevice.Upgrade), CBool(.Cells("ColumnEvaluate").Value))
+                    If Not Evaluate.Equals(.Cells("ColumnEvaluate").Value) Then .Cells("ColumnEvaluate").Value = Evaluate
                 End With
+            ElseIf .Columns(e.ColumnIndex).Name = "ColumnEvaluate" AndAlso .IsCurrentCellInEditMode AndAlso CBool(.CurrentCell.EditedFormattedValue) <> CBool(.CurrentCell.Value) Then
+                ' Mono raises no CurrentCellDirtyStateChanged, so a tick is shown but not yet stored
+                ' here; EndEdit stores it as leaving the cell would, and CellValueChanged opens the
+                ' dialog once. On .NET the tick is already stored and this branch is not taken.
+                .EndEdit()
             End If
         End With
     End Sub
@@ -166,7 +176,12 @@ Partial Public Class Home
                     ' The dialog opens only while the current cell is in edit mode, which is what
                     ' happens when the user ticks the box. Value changes made in code, such as the
                     ' one in CellContentClick, only set the -1 marker.
-                    If DataGridViewHeaterUpgradeImprovements.IsCurrentCellInEditMode Then aRow.Cells("ColumnEvaluate").Value = ShowHeaterUpgradeImprovementsDialog(CType(aRow.Cells("ColumnUpgradeDevice").Value, HtrUpgradeDevice.Upgrade), CBool(aRow.Cells("ColumnEvaluate").Value))
+                    ' As in CellContentClick, only a changed state is assigned, so Mono, which raises
+                    ' CellValueChanged on every assignment, does not reopen the dialog.
+                    If DataGridViewHeaterUpgradeImprovements.IsCurrentCellInEditMode Then
+                        Dim Evaluate As Boolean = ShowHeaterUpgradeImprovementsDialog(CType(aRow.Cells("ColumnUpgradeDevice").Value, HtrUpgradeDevice.Upgrade), CBool(aRow.Cells("ColumnEvaluate").Value))
+                        If Not Evaluate.Equals(aRow.Cells("ColumnEvaluate").Value) Then aRow.Cells("ColumnEvaluate").Value = Evaluate
+                    End If
                 Else
                     ' Unticking sets ImproveID to 0, so the device is no longer marked for
                     ' evaluation.
