@@ -90,4 +90,23 @@ Public Class HomeTabsTests
         Assert.Equal(-1S, info(0).ImproveID)
         hm.Hide()
     End Sub
+
+    <Fact>
+    Public Sub Add_Garage_makes_the_door_that_its_message_names()
+        Dim proj As New Project
+        Dim hm As New AkWarmUI.Home(proj)
+        hm.Show()
+        hm.TabControlHomeInputs.SelectedTab = hm.TabShell
+        Dim tmr = Answer(Function(f) TypeOf f Is GarageWizard OrElse f.Text = "Garage Wizard Finished",
+                         Sub(f)
+                             ' Mono's timer does not tick while its handler runs: OK, which shows the wizard's message, runs after it.
+                             If TypeOf f Is GarageWizard Then f.BeginInvoke(New Action(AddressOf CType(f, GarageWizard).cmdOK.PerformClick)) Else f.Close()
+                         End Sub)
+        hm.ButtonAddGarage.PerformClick()
+        tmr.Stop()
+        Dim door = proj.Hm.HmInputs.ShellComponents.OfType(Of Sh_GarageDoor)().Single()
+        ' The message says "4) Uninsulated Wood Panel Garage Door".
+        Assert.Equal("Wood panel, uninsulated", EnergyUtil.EnergyLibrary.GetEnergyLibraryObject(Of Door)(door.DoorID).Name)
+        hm.Hide()
+    End Sub
 End Class
