@@ -42,4 +42,41 @@ Public Class MainWindowTests
         End Try
     End Sub
 
+    ''' <summary>The main window shown, without its Shown handler (see the class summary), with two new homes.</summary>
+    Private Shared Function ShownWithTwoHomes() As MDImain
+        Dim main As New MDImain
+        GetType(Form).GetEvent("Shown").RemoveEventHandler(main, [Delegate].CreateDelegate(GetType(EventHandler), main, "MDImain_Shown"))
+        main.Show()
+        main.NewToolStripMenuItem.PerformClick()
+        main.NewToolStripMenuItem.PerformClick()
+        For Each home As Home In main.MdiChildren
+            home.ThisAkWarmProject.FileName = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".hm2")
+        Next
+        Return main
+    End Function
+
+    <Fact>
+    Public Sub Ctrl_S_and_the_status_hints_go_to_the_Home_window_chosen_in_the_Windows_menu()
+        Dim main As MDImain = ShownWithTwoHomes()
+        Dim processCmdKey As MethodInfo = GetType(Control).GetMethod("ProcessCmdKey", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Try
+            ' The last-opened home first, then the first-opened one.
+            For Each home As Home In main.MdiChildren.Reverse()
+                main.MenuStrip.MdiWindowListItem.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text.EndsWith(home.Text)).PerformClick()
+                main.ToolStripStatusLabel.Text = ""
+                home.txtClientFirst.Focus()
+                Assert.Equal(home.ToolTipHints.GetToolTip(home.txtClientFirst), main.ToolStripStatusLabel.Text)
+                home.txtClientFirst.Text = home.Text
+                Dim ctrlS As Message = Message.Create(home.txtClientFirst.Handle, &H100, CType(Keys.S, IntPtr), IntPtr.Zero)
+                processCmdKey.Invoke(home.txtClientFirst, {ctrlS, Keys.Control Or Keys.S})
+                Assert.Equal(home.Text, AkWarmCalc.Project.OpenFromFile(home.ThisAkWarmProject.FileName).Hm.HmInputs.ClientFirst)
+            Next
+        Finally
+            For Each home As Home In main.MdiChildren
+                IO.File.Delete(home.ThisAkWarmProject.FileName)
+            Next
+            main.Dispose()
+        End Try
+    End Sub
+
 End Class

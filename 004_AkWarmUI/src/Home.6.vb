@@ -331,8 +331,11 @@ Partial Public Class Home
     ' Validate makes the focused control push its pending edit into the bound data, because
     ' bindings update their source on validation by default. A value still being typed is
     ' therefore included in the file.
-    ValidateFocusedControl()
-    SaveProject()
+    ' Mono runs the Ctrl+S of the first-opened Home whichever Home is active, so the active one
+    ' saves (on .NET the shortcut reaches only the active Home's item, this one).
+    Dim ActiveHome As Home = If(TryCast(If(MdiParent Is Nothing, Nothing, MdiParent.ActiveMdiChild), Home), Me)
+    ActiveHome.ValidateFocusedControl()
+    ActiveHome.SaveProject()
   End Sub
 
   Private Sub SaveAsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveAsToolStripMenuItem.Click

@@ -32,8 +32,10 @@ Public Class MDImain
             HomeForm.Text = "Home " & m_ChildFormNumber
         End If
         PanelStartupOptions.Visible = False
-        ' Mono raises no MdiChildActivate when a child closes; its FormClosed updates the start panel and the active home
+        ' Mono raises no MdiChildActivate when a child closes or the user switches to one; its FormClosed
+        ' and Activated update the start panel and the active home (whose status hints the strip shows)
         AddHandler HomeForm.FormClosed, Sub() MDImain_MdiChildActivate(Me, EventArgs.Empty)
+        AddHandler HomeForm.Activated, Sub() MDImain_MdiChildActivate(Me, EventArgs.Empty)
         HomeForm.Show()
         HomeForm.WindowState = FormWindowState.Maximized
         ActiveChildHomeForm = HomeForm
