@@ -79,4 +79,29 @@ Public Class MainWindowTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Exit_asks_to_save_an_edit_still_in_its_field()
+        Dim main As MDImain = ShownWithTwoHomes()
+        Dim home As Home = CType(main.ActiveMdiChild, Home)
+        Dim projects As List(Of AkWarmCalc.Project) = main.MdiChildren.Select(Function(h) CType(h, Home).ThisAkWarmProject).ToList
+        projects.ForEach(Sub(p) p.SaveToFile())
+        home.txtClientFirst.Focus()
+        home.txtClientFirst.Text = "Typed"
+        ' Answers Yes to "Do you want to save changes" (Mono's message box is a form).
+        Dim tmr As New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 Dim box As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Visible)
+                                 If box IsNot Nothing Then box.DialogResult = DialogResult.Yes
+                             End Sub
+        tmr.Start()
+        Try
+            main.ExitToolStripMenuItem.PerformClick()
+            Assert.Equal("Typed", AkWarmCalc.Project.OpenFromFile(home.ThisAkWarmProject.FileName).Hm.HmInputs.ClientFirst)
+        Finally
+            tmr.Dispose()
+            projects.ForEach(Sub(p) IO.File.Delete(p.FileName))
+            main.Dispose()
+        End Try
+    End Sub
+
 End Class

@@ -257,6 +257,8 @@ Partial Public Class Home
     ' The prompt appears only for unsaved changes, and only if nothing has already cancelled the
     ' close. Yes closes only when the save succeeds, and a cancelled Save As dialog counts as
     ' failure. Cancel keeps the window open, and No closes without saving.
+    ' The edit still in the focused control is committed first: Mono's close doesn't validate it.
+    ValidateFocusedControl()
     If ThisAkWarmProject.IsDirty And Not e.Cancel Then
       Select Case MsgBox("Do you want to save changes to " & Me.Text, MsgBoxStyle.YesNoCancel)
         Case MsgBoxResult.Yes
