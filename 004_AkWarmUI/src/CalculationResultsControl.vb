@@ -218,6 +218,8 @@ Public Class CalculationResultsControl
         frm.Report = rep
         frm.Zoom = 0.85R
         frm.ShowDialog()
+        ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
+        frm.Dispose()
 
     End Sub
 
@@ -242,8 +244,11 @@ Public Class CalculationResultsControl
                 CalcResults.Proj.FileName = fileSaveDialog.FileName
                 My.Settings.AkWarmHomeFileDirectory = System.IO.Path.GetDirectoryName(CalcResults.Proj.FileName)
             Else
+                fileSaveDialog.Dispose()
                 Exit Sub
             End If
+            ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
+            fileSaveDialog.Dispose()
         End If
 
         'A password entry form is used to collect the password
@@ -470,6 +475,8 @@ Public Class CalculationResultsControl
         frm.Report = rep
         frm.Zoom = 0.85R
         frm.ShowDialog()
+        ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
+        frm.Dispose()
 
     End Sub
 
@@ -619,6 +626,8 @@ Public Class CalculationResultsControl
         frm.Report = DataRepeaterReportList.DataSource(DataRepeaterReportList.CurrentItemIndex)
         frm.Zoom = 0.85R
         frm.ShowDialog()
+        ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
+        frm.Dispose()
 
     End Sub
 

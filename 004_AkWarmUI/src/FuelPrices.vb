@@ -88,9 +88,6 @@ Public Class FuelPrices
             If _CtrlPairs(fuelTp).txt.Value <= 0 Then
                 MsgBox(_CtrlPairs(fuelTp).lbl.Text & " must be greater than $0.", vbCritical, "Fuel Price Error")
                 _CtrlPairs(fuelTp).txt.Focus()
-                ' btnOK's DialogResult is OK, so setting it to None keeps the dialog open for
-                ' correction.
-                Me.DialogResult = Windows.Forms.DialogResult.None
                 Exit Sub
             End If
         Next
@@ -101,6 +98,9 @@ Public Class FuelPrices
             ' Only the missing fuels are stored, after all of them have passed validation.
             HmInputs.UserFuelPr.SetPrice(fuelTp, CSng(_CtrlPairs(fuelTp).txt.Value))
         Next
+        ' btnOK has no DialogResult of its own, as in DialogMessageList: Mono closes a modal form as
+        ' soon as it gets one, before this handler could set None to keep it open for a correction.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
 
     End Sub
 

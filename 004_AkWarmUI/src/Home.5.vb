@@ -90,9 +90,9 @@ Partial Public Class Home
                         ' a different library than the one it was saved with.
                         _ActiveEnergyLibraryVersion = LibraryUtil.NewestEnergyLibrary.LibDate
                     End If
-                    ' This only drops the local reference to the dialog. Its result has already
-                    ' been copied into _ActiveEnergyLibraryVersion.
-                    askWhichLib = Nothing
+                    ' Its result has already been copied into _ActiveEnergyLibraryVersion.
+                    ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
+                    askWhichLib.Dispose()
                 End If
             End If
 

@@ -323,8 +323,11 @@ Partial Public Class Home
       My.Settings.AkWarmHomeFileDirectory = System.IO.Path.GetDirectoryName(ThisAkWarmProject.FileName)
       My.Forms.MDImain.AddItemToRecentFilesList(ThisAkWarmProject.FileName)
     Else
+      sfd.Dispose()
       Return False
     End If
+    ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
+    sfd.Dispose()
 
     Return SaveProject()
   End Function
@@ -454,9 +457,12 @@ Partial Public Class Home
             ' Each warning becomes a "- " bullet followed by a blank line.
             .RichTextBoxMessages.Text += "- " & TheMessage & vbLf + vbLf
           Next
+          ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
           If .ShowDialog <> Windows.Forms.DialogResult.OK Then
+            .Dispose()
             Exit Sub
           End If
+          .Dispose()
 
         End With
       End If
@@ -469,8 +475,10 @@ Partial Public Class Home
         FuelPricesDialog.HmInputs = ThisAkWarmProject.Hm.HmInputs
         If FuelPricesDialog.ShowDialog <> Windows.Forms.DialogResult.OK Then
           'We can't calculate yet
+          FuelPricesDialog.Dispose()
           Exit Sub
         End If
+        FuelPricesDialog.Dispose()
       End If
 
       'Okay, we can calculate now.  Let's make the Calculation Results dialog handle this
@@ -508,6 +516,7 @@ Partial Public Class Home
         Dim TheErrorForm As New ErrorReportingForm(ex.ToString, "Error when 'Calculate' button is pressed.")
         TheErrorForm.AkWarmProject = Me.ThisAkWarmProject
         TheErrorForm.ShowDialog()
+        TheErrorForm.Dispose()
       End Try
 
     Else
@@ -553,6 +562,8 @@ Partial Public Class Home
     Dim ErrorReportingForm As New ErrorReportingForm(message, "Error calculating improvements.")
     ErrorReportingForm.AkWarmProject = Me.ThisAkWarmProject
     ErrorReportingForm.ShowDialog()
+    ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
+    ErrorReportingForm.Dispose()
   End Sub
 
   ''' <summary>

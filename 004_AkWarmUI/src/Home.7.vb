@@ -81,6 +81,8 @@ Partial Public Class Home
         ' preview is closed.
         thePrintPreviewForm.Zoom = 0.85
         thePrintPreviewForm.ShowDialog()
+        ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
+        thePrintPreviewForm.Dispose()
     End Sub
 
 #End Region
@@ -178,6 +180,8 @@ Partial Public Class Home
                         ' cboReferenceCity. That fires its SelectedValueChanged handler, which
                         ' sets the home city and the utility lists.
                         ListControl_SetSelectedValue(cboReferenceCity, theDialog.ListBoxReferenceCity.SelectedValue)
+                        ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
+                        theDialog.Dispose()
                 End Select
 
 

@@ -88,6 +88,8 @@ Partial Public Class Home
                 Next
             End If
         End If
+        ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
+        AddShellForm.Dispose()
     End Sub
     ''' <summary>
     ''' Serves both the delete button and a context menu item. A MenuItem sender carries the
@@ -160,6 +162,8 @@ Partial Public Class Home
             ' The grid is refreshed once, after all garage components are in the list.
             Me.ShellComponentsGridRefresh()
         End If
+        ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
+        frmGarage.Dispose()
     End Sub
 
     ''' <summary>
@@ -324,6 +328,8 @@ Partial Public Class Home
                 ' Only one button is left, so the dialog result is not read.
                 .Cancel_Button.Visible = False
                 .ShowDialog()
+                ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
+                .Dispose()
             End With
             ' Cancelling keeps focus from leaving the improvement control until the improvement is
             ' valid.

@@ -26,6 +26,8 @@ Partial Public Class Home
             '   Now summarize the heat distribution on the panel
             SetHeatDistributionSummary()
         End If
+        ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
+        DfrmHtrDist.Dispose()
     End Sub
     ''' <summary>
     ''' Builds a multi-line summary from the current heater's distribution. For example, 20%
@@ -230,8 +232,11 @@ Partial Public Class Home
             ' On OK the device's ImprovementInfo is replaced with the object the dialog control
             ' holds. That happens before the return value is read from it.
             CType(BindingToHeaters.Current, Heater).UpgradeDevices.Find(Function(x) x.UpgradeType = theUpgradeType).ImprovementInfo = aDialog.ImprovementInputsControl1.ImprovementInputs
+            ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
+            aDialog.Dispose()
             Return If(CType(aDialog.ImprovementInputsControl1.ImprovementInputs, ImprovementInputs).ImproveID <> 0, True, False)
         Else
+            aDialog.Dispose()
             Return EvaluateSelected
         End If
 
