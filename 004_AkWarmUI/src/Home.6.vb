@@ -257,6 +257,8 @@ Partial Public Class Home
     ' The prompt appears only for unsaved changes, and only if nothing has already cancelled the
     ' close. Yes closes only when the save succeeds, and a cancelled Save As dialog counts as
     ' failure. Cancel keeps the window open, and No closes without saving.
+    ' The edit still in the focused control is committed first: Mono's close doesn't validate it.
+    ValidateFocusedControl()
     If ThisAkWarmProject.IsDirty And Not e.Cancel Then
       Select Case MsgBox("Do you want to save changes to " & Me.Text, MsgBoxStyle.YesNoCancel)
         Case MsgBoxResult.Yes
@@ -321,8 +323,11 @@ Partial Public Class Home
       My.Settings.AkWarmHomeFileDirectory = System.IO.Path.GetDirectoryName(ThisAkWarmProject.FileName)
       My.Forms.MDImain.AddItemToRecentFilesList(ThisAkWarmProject.FileName)
     Else
+      sfd.Dispose()
       Return False
     End If
+    ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
+    sfd.Dispose()
 
     Return SaveProject()
   End Function
@@ -331,8 +336,11 @@ Partial Public Class Home
     ' Validate makes the focused control push its pending edit into the bound data, because
     ' bindings update their source on validation by default. A value still being typed is
     ' therefore included in the file.
-    ValidateFocusedControl()
-    SaveProject()
+    ' Mono runs the Ctrl+S of the first-opened Home whichever Home is active, so the active one
+    ' saves (on .NET the shortcut reaches only the active Home's item, this one).
+    Dim ActiveHome As Home = If(TryCast(If(MdiParent Is Nothing, Nothing, MdiParent.ActiveMdiChild), Home), Me)
+    ActiveHome.ValidateFocusedControl()
+    ActiveHome.SaveProject()
   End Sub
 
   Private Sub SaveAsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveAsToolStripMenuItem.Click
@@ -449,9 +457,12 @@ Partial Public Class Home
             ' Each warning becomes a "- " bullet followed by a blank line.
             .RichTextBoxMessages.Text += "- " & TheMessage & vbLf + vbLf
           Next
+          ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
           If .ShowDialog <> Windows.Forms.DialogResult.OK Then
+            .Dispose()
             Exit Sub
           End If
+          .Dispose()
 
         End With
       End If
@@ -464,8 +475,10 @@ Partial Public Class Home
         FuelPricesDialog.HmInputs = ThisAkWarmProject.Hm.HmInputs
         If FuelPricesDialog.ShowDialog <> Windows.Forms.DialogResult.OK Then
           'We can't calculate yet
+          FuelPricesDialog.Dispose()
           Exit Sub
         End If
+        FuelPricesDialog.Dispose()
       End If
 
       'Okay, we can calculate now.  Let's make the Calculation Results dialog handle this
@@ -503,6 +516,7 @@ Partial Public Class Home
         Dim TheErrorForm As New ErrorReportingForm(ex.ToString, "Error when 'Calculate' button is pressed.")
         TheErrorForm.AkWarmProject = Me.ThisAkWarmProject
         TheErrorForm.ShowDialog()
+        TheErrorForm.Dispose()
       End Try
 
     Else
@@ -548,6 +562,8 @@ Partial Public Class Home
     Dim ErrorReportingForm As New ErrorReportingForm(message, "Error calculating improvements.")
     ErrorReportingForm.AkWarmProject = Me.ThisAkWarmProject
     ErrorReportingForm.ShowDialog()
+    ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
+    ErrorReportingForm.Dispose()
   End Sub
 
   ''' <summary>
