@@ -10,7 +10,7 @@ Public Class CalculateUITests
     End Function
 
     ''' <summary>CalcTests' home with what the Home window requires besides: names, address, gas utility, a floor.</summary>
-    Private Shared Function ValidHome() As Project
+    Friend Shared Function ValidHome() As Project
         Dim proj = CalcTests.NewHome(4, 0.6F)
         With proj.Hm.HmInputs
             .ClientFirst = "Ann" : .HomeAddr = "1 Main St" : .HomeCity = "Town" : .Rater.FirstLastName = "R"

@@ -389,12 +389,25 @@ FoundBinding:
     ''' it cancels and refocuses the control so the user stays on the component.
     ''' </summary>
     Private Sub ShellComponentControl_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles MyBase.Validating
-        ' Mono also validates a focused editor that the Home form has just removed from its panel.
-        If Parent IsNot Nothing AndAlso Not ValidateShellComponentInputs(True) Then
+        ' Mono validates the focused editor again when the main window is activated after the
+        ' message closes (.NET does not), which showed the message again at once: that validation
+        ' only keeps the focus where the message left it.
+        If mResumeControl IsNot Nothing Then
+            e.Cancel = True
+            If mResumeControl IsNot Me Then ActiveControl = mResumeControl
+            mResumeControl = Nothing
+            ' Mono also validates a focused editor that the Home form has just removed from its panel.
+        ElseIf Parent IsNot Nothing AndAlso Not ValidateShellComponentInputs(True) Then
             e.Cancel = True
             Me.Focus()
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then mResumeControl = If(ActiveControl, Me)
         End If
     End Sub
+    ''' <summary>
+    ''' Under Mono, the control that the invalid-component message left the focus on, kept for the
+    ''' validation that follows the message.
+    ''' </summary>
+    Private mResumeControl As Control
     ''' <summary>
     ''' Shows a message and nothing else; nothing here checks the damage level, so the caller
     ''' decides when to call it.
