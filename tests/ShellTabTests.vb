@@ -60,4 +60,40 @@ Public Class ShellTabTests
             main.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Right_click_Add_Component_edits_the_new_ceiling_and_the_standard_ceiling_shows_its_R_value_in_the_grid()
+        Dim main As New MDImain
+        Try
+            Dim home = OpenShellTab(main, Sub()
+                                              If Shown(Of AddShellComponentDialog2)() IsNot Nothing Then Shown(Of AddShellComponentDialog2).btnCathedralCeiling.PerformClick()
+                                              If Shown(Of CathedralCeilingWizard)() IsNot Nothing Then Shown(Of CathedralCeilingWizard).cmdOK.PerformClick()
+                                          End Sub)
+            ' Once the grid's context menu shows (its loop runs no ticks of the form timer): Add Component...
+            Dim menu As New Threading.Timer(Sub() home.BeginInvoke(New MethodInvoker(
+                Sub()
+                    Dim tracker = GetType(Control).GetProperty("ActiveTracker", Flags).GetValue(home)
+                    tracker.GetType.GetMethod("Deactivate", Flags).Invoke(tracker, Nothing)
+                    home.BeginInvoke(New MethodInvoker(AddressOf CType(tracker.GetType.GetField("TopMenu").GetValue(tracker), ContextMenu).MenuItems(0).PerformClick))
+                End Sub)), Nothing, 1000, Threading.Timeout.Infinite)
+            Dim grid = home.DataGridViewShellComponentsByCategory
+            Dim floor = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColumnComponentName").Value) = "Floor")
+            Dim cell = grid.GetCellDisplayRectangle(2, floor.Index, False)
+            ' A right-click on the floor's row, then the message loop idle as after any click.
+            GetType(Control).GetMethod("OnMouseDown", Flags).Invoke(grid, {New MouseEventArgs(MouseButtons.Right, 1, cell.X + 5, cell.Y + 5, 0)})
+            Application.RaiseIdle(EventArgs.Empty) : Pump(1)
+            menu.Dispose()
+            Dim ceiling = home.ThisAkWarmProject.Hm.HmInputs.ShellComponents.Last
+            Assert.Same(ceiling, CType(home.PanelShellInputs.Controls(0), ShellComponentControl).DataSource)
+
+            Dim gridR = Function() CSng(grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CShort(r.Cells("ColumnID").Value) = ceiling.ID).Cells("ColumnRValue").Value)
+            Dim emptyR = gridR()
+            Dim standard = CType(home.PanelShellInputs.Controls(0), ShellCeilingCathedralControl).ButtonStandardCeilingWizard
+            standard.Focus() : standard.PerformClick() : Pump()   ' clicked as a user does
+            Assert.NotEqual(emptyR, gridR())
+            Assert.Equal(ceiling.TotalR, gridR())
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
 End Class

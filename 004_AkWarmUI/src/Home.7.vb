@@ -459,7 +459,7 @@ Partial Public Class Home
     ''' selection are kept. Component rows are recalculated and rewritten, and header rows get their
     ''' category area total again.
     ''' </summary>
-    Private Sub ShellComponentsGridUpdate()
+    Friend Sub ShellComponentsGridUpdate()
         For Each theRow As DataGridViewRow In DataGridViewShellComponentsByCategory.Rows
             ' Component rows are found by a real ID, and header rows by a category other than -99.
             ' For example, a header row has ColumnID -99 and falls through to the ElseIf, where
@@ -513,8 +513,15 @@ Partial Public Class Home
                         .MenuItems.Add(theMenuItem)
                     End If
                 End If
-                ' The menu is shown at the mouse position within the grid.
-                .Show(DataGridViewShellComponentsByCategory, e.Location)
+                ' The menu is shown at the mouse position within the grid, once the click is handled (when
+                ' the program is next idle): Mono's grid selects the clicked row after MouseDown, which put
+                ' that row's editor back over a component the menu had just added.
+                Dim showMenu As EventHandler = Nothing
+                showMenu = Sub()
+                               RemoveHandler Application.Idle, showMenu
+                               cmMyContextMenu.Show(DataGridViewShellComponentsByCategory, e.Location)
+                           End Sub
+                AddHandler Application.Idle, showMenu
             End With
         End If
     End Sub

@@ -274,6 +274,8 @@ Public Class ShellAboveGradeWallControl
             ' reset with metadata marked changed, making every control reread the record.
             Me.BindingToShellComponent.ResetBindings(True)
             Me.Refresh()
+            ' The grid shows the filled wall's R-value at once, as after any other edit.
+            DirectCast(ParentForm, Home).ShellComponentsGridUpdate()
             ' Mono's bindings keep the replaced wall parts, so the Home window shows the wall in a new editor.
             DirectCast(ParentForm, Home).ShowShellComponentControlOfAppropriateType(Me.DataSource)
 

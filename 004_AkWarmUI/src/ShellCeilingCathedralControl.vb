@@ -140,6 +140,8 @@ Public Class ShellCeilingCathedralControl
             ' The reflection writes bypass the binding source, so ResetBindings(True) makes it
             ' reread every value and its metadata, and the controls then show the copied preset.
             BindingToShellComponent.ResetBindings(True)
+            ' The grid shows the filled ceiling's R-value at once, as after any other edit.
+            DirectCast(ParentForm, Home).ShellComponentsGridUpdate()
             ' Mono's bindings keep the replaced ceiling parts, so the Home window shows it in a new editor.
             DirectCast(ParentForm, Home).ShowShellComponentControlOfAppropriateType(Me.DataSource)
         End If
