@@ -96,4 +96,25 @@ Public Class ShellTabTests
             main.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Moving_between_fields_with_and_without_a_hint_keeps_the_maximized_home_at_its_size()
+        Dim main As New MDImain
+        Try
+            Dim home = OpenShellTab(main, Sub()
+                                          End Sub)
+            Dim grid = home.DataGridViewShellComponentsByCategory
+            grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColumnComponentName").Value) = "Floor").Cells(2)
+            Pump()
+            Dim size = home.Size, tabs = home.TabControlHomeInputs.Bounds
+            For i = 1 To 20
+                home.PanelShellInputs.Controls.Find("TextBoxName", True)(0).Focus() : Pump(0.1)   ' its hint shows in the status strip
+                grid.Focus() : Pump(0.1)   ' the grid has none
+                Assert.Equal(size, home.Size)
+                Assert.Equal(tabs, home.TabControlHomeInputs.Bounds)
+            Next
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
 End Class

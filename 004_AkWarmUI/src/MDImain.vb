@@ -112,6 +112,9 @@ Public Class MDImain
         Else
             Me.Size = New System.Drawing.Size(1024, 725)
         End If
+        ' Mono gives an empty status label no height, so the strip, and with it a maximized home's window,
+        ' changed height with every field's hint and the home's anchored controls grew; .NET keeps the text height.
+        StatusStrip.MinimumSize = New Size(0, StatusStrip.Height)
     End Sub
 
     Private Sub ChildHomeForm_UpdateStatusText(ByVal StatusText As String) Handles ActiveChildHomeForm.UpdateStatusText
