@@ -338,7 +338,7 @@ Partial Public Class Home
     ' therefore included in the file.
     ' Mono runs the Ctrl+S of the first-opened Home whichever Home is active, so the active one
     ' saves (on .NET the shortcut reaches only the active Home's item, this one).
-    Dim ActiveHome As Home = If(TryCast(If(MdiParent Is Nothing, Nothing, MdiParent.ActiveMdiChild), Home), Me)
+    Dim ActiveHome As Home = If(TryCast(MdiParent?.ActiveMdiChild, Home), Me)
     ActiveHome.ValidateFocusedControl()
     ActiveHome.SaveProject()
   End Sub

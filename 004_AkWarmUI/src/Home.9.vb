@@ -140,14 +140,9 @@ Partial Public Class Home
         With DataGridViewHeaterUpgradeImprovements
             If .Columns(e.ColumnIndex).Name = "ColumnDetails" Then
                 '   Show the current HeaterUpgradeImprovementsDialog
-                With .Rows(e.RowIndex)
-                    ' The dialog returns the new Evaluate state. Assigning a changed state to the cell
-                    ' raises CellValueChanged, which then updates the device's ImproveID. Only a changed
-                    ' state is assigned: .NET raises CellValueChanged only when the value changes (Equals),
-                    ' Mono on every assignment, which reopened the dialog after each OK and Cancel.
-                    Dim Evaluate As Boolean = ShowHeaterUpgradeImprovementsDialog(CType(.Cells("ColumnUpgradeDevice").Value, HtrUpgradeDevice.Upgrade), CBool(.Cells("ColumnEvaluate").Value))
-                    If Not Evaluate.Equals(.Cells("ColumnEvaluate").Value) Then .Cells("ColumnEvaluate").Value = Evaluate
-                End With
+                ' The dialog's new Evaluate state, assigned to the cell, raises CellValueChanged,
+                ' which then updates the device's ImproveID.
+                ShowHeaterUpgradeImprovementsDialog(.Rows(e.RowIndex))
             ElseIf .Columns(e.ColumnIndex).Name = "ColumnEvaluate" AndAlso .IsCurrentCellInEditMode AndAlso CBool(.CurrentCell.EditedFormattedValue) <> CBool(.CurrentCell.Value) Then
                 ' Mono raises no CurrentCellDirtyStateChanged, so a tick is shown but not yet stored
                 ' here; EndEdit stores it as leaving the cell would, and CellValueChanged opens the
@@ -178,12 +173,7 @@ Partial Public Class Home
                     ' The dialog opens only while the current cell is in edit mode, which is what
                     ' happens when the user ticks the box. Value changes made in code, such as the
                     ' one in CellContentClick, only set the -1 marker.
-                    ' As in CellContentClick, only a changed state is assigned, so Mono, which raises
-                    ' CellValueChanged on every assignment, does not reopen the dialog.
-                    If DataGridViewHeaterUpgradeImprovements.IsCurrentCellInEditMode Then
-                        Dim Evaluate As Boolean = ShowHeaterUpgradeImprovementsDialog(CType(aRow.Cells("ColumnUpgradeDevice").Value, HtrUpgradeDevice.Upgrade), CBool(aRow.Cells("ColumnEvaluate").Value))
-                        If Not Evaluate.Equals(aRow.Cells("ColumnEvaluate").Value) Then aRow.Cells("ColumnEvaluate").Value = Evaluate
-                    End If
+                    If DataGridViewHeaterUpgradeImprovements.IsCurrentCellInEditMode Then ShowHeaterUpgradeImprovementsDialog(aRow)
                 Else
                     ' Unticking sets ImproveID to 0, so the device is no longer marked for
                     ' evaluation.
@@ -247,15 +237,24 @@ Partial Public Class Home
             ' On OK the device's ImprovementInfo is replaced with the object the dialog control
             ' holds. That happens before the return value is read from it.
             CType(BindingToHeaters.Current, Heater).UpgradeDevices.Find(Function(x) x.UpgradeType = theUpgradeType).ImprovementInfo = aDialog.ImprovementInputsControl1.ImprovementInputs
-            ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
-            aDialog.Dispose()
-            Return If(CType(aDialog.ImprovementInputsControl1.ImprovementInputs, ImprovementInputs).ImproveID <> 0, True, False)
-        Else
-            aDialog.Dispose()
-            Return EvaluateSelected
+            EvaluateSelected = CType(aDialog.ImprovementInputsControl1.ImprovementInputs, ImprovementInputs).ImproveID <> 0
         End If
+        ' Disposed once shown: Mono's finalizer of an undisposed shown dialog ends the program.
+        aDialog.Dispose()
+        Return EvaluateSelected
 
     End Function
+
+    ''' <summary>
+    ''' Shows the dialog for a row of the upgrade grid and gives the row's Evaluate cell the state
+    ''' it returns. Only a changed state is assigned: .NET raises CellValueChanged only when the
+    ''' value changes (Equals), Mono on every assignment, which reopened the dialog after each OK
+    ''' and Cancel.
+    ''' </summary>
+    Private Sub ShowHeaterUpgradeImprovementsDialog(ByVal theRow As DataGridViewRow)
+        Dim Evaluate As Boolean = ShowHeaterUpgradeImprovementsDialog(CType(theRow.Cells("ColumnUpgradeDevice").Value, HtrUpgradeDevice.Upgrade), CBool(theRow.Cells("ColumnEvaluate").Value))
+        If Not Evaluate.Equals(theRow.Cells("ColumnEvaluate").Value) Then theRow.Cells("ColumnEvaluate").Value = Evaluate
+    End Sub
 
 #End Region
     ''' <summary>

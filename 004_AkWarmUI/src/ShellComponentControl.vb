@@ -396,7 +396,7 @@ FoundBinding:
             e.Cancel = True
             If mResumeControl IsNot Me Then ActiveControl = mResumeControl
             mResumeControl = Nothing
-            ' Mono also validates a focused editor that the Home form has just removed from its panel.
+        ' Mono also validates a focused editor that the Home form has just removed from its panel.
         ElseIf Parent IsNot Nothing AndAlso Not ValidateShellComponentInputs(True) Then
             e.Cancel = True
             Me.Focus()
