@@ -34,20 +34,36 @@ Public Class HomeTabsTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>
+    ''' Heaters of different fuels keep their equipment and improvement choice through tab switches;
+    ''' a fuel the user changes to another category still clears the shown heater's equipment.
+    ''' </summary>
     <Fact>
     Public Sub Secondary_System_tab_shows_the_heater_inputs_and_Primary_gets_them_back()
         Dim proj As New Project
-        proj.Hm.HmInputs.SpaceHeaters(0).Fuel = HomeInputs.FuelType.Electric
+        Dim heaters = proj.Hm.HmInputs.SpaceHeaters
+        With heaters(0)
+            .Fuel = HomeInputs.FuelType.Natural_Gas
+            .Equip = 8   ' gas boiler
+            .ImproveType = Heater.HtrImproveType.New_System
+        End With
         Dim hm As New AkWarmUI.Home(proj)   ' left open: closing a changed home asks to save it
         hm.Show()
         hm.TabControlHomeInputs.SelectedTab = hm.TabHeater
         hm.TabControlHeaters.SelectedIndex = 1
         Assert.Same(hm.TabControlHeaters.TabPages(1), hm.SplitContainerHeatingSystem.Parent)
-        hm.cboHeaterFuel.SelectedIndex = hm.cboHeaterFuel.FindStringExact("Propane")
-        Assert.Equal(HomeInputs.FuelType.Propane, proj.Hm.HmInputs.SpaceHeaters(1).Fuel)
-        hm.TabControlHeaters.SelectedIndex = 0
+        hm.cboHeaterFuel.SelectedIndex = hm.cboHeaterFuel.FindStringExact("Spruce Wood")
+        Assert.Equal(HomeInputs.FuelType.Spruce, heaters(1).Fuel)
+        hm.HeaterSelectionControlSpaceHeater.Value = 15   ' wood stove, as Choose... sets it
+        For Each index In {0, 1, 0}
+            hm.TabControlHeaters.SelectedIndex = index
+        Next
         Assert.Same(hm.TabControlHeaters.TabPages(0), hm.SplitContainerHeatingSystem.Parent)
-        Assert.Equal("Electric", hm.cboHeaterFuel.Text)
+        Assert.Equal("Natural Gas", hm.cboHeaterFuel.Text)
+        Assert.Equal({8S, 15S}, {heaters(0).Equip, heaters(1).Equip})
+        Assert.Equal(Heater.HtrImproveType.New_System, heaters(0).ImproveType)
+        hm.cboHeaterFuel.SelectedIndex = hm.cboHeaterFuel.FindStringExact("Spruce Wood")
+        Assert.Equal(-99S, heaters(0).Equip)
         hm.Hide()
     End Sub
 

@@ -535,11 +535,14 @@ Partial Public Class Home
                 ' Verify equipment type is still appropriate. (Resorted into different category.)
                 Try
                     With Me.HeaterSelectionControlSpaceHeater
-                        ' AndAlso skips the library lookup for a negative value. Equipment whose
-                        ' EquipTypeID differs from the fuel's Category is reset to -99 and written
-                        ' back. The catch ignores any lookup failure and leaves the choice
-                        ' unchanged.
-                        If .Value >= 0 AndAlso EnergyUtil.EnergyLibrary.GetEnergyLibraryObject(Of SpaceHeatingEquipment)(.Value).EquipTypeID <> EnergyUtil.FuelData(CType(Me.cboHeaterFuel.SelectedItem.Value, HomeInputs.FuelType)).Category Then
+                        ' The current heater's own equipment is checked, not the control's Value:
+                        ' when the heater tabs are switched, the new heater's fuel arrives while the
+                        ' control still shows the other heater's equipment. AndAlso skips the
+                        ' library lookup for a negative value. Equipment whose EquipTypeID differs
+                        ' from the fuel's Category is reset to -99 and written back. The catch
+                        ' ignores any lookup failure and leaves the choice unchanged.
+                        Dim Equip As Short = CType(Me.BindingToHeaters.Current, Heater).Equip
+                        If Equip >= 0 AndAlso EnergyUtil.EnergyLibrary.GetEnergyLibraryObject(Of SpaceHeatingEquipment)(Equip).EquipTypeID <> EnergyUtil.FuelData(CType(Me.cboHeaterFuel.SelectedItem.Value, HomeInputs.FuelType)).Category Then
                             .Value = -99
                             .DataBindings(0).WriteValue()
                         End If
