@@ -110,6 +110,7 @@ Public Class BarGraph
             ' The axis runs the full height of all group slices, from 0 to totHeight times the
             ' category count.
             g.DrawLine(bulletPen, barGraphXpos, 0, barGraphXpos, totHeight * Categories.Count)
+            bulletPen.Dispose()
         End If
 
         ' Draw category labels
@@ -232,7 +233,9 @@ Public Class BarGraphSeries
         If w >= 0 Then
             G.FillRectangle(BarBrush, xPos, yPos, w, BarHeight)
         Else
-            G.FillRectangle(New SolidBrush(Color.LightGray), xPos + w, yPos, -w, BarHeight)
+            Using negBrush As New SolidBrush(Color.LightGray)
+                G.FillRectangle(negBrush, xPos + w, yPos, -w, BarHeight)
+            End Using
         End If
         ' PEN_WIDTH is a class constant in inches, declared at the end of the class.
         Dim barPen As New Pen(BarBorderColor, PEN_WIDTH)
@@ -241,6 +244,7 @@ Public Class BarGraphSeries
         Else
             G.DrawRectangle(barPen, xPos + w, yPos, -w, BarHeight)
         End If
+        barPen.Dispose()
 
         If ShowValueLabels Then
             ' Draw the text value as a string
@@ -271,11 +275,14 @@ Public Class BarGraphSeries
         ' In measure mode nothing is drawn, but the same width is returned.
         If Not MeasureOnly Then
             G.FillRectangle(BarBrush, xPos, yPos, BAR_WIDTH, BarHeight)
-            G.DrawRectangle(New Pen(BarBorderColor, PEN_WIDTH), xPos, yPos, BAR_WIDTH, BarHeight)
+            Using legPen As New Pen(BarBorderColor, PEN_WIDTH)
+                G.DrawRectangle(legPen, xPos, yPos, BAR_WIDTH, BarHeight)
+            End Using
 
             G.DrawText(Name, legFont, Brushes.Black, xPos + BAR_WIDTH + nameMargin, yPos + (BarHeight - nameSz.Height) / 2)
         End If
 
+        legFont.Dispose()
         ' Return how much horizontal space we used that can be divided amongst a series of these objects
         Return addlWidth
     End Function
