@@ -16,6 +16,7 @@ Public Class StringDrawer
 
     Private mG As Graphics
     Private mCurFont As Font
+    Private mOwnsFont As Boolean = False
     Private mFontHeight As Single
     Private mCurBrush As SolidBrush = Brushes.Black
     Private mSF As New StringFormat
@@ -44,6 +45,7 @@ Public Class StringDrawer
         End Get
         Set(ByVal value As Font)
             mCurFont = value
+            mOwnsFont = False
             ' The line height comes from measuring the single character "X" with the new font, and
             ' IncrementLine uses it.
             mFontHeight = mG.MeasureText("X", CurFont).Height
@@ -121,7 +123,11 @@ Public Class StringDrawer
 
     Public Sub Draw(ByVal s As String, ByVal NewStyle As FontStyle)
         ' The style change stays in effect for all later draws.
-        CurFont = New Font(CurFont, NewStyle)
+        Dim oldFont As Font = CurFont
+        Dim oldOwned As Boolean = mOwnsFont
+        CurFont = New Font(oldFont, NewStyle)
+        mOwnsFont = True
+        If oldOwned Then oldFont.Dispose()
         Draw(s)
     End Sub
 
