@@ -159,7 +159,7 @@ Public Class PrintPreview
         End If
         ' PageCount comes from the last completed run; with 3 pages, StartPage 2 is the last, so
         ' Next is disabled.
-        If prnPvwCtl.StartPage >= Report.PageCount - 1 Then
+        If Report Is Nothing OrElse prnPvwCtl.StartPage >= Report.PageCount - 1 Then
             btnNextPage.Enabled = False
         Else
             btnNextPage.Enabled = True
@@ -175,6 +175,7 @@ Public Class PrintPreview
         Else
             Return MyBase.ProcessCmdKey(msg, keyData)
         End If
+        Return True
     End Function
 
     Private Sub btnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport.Click
