@@ -54,9 +54,10 @@ Public Class ReportCostByComponent
         SDR.Alignment = StringAlignment.Near
 
         'HEADER INFO
+        Dim SmallFont As New Font("Arial", 0.15F, FontStyle.Bold, GraphicsUnit.Inch)
         Dim h As HomeInputs = _EnergyCalc.Home
         With h
-            SDR.CurFont = New Font("Arial", 0.15F, FontStyle.Bold, GraphicsUnit.Inch)
+            SDR.CurFont = SmallFont
             SDR.Draw("Client:  ", 1)
             SDR.Draw(.ClientString, FontStyle.Regular, LabelX)
             SDR.IncrementLine(1)
@@ -96,5 +97,8 @@ Public Class ReportCostByComponent
             SDR.Draw("Savings relative to Base Case:  ", FontStyle.Regular, 1)
             SDR.Draw(Format(_SavingsToBase, "$#,##0"), FontStyle.Regular)
         End If
+
+        BigFont.Dispose()
+        SmallFont.Dispose()
     End Sub
 End Class
