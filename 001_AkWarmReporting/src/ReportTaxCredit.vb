@@ -84,7 +84,9 @@ Public Class ReportTaxCredit
             SD.Draw(str, LeftM)
             ' The rule under the header is placed four font heights below the software block.
             Dim curY As Single = SD.CurY + SD.FontHeight * 4.0
-            G.DrawLine(New System.Drawing.Pen(Color.Black, 0.015), 0.75F, curY, 7.75F, curY)
+            Using rulePen As New System.Drawing.Pen(Color.Black, 0.015)
+                G.DrawLine(rulePen, 0.75F, curY, 7.75F, curY)
+            End Using
 
             ' Any entry here stops the report after the errors are listed, so no savings figures
             ' are printed for an invalid setup.
