@@ -71,8 +71,9 @@ Public Class City
         For Each lLink In lCityUtils
             ' Copied into a local so the lambda captures this iteration's id.
             Dim lLinkTmp As Integer = lLink.UtilityId
-            ' Whatever Find returns is added, including Nothing when no utility has that id.
-            lUtils.Add(Utilities.Find(Function(x) x.ID = lLinkTmp))
+            ' Whatever Find returns is added, except Nothing when no utility has that id.
+            Dim lUtil As Utility = Utilities.Find(Function(x) x.ID = lLinkTmp)
+            If lUtil IsNot Nothing Then lUtils.Add(lUtil)
         Next
         ' The Then branch is empty, so a message is added only when no linked utility is both
         ' active and of type 1.
