@@ -10,7 +10,7 @@ Public Class Insulation
     If Me.IsBatt Then
       Utilities.CheckBetween(Me.RValue, 2, 38, "R-Value", msgs, False)
       ' Batt thickness is accepted from 1 to 12 inches.
-      Utilities.CheckBetween(Me.BattThickness, 1, 12, "R-Value", msgs, False)
+      Utilities.CheckBetween(Me.BattThickness, 1, 12, "Batt Thickness", msgs, False)
     Else
       ' For non-batt products RValue is per inch, so the allowed range is only 2 to 9.
       Utilities.CheckBetween(Me.RValue, 2, 9, "R-Value", msgs, False)
