@@ -99,11 +99,10 @@ Public Class InvalidValuesAttribute : Inherits Attribute : Implements IValidatio
     End Property
 
     Public Function IsValid(ByVal val As Object) As Boolean Implements IValidation.IsValid
-        ' The value is rounded by CInt before the lookup, using banker's rounding. With
-        ' invalid numbers {3}, the value 2.6 becomes 3 and fails, while 2.5 becomes 2 and
-        ' passes. Nothing becomes 0, and values outside the Integer range throw
-        ' OverflowException.
-        Return Not _InvalidNumbers.Contains(CInt(val))              'return True if the value is not one of the invalid numbers
+        ' The value is converted by CDbl before the lookup and compared exactly. With
+        ' invalid numbers {3}, the value 3 fails, while 2.6 passes.
+        ' Nothing becomes 0.
+        Return Not _InvalidNumbers.Contains(CDbl(val))              'return True if the value is not one of the invalid numbers
     End Function
 
 End Class
@@ -231,7 +230,7 @@ Public Class ValidStringSizeAttribute : Inherits Attribute : Implements IValidat
 
         ' The length is counted after trimming, and non-string values are converted with CStr
         ' first. "  ab " counts as 2, and the number 12345 counts as 5.
-        i = CInt(IIf(val Is Nothing, 0, CStr(val).Trim.Length))
+        i = If(val Is Nothing, 0, CStr(val).Trim.Length)
         If i >= _MinLength And i <= _MaxLength Then     'case it is within the range
             Return True
         Else
