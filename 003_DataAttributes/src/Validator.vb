@@ -1,4 +1,5 @@
 Imports System.Reflection
+Imports System.Collections.Generic
 
 ''' <summary>
 ''' Attribute for a method of an object to indicate that
@@ -227,6 +228,19 @@ Public Class Validator
         Next
     End Sub
 
+    'objects whose members are being walked on this thread, outermost first
+    <ThreadStatic()> Private Shared _Path As List(Of Object)
+
+    'true when o is Obj or one of the objects being walked above it
+    Private Shared Function IsOnPath(ByVal Obj As Object, ByVal o As Object) As Boolean
+        If _Path Is Nothing Then _Path = New List(Of Object)
+        If o Is Nothing Then Return False
+        For Each p As Object In _Path
+            If p Is o OrElse (o.GetType.IsValueType AndAlso o.Equals(p)) Then Return True
+        Next
+        Return Obj Is o OrElse (o.GetType.IsValueType AndAlso o.Equals(Obj))
+    End Function
+
     ''' <summary>
     ''' Checks every public instance property and field of Obj. For each one it reads the value,
     ''' recurses into values whose type shares Obj's namespace, evaluates attributes on writable
@@ -306,7 +320,7 @@ Public Class Validator
             NS = TypeOfMember.Namespace 'get the namespace
             'if the member's type is in the object's namespace
             ' then check the member's object too
-            If NS = ObjType.Namespace And Not o Is Nothing Then
+            If NS = ObjType.Namespace And Not o Is Nothing AndAlso Not IsOnPath(Obj, o) Then
                 ' Saves the path, appends the member name (for example "" plus Customer gives
                 ' "Customer"), recurses, and then restores the path so sibling members keep
                 ' the original prefix. An error on Zip inside Customer is therefore reported
@@ -314,7 +328,12 @@ Public Class Validator
                 StoredNamespace = Messages.Prefix
                 'add the member name to the path stored in the message list
                 Messages.Prefix = CStr(IIf(Messages.Prefix.Length <> 0, Messages.Prefix & "." & memb.Name, memb.Name))
-                Validate(o, Messages)   'make recursive call to check the object properties
+                _Path.Add(Obj)
+                Try
+                    Validate(o, Messages)   'make recursive call to check the object properties
+                Finally
+                    _Path.RemoveAt(_Path.Count - 1)
+                End Try
                 Messages.Prefix = StoredNamespace
             End If
             ' The member's own attributes run after any recursion into its value, so messages
@@ -346,7 +365,14 @@ Public Class Validator
                     End If
                     Messages.Prefix &= String.Format("{0}({1})", memb.Name, i)
 
-                    Validate(objx, Messages)             'recursive call to validate elements of list
+                    If Not IsOnPath(Obj, objx) Then
+                        _Path.Add(Obj)
+                        Try
+                            Validate(objx, Messages)             'recursive call to validate elements of list
+                        Finally
+                            _Path.RemoveAt(_Path.Count - 1)
+                        End Try
+                    End If
                     Messages.Prefix = StoredNamespace
                     i += 1
 
