@@ -35,7 +35,9 @@ Public Class AddShellComponentDialog2
         sx(5) = New PointF(252, 20)
         sx(6) = New PointF(90, 128)
         sx(7) = New PointF(414, 128)
-        gx.DrawLines(New Pen(Color.Green, 4), sx)
+        Using pn As New Pen(Color.Green, 4)
+            gx.DrawLines(pn, sx)
+        End Using
     End Sub
 
     ''' <summary>
