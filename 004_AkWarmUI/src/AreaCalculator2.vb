@@ -285,6 +285,8 @@ Public Class AreaCalculator2
             'calculate scaling to fit in the panel
             Dim myMatrix As New Matrix()
             ' The clones let the transforms below leave the shape's own path and region unchanged.
+            ShapeOutline.Dispose()
+            PerimRegion.Dispose()
             ShapeOutline = CurrentShape.Path.Clone()
             PerimRegion = CurrentShape.PerimeterRegion.Clone()
             Dim myBounds As RectangleF = ShapeOutline.GetBounds()
@@ -311,6 +313,7 @@ Public Class AreaCalculator2
             myMatrix.Translate(CSng(xTranslate), CSng(yTranslate))
             ShapeOutline.Transform(myMatrix)
             PerimRegion.Transform(myMatrix)
+            myMatrix.Dispose()
             If ShapeOutline.PointCount > 0 Then
                 AddClickableLines(ShapeOutline.PathPoints)
             End If
@@ -571,7 +574,7 @@ Public Class AreaCalculator2
         ' F8 toggles the internal flag of the box's segment through the double-click handler, so
         ' AllowInternalSegments is still enforced.
         If e.KeyCode = Keys.F8 Then
-            Dim aShapeContainer As PowerPacks.ShapeContainer = PanelShape.Controls(0)
+            Dim aShapeContainer As PowerPacks.ShapeContainer = PanelShape.Controls.Find("ShapeContainerCanvas", False)(0)
             Dim aLineShape As PowerPacks.LineShape = aShapeContainer.Shapes()(sender.tag)
             LineShape_DoubleClick(aLineShape, Nothing)
         End If
