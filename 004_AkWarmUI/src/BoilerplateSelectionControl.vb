@@ -83,7 +83,7 @@ Public Class BoilerplateSelectionControl
             If .Columns(e.ColumnIndex).Name = "ColumnCheckboxSelected" Then
                 With .Rows(e.RowIndex)
                     If .Cells("ColumnCheckboxSelected").Value = True Then
-                        SelectedBoilerplate.Add(.Cells("ColumnBoilerplateID").Value)
+                        If Not mSelectedBoilerplate Is Nothing Then mSelectedBoilerplate.Add(.Cells("ColumnBoilerplateID").Value)
                     Else
                         ' RemoveAll drops every copy of the ID, so an ID added more than once is
                         ' fully cleared by a single untick.
