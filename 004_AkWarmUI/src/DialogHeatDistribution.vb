@@ -61,9 +61,9 @@ Public Class DialogHeatDistribution
         If NumericUpDownUnconditionedPct.Value + NumericUpDownSemiConditionedPct.Value <= 100 Then
             NumericUpDownConditionedPct.Value = 100 - (NumericUpDownUnconditionedPct.Value + NumericUpDownSemiConditionedPct.Value)
         ElseIf sender Is NumericUpDownUnconditionedPct Then
-            NumericUpDownSemiConditionedPct.Value = 100 - (NumericUpDownConditionedPct.Value + NumericUpDownUnconditionedPct.Value)
+            NumericUpDownSemiConditionedPct.Value = Math.Max(NumericUpDownSemiConditionedPct.Minimum, 100 - (NumericUpDownConditionedPct.Value + NumericUpDownUnconditionedPct.Value))
         Else
-            NumericUpDownUnconditionedPct.Value = 100 - (NumericUpDownConditionedPct.Value + NumericUpDownSemiConditionedPct.Value)
+            NumericUpDownUnconditionedPct.Value = Math.Max(NumericUpDownUnconditionedPct.Minimum, 100 - (NumericUpDownConditionedPct.Value + NumericUpDownSemiConditionedPct.Value))
         End If
 
         ' Each box stores only its own field. A box adjusted above stores its value through the
