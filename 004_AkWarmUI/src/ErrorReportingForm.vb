@@ -67,8 +67,11 @@ Public Class ErrorReportingForm
             Dim wc As New WebClient
             ' Any failure from here back to the save, such as no Internet connection, jumps to the
             ' Catch below.
-            wc.UploadFile("http://www.evveza.com/AkWarm/log/savefile.cgi", AkFilename)
-            IO.File.Delete(AkFilename)
+            Try
+                wc.UploadFile("http://www.evveza.com/AkWarm/log/savefile.cgi", AkFilename)
+            Finally
+                IO.File.Delete(AkFilename)
+            End Try
             Cursor.Current = Cursors.Default
             MsgBox("The file was successfully sent.  Thank you.", MsgBoxStyle.Information, "File Sent")
             Me.Close()
