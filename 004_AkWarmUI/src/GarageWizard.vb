@@ -153,6 +153,7 @@ Friend Class GarageWizard
 			' If no option in a group is selected, the handler shows a message and returns before
 			' any component is created, leaving the dialog open.
 			Dim err As String = "No size checked"
+			Me.UseWaitCursor = False
 			MsgBox(err)
 			Exit Sub
 		End If
@@ -170,6 +171,7 @@ Friend Class GarageWizard
 			wallNum = 1
 		Else
 			Dim err As String = "No wall attachement option checked"
+			Me.UseWaitCursor = False
 			MsgBox(err)
 			Exit Sub
 		End If
@@ -181,6 +183,7 @@ Friend Class GarageWizard
 			wallConst = 1 ' 1 for 2x6
 		Else
 			Dim err As String = "No wall construction choice checked"
+			Me.UseWaitCursor = False
 			MsgBox(err)
 			Exit Sub
 		End If
@@ -196,6 +199,7 @@ Friend Class GarageWizard
 			ceilFrac = 0
 		Else
 			Dim err As String = "No ceiling exposure option checked"
+			Me.UseWaitCursor = False
 			MsgBox(err)
 			Exit Sub
 		End If
