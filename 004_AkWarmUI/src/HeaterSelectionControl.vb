@@ -59,14 +59,15 @@ Public Class HeaterSelectionControl
     Private Sub ButtonSelectHeaterType_Click(ByVal sender As Object,
                                              ByVal e As System.EventArgs) Handles ButtonSelectHeaterType.Click
         ' The dialog receives the current type, fuel and id so it can open on the existing choice.
-        Dim frmSelector As New DialogSelectHeater(mHeaterType,
+        Using frmSelector As New DialogSelectHeater(mHeaterType,
                                                   mFuelType,
                                                   mValue)
-        ' Only an OK result assigns through the Value setter, which refreshes the text and raises
-        ' SelectionChanged; any other result leaves the id and text unchanged.
-        If frmSelector.ShowDialog() = DialogResult.OK Then
-            Value = frmSelector.SelectedEquipmentID()
-        End If
+            ' Only an OK result assigns through the Value setter, which refreshes the text and raises
+            ' SelectionChanged; any other result leaves the id and text unchanged.
+            If frmSelector.ShowDialog() = DialogResult.OK Then
+                Value = frmSelector.SelectedEquipmentID()
+            End If
+        End Using
     End Sub
 
     Private Function GetEquipmentName() As String
