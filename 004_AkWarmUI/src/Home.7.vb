@@ -294,7 +294,7 @@ Partial Public Class Home
             cboElectricUtility.Enabled = True
 
             'Added restriction so that numeric gas utilities (e.g., Chak) are not listed in this drop-down
-            Dim theGasUtilities As Predicate(Of Utility) = Function(u) (u.IsGasAllowed) Or (u.Name = "AK, Naknek (Chak)") And (NoneOrMissing(u.StartDate))
+            Dim theGasUtilities As Predicate(Of Utility) = Function(u) (u.IsGasAllowed) And (u.Name <> "AK, Naknek (Chak)") And (NoneOrMissing(u.StartDate))
 
             ' Both combos share the same city utility list and differ only in the filter
             ' predicate.
@@ -498,12 +498,16 @@ Partial Public Class Home
         Next
     End Sub
 
+    Private mShellContextMenu As ContextMenu
+
     Private Sub DataGridViewShellComponentsByCategory_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridViewShellComponentsByCategory.MouseDown
         ' A right-click builds a new context menu each time. The add items are always present, and
         ' a delete item is added only when the click hits a component cell.
         If e.Button = MouseButtons.Right Then
             'create a component dropdown list
+            If mShellContextMenu IsNot Nothing Then mShellContextMenu.Dispose()
             Dim cmMyContextMenu As New ContextMenu
+            mShellContextMenu = cmMyContextMenu
             Dim thehit As DataGridView.HitTestInfo
             With cmMyContextMenu
                 ' The menu reuses the existing add-component and add-garage button handlers.
