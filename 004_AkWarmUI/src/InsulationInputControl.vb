@@ -202,7 +202,7 @@ Public Class InsulationInputControl
             ' For any other insulation the current value is kept unless it is zero or below, or
             ' deeper than the cavity. For example, a value of 0 with a cavity of 5.5 becomes 5.5.
             ' The user can then edit it.
-            If CDec(NumericUpDownInches.Value) <= 0 Or (CType(NumericUpDownInches.Value, Single) > mCavityThickness) Then
+            If CDec(NumericUpDownInches.Value) <= 0 Or (mCavityThickness > 0 AndAlso CType(NumericUpDownInches.Value, Single) > mCavityThickness) Then
                 NumericUpDownInches.Value = CDec(mCavityThickness)
             End If
             NumericUpDownInches.Enabled = True
