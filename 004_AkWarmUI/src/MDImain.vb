@@ -278,47 +278,49 @@ Public Class MDImain
         ToolStripStatusLabel.Text = "Checking for updates..."
         Application.UseWaitCursor = True : Application.DoEvents()
         Dim st As Stream
-        Dim WebClient As WebClient = New WebClient
-        WebClient.BaseAddress = "http://updates.example/AkWarm/update/"
-        Try
-            st = WebClient.OpenRead("Version_Info.txt")
-            Application.UseWaitCursor = False
-            Dim LineData As String
-            Dim myreader As System.IO.StreamReader = New StreamReader(st)
-            Dim Parse() As Char = {ControlChars.Tab, " "c}
-            While myreader.Peek > 0
-                LineData = myreader.ReadLine
-                If Trim(LineData) <> "" AndAlso LineData(0) <> "#" Then
-                    If LineData > My.Application.Info.Version.ToString Then
-                        Dim ans As MsgBoxResult
-                        ans = MsgBox("A newer version of AkWarm is available. Would you like to see how to download it now?", _
-                                        MsgBoxStyle.Information + MsgBoxStyle.YesNo)
-                        If ans = MsgBoxResult.Yes Then
-                            OpenAddress("http://updates.example/AkWarm/AkWarm2download.html")
+        Using WebClient As WebClient = New WebClient
+            WebClient.BaseAddress = "http://updates.example/AkWarm/update/"
+            Try
+                st = WebClient.OpenRead("Version_Info.txt")
+                Application.UseWaitCursor = False
+                Dim LineData As String
+                Using myreader As System.IO.StreamReader = New StreamReader(st)
+                    Dim Parse() As Char = {ControlChars.Tab, " "c}
+                    While myreader.Peek > 0
+                        LineData = myreader.ReadLine
+                        If Trim(LineData) <> "" AndAlso LineData(0) <> "#" Then
+                            If New Version(Trim(LineData).Split(Parse)(0)) > My.Application.Info.Version Then
+                                Dim ans As MsgBoxResult
+                                ans = MsgBox("A newer version of AkWarm is available. Would you like to see how to download it now?", _
+                                                MsgBoxStyle.Information + MsgBoxStyle.YesNo)
+                                If ans = MsgBoxResult.Yes Then
+                                    OpenAddress("http://updates.example/AkWarm/AkWarm2download.html")
+                                End If
+                            Else
+                                If ShowInfo Then MsgBox("Your AkWarm version is current.")
+                            End If
+                            Exit While
                         End If
+                    End While
+                End Using
+                st.Close()
+                ' VB13 - 721
+            Catch ex As System.Net.WebException
+                Application.UseWaitCursor = False
+                If ShowInfo Then
+                    If ex.Status = System.Net.WebExceptionStatus.ProtocolError Then
+                        MsgBox(ex.Message & vbCrLf & "There may be a problem on the host server.", _
+                    MsgBoxStyle.Exclamation, "Error checking for updates")
                     Else
-                        If ShowInfo Then MsgBox("Your AkWarm version is current.")
+                        MsgBox(ex.Message & vbCrLf & "Please verify that your computer is connected to the internet.", _
+                    MsgBoxStyle.Exclamation, "Error checking for updates")
                     End If
-                    Exit While
                 End If
-            End While
-            st.Close()
-            ' VB13 - 721
-        Catch ex As System.Net.WebException
-            Application.UseWaitCursor = False
-            If ShowInfo Then
-                If ex.Status = System.Net.WebExceptionStatus.ProtocolError Then
-                    MsgBox(ex.Message & vbCrLf & "There may be a problem on the host server.", _
-                MsgBoxStyle.Exclamation, "Error checking for updates")
-                Else
-                    MsgBox(ex.Message & vbCrLf & "Please verify that your computer is connected to the internet.", _
-                MsgBoxStyle.Exclamation, "Error checking for updates")
-                End If
-            End If
-        Catch ex As Exception
-            Application.UseWaitCursor = False
-            If ShowInfo Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error checking for updates")
-        End Try
+            Catch ex As Exception
+                Application.UseWaitCursor = False
+                If ShowInfo Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error checking for updates")
+            End Try
+        End Using
 
         ' This updates energy libraries
         Dim Files As List(Of String) = LibraryUtil.CheckForUpdates("http://updates.example/AkWarm/update/", True)
