@@ -10,6 +10,7 @@ Public Class NumericTextBox
 
     Public Property Value() As Object
         Get
+            If IsNumeric(mValue) Then Return CDbl(mValue)
             ' Val returns a Double, so the partial entries "", "." and "-" read as 0.
             Return Val(mValue)
         End Get
