@@ -28,9 +28,11 @@ Public Class QCBindingsForm
     Public Sub AddLogEntry(ByVal newLogText As String, ByVal DirectionTo As Boolean)
         If (DirectionTo = True) Then
             Me.TextBoxBindingLogTo.Text &= vbNewLine & newLogText
+            Me.TextBoxBindingLogTo.SelectionStart = Me.TextBoxBindingLogTo.Text.Length
             Me.TextBoxBindingLogTo.ScrollToCaret()
         Else
             Me.TextBoxBindingLogFrom.Text &= vbNewLine & newLogText
+            Me.TextBoxBindingLogFrom.SelectionStart = Me.TextBoxBindingLogFrom.Text.Length
             Me.TextBoxBindingLogFrom.ScrollToCaret()
         End If
 
@@ -47,8 +49,7 @@ Public Class QCBindingsForm
 
     ''' <summary>
     ''' Element rendering, traced: &lt;a&gt;5&lt;/a&gt; becomes "a: &lt;5&gt;", and &lt;b/&gt;
-    ''' becomes "b: &lt;NULL&gt;". An element with two or more children gets a node under which each
-    ''' child recurses.
+    ''' becomes "b: &lt;NULL&gt;". Any other element gets a node under which each child recurses.
     ''' </summary>
     Public Sub DisplayXmlNode(ByVal xmlnode As XmlNode, ByVal nodes As TreeNodeCollection)
 
@@ -63,6 +64,8 @@ Public Class QCBindingsForm
                     If xmlnode.ChildNodes(0).NodeType = XmlNodeType.Text Then
                         newnode.Text = xmlnode.Name + ": <" + xmlnode.ChildNodes(0).Value + ">"
                         Return
+                    Else
+                        DisplayXmlNode(xmlnode.ChildNodes(0), newnode.Nodes)
                     End If
                 Else
                     Dim xNode As XmlNode = xmlnode.FirstChild
