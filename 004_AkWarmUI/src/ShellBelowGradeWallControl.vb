@@ -84,8 +84,10 @@ Public Class ShellBelowGradeWallControl
                 RadioButtonTopOnGrade.Checked = True
             Case Is > 0
                 RadioButtonTopAboveGrade.Checked = True
+                PanelDistToGrade.Visible = True
             Case Is < 0
                 RadioButtonTopBelowGrade.Checked = True
+                PanelDistToGrade.Visible = True
         End Select
 
         cevent.Value = Math.Abs(cevent.Value).ToString 'remove the algebraic sign so the user can concentrate on the magnitude of the distance.  Radio group handles the sign.
