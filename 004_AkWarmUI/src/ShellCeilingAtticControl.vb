@@ -78,5 +78,6 @@ Public Class ShellCeilingAtticControl
                 End If
             End With
         End If
+        ctl.Dispose()
     End Sub
 End Class
