@@ -53,8 +53,8 @@ Public Class ShellComponentControl
     ''' <summary>
     ''' Each non-empty optional argument turns on one feature: the caption adds a tooltip and status
     ''' updates, the member adds a binding, the list source fills a list control, and the keyword
-    ''' adds F1 help. Because handlers are added with AddHandler, each call attaches another pair of
-    ''' Enter/Leave handlers.
+    ''' adds F1 help. Handlers are removed before they are added, so each control keeps a single pair
+    ''' of Enter/Leave handlers.
     ''' </summary>
     Public Sub SetControlProperties(ByRef TheControl As Control, Optional ByVal CaptionText As String = "", Optional ByVal DataBindingMember As String = "", Optional ByVal ListSourceType As String = "", Optional ByVal ListSource As String = "", Optional ByVal HelpKeyword As String = "")
         Dim StandardBoundProperty As String
@@ -66,6 +66,8 @@ Public Class ShellComponentControl
         End If
         If CaptionText <> "" Then
             ToolTipShellComponent.SetToolTip(TheControl, CaptionText)
+            RemoveHandler TheControl.Enter, AddressOf Me.UpdateStatusOnControlEnter
+            RemoveHandler TheControl.Leave, AddressOf Me.UpdateStatusOnControlLeave
             AddHandler TheControl.Enter, AddressOf Me.UpdateStatusOnControlEnter
             AddHandler TheControl.Leave, AddressOf Me.UpdateStatusOnControlLeave
         End If
@@ -175,13 +177,12 @@ Public Class ShellComponentControl
         RaiseEvent UpdateStatusText(mStatusText)
     End Sub
     ''' <summary>
-    ''' If a transfer fails and the control has no error yet, the failure text is shown and the
-    ''' handler stops there. If the control already shows an error, that first message is kept and
-    ''' the handler goes on to the checks below.
+    ''' If a transfer fails, the failure text is shown and the handler stops there, even when the
+    ''' control already shows an error.
     ''' </summary>
     Private Sub Control_BindingComplete(sender As Object, e As BindingCompleteEventArgs)
         'show errors and trigger validaiton
-        If e.BindingCompleteState <> BindingCompleteState.Success AndAlso ErrorProviderShellComponent.GetError(e.Binding.Control) = "" Then
+        If e.BindingCompleteState <> BindingCompleteState.Success Then
             ErrorProviderShellComponent.SetError(e.Binding.Control, e.ErrorText)
             Exit Sub
         End If
