@@ -200,12 +200,15 @@ Public Class AreaCalculatorShape
             PerimeterPath.Widen(P)
 
         End If
+        P.Dispose()
         Dim PerimeterRegion As New Region(PerimeterPath)
 
-        PerimeterRegion.Intersect(New Region(NewPath))
+        Dim ShapeRegion As New Region(NewPath)
+        PerimeterRegion.Intersect(ShapeRegion)
         Me.mPerimeterRegion = PerimeterRegion
 
-        Me.mFullArea = Math.Round(Me.GetRegionArea(New Region(NewPath)), 1)
+        Me.mFullArea = Math.Round(Me.GetRegionArea(ShapeRegion), 1)
+        ShapeRegion.Dispose()
         Me.mPerimeterArea = Math.Round(Me.GetRegionArea(Me.mPerimeterRegion), 1)
         ' The centre area is the difference of the two rounded values, not a separate measurement.
         Me.mCenterArea = Math.Round(Me.mFullArea - Me.mPerimeterArea, 1)
@@ -251,7 +254,6 @@ Public Class AreaCalculatorShape
                         Else
                             buf = buf.Replace(compstring, "1")
                             MsgBox("There is a recursive reference in the segment length expression.")
-                            recursivecount -= 1
                             Exit For
                         End If
 
@@ -261,7 +263,7 @@ Public Class AreaCalculatorShape
             Catch ex As System.Exception
                 ' After any exception in the loop, the partly replaced text is still evaluated
                 ' below.
-                MsgBox("Error: There is an invalid recursive reference in the segment length expression." & vbNewLine & ex.InnerException.ToString)
+                MsgBox("Error: There is an invalid recursive reference in the segment length expression." & vbNewLine & If(ex.InnerException IsNot Nothing, ex.InnerException.ToString, ex.ToString))
                 ReturnValue = 0.0
             End Try
 
