@@ -97,7 +97,7 @@ Public Class ArithExpression : Inherits SmartObject
                     ' Grows a window leftward from the quote one character at a time while it
                     ' stays numeric or blank, stopping at the string start; the window that broke
                     ' the rule is shrunk back by one.
-                    Do
+                    Do Until startnumIndex - currnum <= 1
                         currnum = currnum + 1
                         currchars = Mid(s2, startnumIndex - currnum, currnum)
                         If Not IsNumeric(Trim(currchars)) And Trim(currchars) <> "" Then
@@ -106,7 +106,7 @@ Public Class ArithExpression : Inherits SmartObject
                             currchars = Mid(s2, startnumIndex - currnum, currnum)
                             Exit Do
                         End If
-                    Loop While Not startnumIndex - currnum <= 1
+                    Loop
                     If Trim(currchars) <> "" Then
                         s2 = s2.Remove(startnumIndex - currnum - 1, currnum)
                         ' Inches are divided by 12, so a lone 6" becomes 0.5, put back where the
@@ -121,7 +121,7 @@ Public Class ArithExpression : Inherits SmartObject
                             s2 = s2.Insert(startnumIndex - currnum - 1, currchars)
                         ElseIf IsNumeric(Mid(s2, startnumIndex - currnum - 1, 1)) Then
                             'prior to the current character is a number - force a + sign
-                            If Left(currchars, 1) = 0 Then
+                            If Left(currchars, 1) = "0" Then
                                 'if Feet is zero - remove the zero
                                 currchars = Mid(currchars, 2)
                             Else
@@ -227,7 +227,7 @@ Public Class ArithExpression : Inherits SmartObject
                 ' For example "Wall: 10*8" with 2.5 becomes "Wall:( 10*8) * 2.5"; the multiplier
                 ' is written with at most three decimals.
                 Exps(i) = Exps(i).Insert(Exps(i).IndexOf(":") + 1, "(") & _
-                    ") * " & MultiplierValue.ToString("#.###")
+                    ") * " & MultiplierValue.ToString("0.###")
             End If
         Next
         ' Rejoined with tildes, so the term count and labels match Expression.
