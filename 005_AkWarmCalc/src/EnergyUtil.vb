@@ -440,6 +440,10 @@ Public Class EnergyUtil
                     AndAlso c.GasID = lookupGas _
                     AndAlso c.GapID = lookupGap))
 
+        If res Is Nothing Then
+            Return 0
+        End If
+
         Return res.UValue
     End Function
     ''' <summary>
