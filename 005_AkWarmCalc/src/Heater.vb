@@ -233,7 +233,7 @@ Public Class Heater
 	Public Sub Calculate()
 		' With no fuel or no equipment, every output is reset to -99 and the distribution is not
 		' recalculated.
-		If Fuel = HomeInputs.FuelType.None Or Equip = -99 Then
+		If Fuel = HomeInputs.FuelType.None Or Equip = -99 Or Equip = -9 Then
 			With Output
 				.AFUEdefault = -99
 				.AuxPowerPct = -99
