@@ -42,9 +42,9 @@
     ''' </summary>
     Public ReadOnly Property Rvalue() As Single
         Get
-            ' Looked up on every read from EnergyUtil.InsulationR with mInsulID and mThickness;
+            ' Looked up on every read from EnergyUtil.InsulationR with mInsulID and Thickness;
             ' nothing is cached.
-            Return EnergyUtil.InsulationR(mInsulID, mThickness)
+            Return EnergyUtil.InsulationR(mInsulID, Thickness)
         End Get
     End Property
 
