@@ -82,7 +82,7 @@ Public Class LibraryUtil
                 ' Parsed again on every read with the current culture; a name that is not a
                 ' recognizable date throws FormatException here and in every caller that compares
                 ' dates, such as BestAvailableLibrary.
-                Return DateTime.Parse(Path.GetFileNameWithoutExtension(FileName))
+                Return DateTime.Parse(Path.GetFileNameWithoutExtension(FileName), Globalization.CultureInfo.InvariantCulture)
             End Get
         End Property
 
@@ -254,13 +254,15 @@ Public Class LibraryUtil
         'Start with the special case for 2-9-2009; AkWarm 1 reports get the 2009-03-13
         'library instead. This is a match that isn't exact, so we show it as such.
         If RequestedLibraryDate = #2/9/2009# And Mid(AkWarmVersion, 1, 1) = "1" Then
-            'since we created it we know it exists, so no need to test for null etc
+            'the substitute may be disabled or missing; then the general rules below apply
             objEnergyLibrary = libraryList.Find( _
                 Function(x As EnergyLibraryInfo) x.LibDate = #3/13/2009#)
             ' Reached whenever Mid returns a first character of 1, so version strings such as 1.2
             ' and 10.0 both take this path; the quality is written onto the shared cached object.
-            objEnergyLibrary.MatchQuality = LibMatch.BestButNotExact
-            Return objEnergyLibrary
+            If objEnergyLibrary IsNot Nothing Then
+                objEnergyLibrary.MatchQuality = LibMatch.BestButNotExact
+                Return objEnergyLibrary
+            End If
         End If
 
         'if this requested date is newer than any library we have, return the
@@ -350,7 +352,7 @@ Public Class LibraryUtil
         'this list contains the newest libraries that we don't actually have.
         Dim listNewerLibraries As New List(Of String)
         ' Installed libraries that the web list marks as needing a newer application version; this
-        ' list replaces the stored disabled list at the end.
+        ' list is merged with the stored disabled list at the end.
         Dim listNewDisabledLibraries As New List(Of String)
 
         Dim remoteLibStream As Stream
@@ -367,65 +369,69 @@ Public Class LibraryUtil
             Return listNewerLibraries
         End Try
         Dim r As New StreamReader(remoteLibStream)
-        Dim line As String
+        Try
+            Dim line As String
 
-        ' start with the collection of all library files we have ...
-        Dim installedLibraryFiles As List(Of EnergyLibraryInfo) = EnergyLibraryList(True)
-        '( .IsDisabled used below as each potential file is checked )
+            ' start with the collection of all library files we have ...
+            Dim installedLibraryFiles As List(Of EnergyLibraryInfo) = EnergyLibraryList(True)
+            '( .IsDisabled used below as each potential file is checked )
 
-        '...then look at each file named in the download file and see if 
-        'it is in our collection of installed library files.
-        Dim delimiters() As Char = {vbTab, " "}
+            '...then look at each file named in the download file and see if 
+            'it is in our collection of installed library files.
+            Dim delimiters() As Char = {vbTab, " "}
 
-        Dim lineParts() As String
-        ' Peek returns -1 at the end of the stream, which ends the loop.
-        Do While (r.Peek > 0)
-            line = r.ReadLine
-            ' Blank lines and lines whose very first character is # are skipped; a # after leading
-            ' spaces does not make a comment.
-            If Trim(line) <> "" AndAlso line(0) <> "#" Then 'it's a line with real stuff on it
-                ' RemoveEmptyEntries lets runs of tabs and spaces act as one separator.
-                lineParts = line.Split(delimiters, StringSplitOptions.RemoveEmptyEntries)
-                ' col[0] is the name of the library to download or delete, like 20090313.lib
-                libNameFoundOnWeb = lineParts(0)
+            Dim lineParts() As String
+            ' EndOfStream becomes True at the end of the stream, which ends the loop.
+            Do While (Not r.EndOfStream)
+                line = r.ReadLine
+                ' Blank lines and lines whose very first character is # are skipped; a # after leading
+                ' spaces does not make a comment.
+                If Trim(line) <> "" AndAlso line(0) <> "#" Then 'it's a line with real stuff on it
+                    ' RemoveEmptyEntries lets runs of tabs and spaces act as one separator.
+                    lineParts = line.Split(delimiters, StringSplitOptions.RemoveEmptyEntries)
+                    ' col[0] is the name of the library to download or delete, like 20090313.lib
+                    libNameFoundOnWeb = lineParts(0)
 
-                ' col[1] is the min version needed to run the file; assume current version if not present.
-                Dim reqdVersion As String
-                If lineParts.Count > 1 Then
-                    reqdVersion = lineParts(1)
-                Else
-                    ' With no version column the required version equals the running one, so the
-                    ' library always counts as runnable.
-                    reqdVersion = My.Application.Info.Version.ToString
-                End If
-
-                If reqdVersion <= My.Application.Info.Version.ToString Then 'it's good to run with this version of AkWarm
-                    ' A runnable library that is already installed, enabled or disabled, is
-                    ' ignored; only names with no installed file are returned for download.
-                    If installedLibraryFiles.Find(Function(x As EnergyLibraryInfo) Path.GetFileName(x.FileName) = libNameFoundOnWeb) Is Nothing Then
-                        listNewerLibraries.Add(libNameFoundOnWeb)
+                    ' col[1] is the min version needed to run the file; assume current version if not present.
+                    Dim reqdVersion As String
+                    If lineParts.Count > 1 Then
+                        reqdVersion = lineParts(1)
+                    Else
+                        ' With no version column the required version equals the running one, so the
+                        ' library always counts as runnable.
+                        reqdVersion = My.Application.Info.Version.ToString
                     End If
-                Else
-                    'here, we've encountered a library that should be disabled because it
-                    'requires a newer version to run.
-                    Dim disabledLibrary As EnergyLibraryInfo = _
-                        installedLibraryFiles.Find(Function(x As EnergyLibraryInfo) _
-                        Path.GetFileName(x.FileName) = libNameFoundOnWeb)
-                    ' A library that needs a newer version but is not installed is neither
-                    ' returned nor disabled.
-                    If Not disabledLibrary Is Nothing Then
-                        listNewDisabledLibraries.Add(libNameFoundOnWeb)
+
+                    If IsRunnableVersion(reqdVersion) Then 'it's good to run with this version of AkWarm
+                        ' A runnable library that is already installed, enabled or disabled, is
+                        ' ignored; only names with no installed file are returned for download.
+                        If installedLibraryFiles.Find(Function(x As EnergyLibraryInfo) Path.GetFileName(x.FileName) = libNameFoundOnWeb) Is Nothing Then
+                            listNewerLibraries.Add(libNameFoundOnWeb)
+                        End If
+                    Else
+                        'here, we've encountered a library that should be disabled because it
+                        'requires a newer version to run.
+                        Dim disabledLibrary As EnergyLibraryInfo = _
+                            installedLibraryFiles.Find(Function(x As EnergyLibraryInfo) _
+                            Path.GetFileName(x.FileName) = libNameFoundOnWeb)
+                        ' A library that needs a newer version but is not installed is neither
+                        ' returned nor disabled.
+                        If Not disabledLibrary Is Nothing Then
+                            listNewDisabledLibraries.Add(libNameFoundOnWeb)
+                        End If
                     End If
-                End If
 
-            End If 'line <> ""
-        Loop
-        'all done with the downloaded file
-        remoteLibStream.Close()
+                End If 'line <> ""
+            Loop
+        Finally
+            'all done with the downloaded file
+            r.Close()
+            remoteLibStream.Close()
+            wc.Dispose()
+        End Try
 
-        ' The prompt only shows messages; afterwards the disabled list is replaced either way,
-        ' which drops every earlier entry, manual ones included, that this web list does not mark,
-        ' and clears the library cache.
+        ' The prompt only shows messages; afterwards the newly marked libraries are added to the
+        ' disabled list either way, keeping every earlier entry, and the library cache is cleared.
         If PromptBeforeChanges Then
             For Each libFile As String In listNewDisabledLibraries
                 ' Only libraries not already on the stored disabled list get a message, so each
@@ -438,11 +444,33 @@ Public Class LibraryUtil
         End If
 
         'update the disabled library list.
+        For Each libFile As String In DisabledLibraryFilesList
+            If Not listNewDisabledLibraries.Contains(libFile) Then listNewDisabledLibraries.Add(libFile)
+        Next
         DisabledLibraryFilesList = listNewDisabledLibraries
 
         'and done
         Return listNewerLibraries
 
+    End Function
+
+    ''' <summary>
+    ''' True when the running version is at least the dotted version given, each part compared as a number.
+    ''' </summary>
+    Private Shared Function IsRunnableVersion(ByVal reqdVersion As String) As Boolean
+        Dim current As Version = My.Application.Info.Version
+        Dim currentParts() As Integer = {current.Major, current.Minor, current.Build, current.Revision}
+        Dim reqdParts() As String = reqdVersion.Split("."c)
+        For i As Integer = 0 To Math.Min(reqdParts.Length, currentParts.Length) - 1
+            Dim reqdPart As Integer
+            If Not Integer.TryParse(reqdParts(i), reqdPart) Then
+                Return reqdVersion <= current.ToString
+            End If
+            If reqdPart <> currentParts(i) Then
+                Return reqdPart < currentParts(i)
+            End If
+        Next
+        Return True
     End Function
 
     ''' <summary>
