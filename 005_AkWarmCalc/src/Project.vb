@@ -58,14 +58,14 @@ Public Class Project : Inherits SmartObject
 
                 ' Each list keeps only its second half. Count / 2 is fractional and is rounded
                 ' half-to-even into Integer, so 4 items keep 2 and 3 items keep 1. The device
-                ' count comes from the last heater and is cut from every heater, and an empty
-                ' heater list makes Last throw.
+                ' count is taken from each heater in turn and cut from that heater.
                 Dim originalShCount As Integer = potentialResult.Hm.HmInputs.SpaceHeaters.Count / 2
-                Dim originalUpgrCount As Integer = potentialResult.Hm.HmInputs.SpaceHeaters.Last.UpgradeDevices.Count / 2
+                Dim originalUpgrCount As Integer
                 Dim originalDhwCount As Integer = potentialResult.Hm.HmInputs.DHWheaters.Count / 2
 
                 potentialResult.Hm.HmInputs.SpaceHeaters.RemoveRange(0, originalShCount)
                 For Each sh As Heater In potentialResult.Hm.HmInputs.SpaceHeaters
+                    originalUpgrCount = sh.UpgradeDevices.Count / 2
                     sh.UpgradeDevices.RemoveRange(0, originalUpgrCount)
                 Next
                 potentialResult.Hm.HmInputs.DHWheaters.RemoveRange(0, originalDhwCount)
