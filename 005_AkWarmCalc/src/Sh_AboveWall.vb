@@ -199,7 +199,7 @@ Public Class Sh_AboveWall
                 insulatedSheathing = True
                 frameAndCav = True
                 hasMid = True
-                hasOtherWall = False
+                hasOtherWall = True
                 otherWallType = False
             Case AboveWallType.Standoff
                 logWall = False
@@ -276,7 +276,7 @@ Public Class Sh_AboveWall
             msgs.AddMessage("MidWall.InsulID", "Please choose a Middle Layer Insulation Type.")
         End If
 
-        ' hasOtherWall is True only for Strapped_Stud, Standoff and Strapped_Log.
+        ' hasOtherWall is True only for Strapped_Stud, Double_Wall, Standoff and Strapped_Log.
         If hasOtherWall Then
             If OtherWall.FrameType = -99 Then
                 msgs.AddMessage("OtherWall.FrameType", "Please select a Framing Type.")
