@@ -90,7 +90,7 @@ Public Class SingleDictionary(Of KeyType)
         Dim ans As SingleDictionary(Of KeyType) = New SingleDictionary(Of KeyType)
         Dim key As KeyType
         For Each key In d.Keys
-            ans(key) = Me(key) * d(key)
+            If Me.ContainsKey(key) Then ans(key) = Me(key) * d(key)
         Next
         Return ans
 
