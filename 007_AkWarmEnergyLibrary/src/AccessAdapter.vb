@@ -68,12 +68,14 @@ Public Class AccessAdapter
     Public Function ExecuteScalar(ByVal SqlString As String) As Object Implements IDatabaseAdapter.ExecuteScalar
         ' Create a command and set the command string to execute
         Dim cmd As New OleDbCommand(SqlString, SafeOpenConnection)
-
-        ' Execute the command
-        ExecuteScalar = cmd.ExecuteScalar
-        ' The value is read before closing. It is the first column of the first row, or Nothing
-        ' when the query returns no rows.
-        SafeCloseConnection()
+        Try
+            ' Execute the command
+            ExecuteScalar = cmd.ExecuteScalar
+            ' The value is read before closing. It is the first column of the first row, or Nothing
+            ' when the query returns no rows.
+        Finally
+            SafeCloseConnection()
+        End Try
     End Function
 
     ''' <summary>
@@ -83,11 +85,14 @@ Public Class AccessAdapter
     Public Function ExecuteNonQuery(ByVal SqlString As String) As Integer Implements IDatabaseAdapter.ExecuteNonQuery
         ' Create a command and set the command string to execute
         Dim cmd As New OleDbCommand(SqlString, SafeOpenConnection)
-        ' Execute the command
-        ExecuteNonQuery = cmd.ExecuteNonQuery()
-        ' The return value is the number of rows the statement affected, read before the
-        ' connection is closed.
-        SafeCloseConnection()
+        Try
+            ' Execute the command
+            ExecuteNonQuery = cmd.ExecuteNonQuery()
+            ' The return value is the number of rows the statement affected, read before the
+            ' connection is closed.
+        Finally
+            SafeCloseConnection()
+        End Try
     End Function
 
     ''' <summary>
@@ -99,18 +104,21 @@ Public Class AccessAdapter
         ' Create a command and set the command string to execute
         Dim OleDBComm As New OleDbCommand(SqlString, SafeOpenConnection)
 
-        ' Create the DataReader from the OleDBCommand object
-        Dim DataReaderOne As OleDbDataReader = OleDBComm.ExecuteReader()
+        Try
+            ' Create the DataReader from the OleDBCommand object
+            Dim DataReaderOne As OleDbDataReader = OleDBComm.ExecuteReader()
 
-        ' Using the values in the data reader object, load the data table
-        GetDataset = New DataSet
-        ' The array names the table that the reader's rows go into, so the returned data set holds
-        ' a table called TargetTableName.
-        GetDataset.Load(DataReaderOne, LoadOption.OverwriteChanges, {TargetTableName})
+            ' Using the values in the data reader object, load the data table
+            GetDataset = New DataSet
+            ' The array names the table that the reader's rows go into, so the returned data set holds
+            ' a table called TargetTableName.
+            GetDataset.Load(DataReaderOne, LoadOption.OverwriteChanges, {TargetTableName})
 
-        ' The connection is closed only after Load has read every row, because the reader needs
-        ' the connection open.
-        SafeCloseConnection()
+            ' The connection is closed only after Load has read every row, because the reader needs
+            ' the connection open.
+        Finally
+            SafeCloseConnection()
+        End Try
     End Function
 
     ''' <summary>
@@ -123,14 +131,17 @@ Public Class AccessAdapter
         ' Create a command and set the command string to execute
         Dim OleDBComm As New OleDbCommand(SqlString, SafeOpenConnection)
 
-        ' Create the DataReader from the OleDBCommand object
-        Dim DataReaderOne As OleDbDataReader = OleDBComm.ExecuteReader()
+        Try
+            ' Create the DataReader from the OleDBCommand object
+            Dim DataReaderOne As OleDbDataReader = OleDBComm.ExecuteReader()
 
-        ' Using the values in the data reader object, load the data table
-        DataSetToFill.Load(DataReaderOne, LoadOption.OverwriteChanges, {TargetTableName})
+            ' Using the values in the data reader object, load the data table
+            DataSetToFill.Load(DataReaderOne, LoadOption.OverwriteChanges, {TargetTableName})
 
-        ' Same order as GetDataset: all rows are loaded first, then the connection is closed.
-        SafeCloseConnection()
+            ' Same order as GetDataset: all rows are loaded first, then the connection is closed.
+        Finally
+            SafeCloseConnection()
+        End Try
 
         ' Returns the same DataSet object that was passed in. If it already has a table of that
         ' name, OverwriteChanges replaces both the current and original values of rows with
