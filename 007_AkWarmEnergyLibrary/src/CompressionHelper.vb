@@ -42,9 +42,15 @@ Public Module CompressionHelper
         ' The input is left open, so the caller still owns CompressedStream and must dispose it.
         Dim gzs As New GZipStream(CompressedStream, CompressionMode.Decompress, True)
         Dim br As New BinaryReader(gzs)
-        ' ReadBytes returns fewer bytes if the data ends first, so the result holds at most
-        ' 4,000,000 bytes of decompressed data.
-        Dim yaBuf() As Byte = br.ReadBytes(4000000)
+        ' ReadBytes returns fewer bytes if the data ends first, so reading repeats in blocks of
+        ' 4,000,000 bytes until an empty block marks the end of the decompressed data.
+        Dim msAll As New MemoryStream
+        Dim yaChunk() As Byte = br.ReadBytes(4000000)
+        Do While yaChunk.Length > 0
+            msAll.Write(yaChunk, 0, yaChunk.Length)
+            yaChunk = br.ReadBytes(4000000)
+        Loop
+        Dim yaBuf() As Byte = msAll.ToArray()
         ' A MemoryStream built over an existing array starts at position 0 and cannot grow.
         Dim ms As New MemoryStream(yaBuf)
         Return ms
