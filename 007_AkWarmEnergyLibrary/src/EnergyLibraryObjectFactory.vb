@@ -285,7 +285,7 @@ Public Class EnergyLibraryObjectFactory
 
         Dim myDataset As DataSet
 
-        Dim myObjectTable As String = GetTableNameForEnergyLibraryObjectType(ObjectType)
+        Dim myObjectTable As String = GetTableNameForEnergyLibraryObjectType(CType(System.Enum.Parse(GetType(EnergyLibraryObjectType), ObjectType), EnergyLibraryObjectType))
         Dim mySql As String = "select * from [" & myObjectTable & "] where ID = " & ID
         myDataset = Dal.GetDataset(mySql, myObjectTable)
 
@@ -315,8 +315,7 @@ Public Class EnergyLibraryObjectFactory
     End Function
 
     ''' <summary>
-    ''' This parameterless overload is the one found by GetMethod with EmptyTypes in the two
-    ''' reflective loaders, so its signature must stay parameterless.
+    ''' This parameterless overload returns every object, test objects included.
     ''' </summary>
     Public Function GetEnergyLibraryObjectAll(Of t As {EnergyLibraryObject, New})() As List(Of t)
         Return GetEnergyLibraryObjectAll(Of t)(IncludeTestObjectsOption.IncludeAllObjects)
@@ -355,10 +354,11 @@ Public Class EnergyLibraryObjectFactory
             _dictObjectCache.Add(myTypeName, myObjectList)
         End If
 
-        ' Any option other than ExcludeTestObjects returns a new list holding only objects whose
-        ' IsTestObject is False. ExcludeTestObjects returns the cached list itself, so adding to
-        ' or removing from it changes the cache.
-        If IncludeTestObjects <> IncludeTestObjectsOption.ExcludeTestObjects Then
+        ' ExcludeTestObjects and FilterOutTestObjects return a new list holding only objects whose
+        ' IsTestObject is False.
+        ' Any other option returns the cached list itself, so adding to or removing from it
+        ' changes the cache.
+        If IncludeTestObjects = IncludeTestObjectsOption.ExcludeTestObjects OrElse IncludeTestObjects = IncludeTestObjectsOption.FilterOutTestObjects Then
             Dim query = (From myObject In myObjectList _
                         Where myObject.IsTestObject = False _
                         Select myObject)
@@ -370,19 +370,19 @@ Public Class EnergyLibraryObjectFactory
 
     ''' <summary>
     ''' Builds GetEnergyLibraryObjectAll(Of T) for Variable's runtime type and invokes the
-    ''' parameterless overload. MakeGenericMethod throws ArgumentException if that type does not
+    ''' overload taking IncludeTestObjects. MakeGenericMethod throws ArgumentException if that type does not
     ''' satisfy the EnergyLibraryObject and New constraints.
     ''' </summary>
     Public Function GetEnergyLibraryObjectAllByVariable(ByVal Variable As Object, ByVal IncludeTestObjects As IncludeTestObjectsOption) As Object
 
         Dim methodinfo As System.Reflection.MethodInfo
         Dim types(0) As System.Type
-        Dim genericListGetAllMethod As System.Reflection.MethodInfo = Me.GetType.GetMethod("GetEnergyLibraryObjectAll", System.Type.EmptyTypes)
+        Dim genericListGetAllMethod As System.Reflection.MethodInfo = Me.GetType.GetMethod("GetEnergyLibraryObjectAll", New System.Type() {GetType(IncludeTestObjectsOption)})
         Dim returnList As Object
 
         types(0) = Variable.GetType
         methodinfo = genericListGetAllMethod.GetGenericMethodDefinition.MakeGenericMethod(types)
-        returnList = methodinfo.Invoke(Me, Nothing)
+        returnList = methodinfo.Invoke(Me, New Object() {IncludeTestObjects})
 
         Return returnList
     End Function
@@ -395,13 +395,13 @@ Public Class EnergyLibraryObjectFactory
 
         Dim methodinfo As System.Reflection.MethodInfo
         Dim types(0) As System.Type
-        Dim genericListGetAllMethod As System.Reflection.MethodInfo = Me.GetType.GetMethod("GetEnergyLibraryObjectAll", System.Type.EmptyTypes)
+        Dim genericListGetAllMethod As System.Reflection.MethodInfo = Me.GetType.GetMethod("GetEnergyLibraryObjectAll", New System.Type() {GetType(IncludeTestObjectsOption)})
         Dim variable As Object = NewObjectFromClassName(ClassName)
         Dim returnList As Object
 
         types(0) = variable.GetType
         methodinfo = genericListGetAllMethod.GetGenericMethodDefinition.MakeGenericMethod(types)
-        returnList = methodinfo.Invoke(Me, Nothing)
+        returnList = methodinfo.Invoke(Me, New Object() {IncludeTestObjects})
 
         Return returnList
     End Function
@@ -414,8 +414,7 @@ Public Class EnergyLibraryObjectFactory
 
     ''' <summary>
     ''' Joins the cached utility list to the link rows for the city. The parameterless overload
-    ''' passes IncludeAllObjects, which takes the filtering branch and drops utilities flagged as
-    ''' test objects.
+    ''' passes IncludeAllObjects, so utilities flagged as test objects are kept.
     ''' </summary>
     Public Function GetUtilitiesInCity(CityID As Integer) As List(Of Utility)
 
@@ -550,9 +549,9 @@ Public Class EnergyLibraryObjectFactory
     Public Sub MetadataGenerateDefaultDatabaseFieldMaps()
 
         Const BLANK_FIELD_MAP As String = "insert into [@FieldMappingTable@](ObjectType, AttributeName, FieldName, DataTypeName) values ('@ClassName@', '@AttributeName@', '@FieldName@', '@DataTypeName@')"
-        ' Matches rows by FieldName alone, so every object type that has a field of that name gets
-        ' the new DataTypeName.
-        Const UPDATE_FIELD_MAP As String = "update [@FieldMappingTable@] set DataTypeName = '@DataTypeName@' where FieldName = '@FieldName@'"
+        ' Matches rows by object type and FieldName, so only this class's field map gets the new
+        ' DataTypeName.
+        Const UPDATE_FIELD_MAP As String = "update [@FieldMappingTable@] set DataTypeName = '@DataTypeName@' where ObjectType = '@ClassName@' and FieldName = '@FieldName@'"
 
         Const VERIFY_EXISTENCE As String = "select AttributeName from [EnergyLibraryObjectFieldMapping] where ObjectType = '@ClassName@' and FieldName = '@FieldName@'"
 
