@@ -295,17 +295,17 @@ Public Class EnergyLibraryXmlFactory
 
     ''' <summary>
     ''' Takes t from the runtime type of Variable, so passing any Utility returns the Utility list.
-    ''' Reflection closes the parameterless GetEnergyLibraryObjectAll over that type, so the result
-    ''' follows that overload and leaves out test objects. A Variable of Nothing throws at GetType.
+    ''' Reflection closes the GetEnergyLibraryObjectAll overload that takes the option over that type,
+    ''' so the result follows IncludeTestObjects. A Variable of Nothing throws at GetType.
     ''' </summary>
     Public Function GetEnergyLibraryObjectAllByVariable(ByVal Variable As Object, ByVal IncludeTestObjects As AkWarmEnergyLibraryEntities.LibraryEnumerations.IncludeTestObjectsOption)
         Dim mi As MethodInfo
         Dim myTypes As Type()
 
 
-        ' EmptyTypes selects the overload with no parameters, which is why Invoke passes Nothing
-        ' as the arguments.
-        mi = Me.GetType.GetMethod("GetEnergyLibraryObjectAll", System.Type.EmptyTypes)
+        ' The option type selects the overload with one parameter, which is why Invoke passes
+        ' IncludeTestObjects as the argument.
+        mi = Me.GetType.GetMethod("GetEnergyLibraryObjectAll", {GetType(AkWarmEnergyLibraryEntities.LibraryEnumerations.IncludeTestObjectsOption)})
 
         myTypes = {Variable.GetType}
 
@@ -313,7 +313,7 @@ Public Class EnergyLibraryXmlFactory
         Dim bar As MethodInfo
         bar = mi.GetGenericMethodDefinition.MakeGenericMethod(myTypes)
 
-        foo = bar.Invoke(Me, Nothing)
+        foo = bar.Invoke(Me, New Object() {IncludeTestObjects})
         Return foo
 
     End Function
@@ -326,7 +326,7 @@ Public Class EnergyLibraryXmlFactory
         Dim mi As MethodInfo
         Dim myTypes As Type()
 
-        mi = Me.GetType.GetMethod("GetEnergyLibraryObjectAll", System.Type.EmptyTypes)
+        mi = Me.GetType.GetMethod("GetEnergyLibraryObjectAll", {GetType(AkWarmEnergyLibraryEntities.LibraryEnumerations.IncludeTestObjectsOption)})
 
         Dim varSample As Object = ReflectionHelper.NewObjectFromClassName(ClassName)
         myTypes = {varSample.GetType}
@@ -335,7 +335,7 @@ Public Class EnergyLibraryXmlFactory
         Dim bar As MethodInfo
         bar = mi.GetGenericMethodDefinition.MakeGenericMethod(myTypes)
 
-        foo = bar.Invoke(Me, Nothing)
+        foo = bar.Invoke(Me, New Object() {IncludeTestObjects})
         Return foo
 
     End Function
