@@ -386,18 +386,17 @@ Partial Public Class Home
 
 #Region " Validation support "
   ''' <summary>
-  ''' A failed binding marks its control with the binding's error text, but only when the control
-  ''' has no mark yet, so the first message stays. Every other completed source update goes to the
-  ''' validation steps below. That includes a failed update on a control already marked. Those steps
-  ''' re-run whole-home validation and then check just the bound property. An empty result clears
-  ''' the mark, and this is the only place marks are cleared.
+  ''' A failed binding marks its control with the binding's error text, replacing any earlier mark.
+  ''' Every other completed source update goes to the validation steps below. Those steps re-run
+  ''' whole-home validation and then check just the bound property. An empty result clears the
+  ''' mark, and this is the only place marks are cleared.
   ''' </summary>
   Private Sub Control_BindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.BindingCompleteEventArgs)
     'This event is fired each time a Binding completes.  E has details if it failed or succeeded
     'If the action was not successful, then we have an error message here
     'Tie the error message back to the control with the ErrorProvider
     'disallow multiple messages for the same control...
-    If e.BindingCompleteState <> BindingCompleteState.Success AndAlso ErrorProvider1.GetError(e.Binding.Control) = "" Then
+    If e.BindingCompleteState <> BindingCompleteState.Success Then
       ErrorProvider1.SetError(e.Binding.Control, e.ErrorText)
     ElseIf e.BindingCompleteContext = BindingCompleteContext.DataSourceUpdate Then
 
