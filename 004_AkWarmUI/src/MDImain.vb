@@ -286,7 +286,7 @@ Public Class MDImain
                 Dim LineData As String
                 Using myreader As System.IO.StreamReader = New StreamReader(st)
                     Dim Parse() As Char = {ControlChars.Tab, " "c}
-                    While myreader.Peek > 0
+                    While Not myreader.EndOfStream
                         LineData = myreader.ReadLine
                         If Trim(LineData) <> "" AndAlso LineData(0) <> "#" Then
                             If New Version(Trim(LineData).Split(Parse)(0)) > My.Application.Info.Version Then
