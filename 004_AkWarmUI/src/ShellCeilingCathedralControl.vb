@@ -177,6 +177,7 @@ Public Class ShellCeilingCathedralControl
                 MsgBox(msg)
             End If
         End If
+        dialog.Dispose()
     End Sub
 
     ''' <summary>
