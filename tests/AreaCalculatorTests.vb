@@ -12,4 +12,11 @@ Public Class AreaCalculatorTests
         shape.Update()
         Assert.Equal(1200.0, shape.FullArea)
     End Sub
+
+    <Fact>
+    Public Sub Inches_subtracted_right_after_feet_count_as_a_twelfth()
+        Dim length As New ArithExpression
+        length.Expression = "10-6"""
+        Assert.Equal(9.5, length.Value)
+    End Sub
 End Class

@@ -250,4 +250,18 @@ Public Class CalcTests
         GetType(LibraryUtil).GetField("_EnergyLibraryList", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
     End Sub
 
+    <Fact>
+    Public Sub Heater_with_a_fuel_and_equipment_None_calculates_as_missing()
+        Dim htr As New Heater With {.Fuel = HomeInputs.FuelType.Natural_Gas, .Equip = -9}
+        htr.Calculate()
+        Assert.Equal(-99.0F, htr.Output.EfficiencyPlant)
+    End Sub
+
+    <Fact>
+    Public Sub Double_wall_asks_for_the_second_stud_rows_framing()
+        Dim wall As New Sh_AboveWall With {.WallType = Sh_AboveWall.AboveWallType.Double_Wall}
+        Dim names = New DataAttributes.Validator().RunCheckMethods(wall).Select(Function(m) m.PropertyName)
+        Assert.Contains("OtherWall.FrameType", names)
+    End Sub
+
 End Class

@@ -17,10 +17,13 @@ Public Class LibraryUpdateTests
         Dim libs As String = Path.Combine(work, "LibraryFiles")
         Directory.CreateDirectory(www)
         Directory.CreateDirectory(libs)
-        ' 2030 is new; 2020 is installed but needs a newer program version than any there is.
-        File.WriteAllText(Path.Combine(www, "Library_Info.txt"), "# libraries" & vbLf & "2030-01-01.lib" & vbLf & "2020-01-01.lib" & vbTab & "99.0.0.0" & vbLf)
+        ' 2030 is new; 2020 and 2021 are installed but need a newer program version than 2.0.6,
+        ' 10.0.0.0 too, though as text it sorts before it; 2019 was disabled by hand.
+        File.WriteAllText(Path.Combine(www, "Library_Info.txt"), "# libraries" & vbLf & "2030-01-01.lib" & vbLf & "2020-01-01.lib" & vbTab & "99.0.0.0" & vbLf & "2021-01-01.lib 10.0.0.0" & vbLf)
         File.WriteAllText(Path.Combine(www, "2030-01-01.lib"), "new library")
         File.WriteAllText(Path.Combine(libs, "2020-01-01.lib"), "old library")
+        File.WriteAllText(Path.Combine(libs, "2021-01-01.lib"), "old library")
+        File.WriteAllLines(Path.Combine(libs, "DisabledLibraries.txt"), {"2019-01-01.lib"})
         Dim server As Sockets.TcpListener = UpdateServer.UpdateServer.Start(0, www)
         Dim oldPath As Object = SetLibraryUtil("EnergyLibraryPath", libs)
         Dim oldProxy As IWebProxy = WebRequest.DefaultWebProxy
@@ -32,7 +35,7 @@ Public Class LibraryUpdateTests
             Assert.Equal({"2030-01-01.lib"}, files)
             Assert.True(LibraryUtil.DownloadLibraryFile("http://updates.example/AkWarm/update/", files(0)))
             Assert.Equal("new library", File.ReadAllText(Path.Combine(libs, "2030-01-01.lib")))
-            Assert.Equal({"2020-01-01.lib"}, File.ReadAllLines(Path.Combine(libs, "DisabledLibraries.txt")))
+            Assert.Equal({"2020-01-01.lib", "2021-01-01.lib", "2019-01-01.lib"}, File.ReadAllLines(Path.Combine(libs, "DisabledLibraries.txt")))
             Assert.Equal("2030-01-01.lib", Path.GetFileName(LibraryUtil.EnergyLibraryList().Single.FileName))
         Finally
             Environment.SetEnvironmentVariable("http_proxy", Nothing)
