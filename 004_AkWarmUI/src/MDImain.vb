@@ -140,7 +140,7 @@ Public Class MDImain
         Dim MyAkWarmDocumentsDirectory As String
         With My.Settings
             If .AkWarmHomeFileDirectory = "" Or Directory.Exists(.AkWarmHomeFileDirectory) = False Then
-                ' System VB13 - 742 defaul to the My Documents folder for the AkWarmHomeFileDirectory
+                ' default to the My Documents folder for the AkWarmHomeFileDirectory
                 MyAkWarmDocumentsDirectory = Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "AkWarm")
                 If Directory.Exists(MyAkWarmDocumentsDirectory) Then
                     'use a subdirectory named AkWarm if it exists in MyDocuments
@@ -304,7 +304,6 @@ Public Class MDImain
                     End While
                 End Using
                 st.Close()
-                ' VB13 - 721
             Catch ex As System.Net.WebException
                 Application.UseWaitCursor = False
                 If ShowInfo Then
