@@ -309,12 +309,12 @@ Public Class EnergyLibraryXmlFactory
 
         myTypes = {Variable.GetType}
 
-        Dim foo As Object
-        Dim bar As MethodInfo
-        bar = mi.GetGenericMethodDefinition.MakeGenericMethod(myTypes)
+        Dim returnList As Object
+        Dim methodinfo As MethodInfo
+        methodinfo = mi.GetGenericMethodDefinition.MakeGenericMethod(myTypes)
 
-        foo = bar.Invoke(Me, New Object() {IncludeTestObjects})
-        Return foo
+        returnList = methodinfo.Invoke(Me, New Object() {IncludeTestObjects})
+        Return returnList
 
     End Function
 
@@ -331,12 +331,12 @@ Public Class EnergyLibraryXmlFactory
         Dim varSample As Object = ReflectionHelper.NewObjectFromClassName(ClassName)
         myTypes = {varSample.GetType}
 
-        Dim foo As Object
-        Dim bar As MethodInfo
-        bar = mi.GetGenericMethodDefinition.MakeGenericMethod(myTypes)
+        Dim returnList As Object
+        Dim methodinfo As MethodInfo
+        methodinfo = mi.GetGenericMethodDefinition.MakeGenericMethod(myTypes)
 
-        foo = bar.Invoke(Me, New Object() {IncludeTestObjects})
-        Return foo
+        returnList = methodinfo.Invoke(Me, New Object() {IncludeTestObjects})
+        Return returnList
 
     End Function
 
