@@ -60,8 +60,8 @@ Public Class HeaterSelectionControl
                                              ByVal e As System.EventArgs) Handles ButtonSelectHeaterType.Click
         ' The dialog receives the current type, fuel and id so it can open on the existing choice.
         Using frmSelector As New DialogSelectHeater(mHeaterType,
-                                                  mFuelType,
-                                                  mValue)
+                                                    mFuelType,
+                                                    mValue)
             ' Only an OK result assigns through the Value setter, which refreshes the text and raises
             ' SelectionChanged; any other result leaves the id and text unchanged.
             If frmSelector.ShowDialog() = DialogResult.OK Then
