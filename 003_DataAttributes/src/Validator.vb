@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports System.Collections.Generic
 
 ''' <summary>
 ''' Attribute for a method of an object to indicate that
@@ -241,6 +240,17 @@ Public Class Validator
         Return Obj Is o OrElse (o.GetType.IsValueType AndAlso o.Equals(Obj))
     End Function
 
+    'validates the child of Obj, unless it is on the path, with Obj on the path meanwhile
+    Private Sub ValidateChild(ByVal Obj As Object, ByVal child As Object, ByVal Messages As MessageList)
+        If IsOnPath(Obj, child) Then Return
+        _Path.Add(Obj)
+        Try
+            Validate(child, Messages)
+        Finally
+            _Path.RemoveAt(_Path.Count - 1)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Checks every public instance property and field of Obj. For each one it reads the value,
     ''' recurses into values whose type shares Obj's namespace, evaluates attributes on writable
@@ -320,7 +330,7 @@ Public Class Validator
             NS = TypeOfMember.Namespace 'get the namespace
             'if the member's type is in the object's namespace
             ' then check the member's object too
-            If NS = ObjType.Namespace And Not o Is Nothing AndAlso Not IsOnPath(Obj, o) Then
+            If NS = ObjType.Namespace And Not o Is Nothing Then
                 ' Saves the path, appends the member name (for example "" plus Customer gives
                 ' "Customer"), recurses, and then restores the path so sibling members keep
                 ' the original prefix. An error on Zip inside Customer is therefore reported
@@ -328,12 +338,7 @@ Public Class Validator
                 StoredNamespace = Messages.Prefix
                 'add the member name to the path stored in the message list
                 Messages.Prefix = CStr(IIf(Messages.Prefix.Length <> 0, Messages.Prefix & "." & memb.Name, memb.Name))
-                _Path.Add(Obj)
-                Try
-                    Validate(o, Messages)   'make recursive call to check the object properties
-                Finally
-                    _Path.RemoveAt(_Path.Count - 1)
-                End Try
+                ValidateChild(Obj, o, Messages)   'make recursive call to check the object properties
                 Messages.Prefix = StoredNamespace
             End If
             ' The member's own attributes run after any recursion into its value, so messages
@@ -365,14 +370,7 @@ Public Class Validator
                     End If
                     Messages.Prefix &= String.Format("{0}({1})", memb.Name, i)
 
-                    If Not IsOnPath(Obj, objx) Then
-                        _Path.Add(Obj)
-                        Try
-                            Validate(objx, Messages)             'recursive call to validate elements of list
-                        Finally
-                            _Path.RemoveAt(_Path.Count - 1)
-                        End Try
-                    End If
+                    ValidateChild(Obj, objx, Messages)             'recursive call to validate elements of list
                     Messages.Prefix = StoredNamespace
                     i += 1
 
