@@ -60,12 +60,11 @@ Public Class Project : Inherits SmartObject
                 ' half-to-even into Integer, so 4 items keep 2 and 3 items keep 1. The device
                 ' count is taken from each heater in turn and cut from that heater.
                 Dim originalShCount As Integer = potentialResult.Hm.HmInputs.SpaceHeaters.Count / 2
-                Dim originalUpgrCount As Integer
                 Dim originalDhwCount As Integer = potentialResult.Hm.HmInputs.DHWheaters.Count / 2
 
                 potentialResult.Hm.HmInputs.SpaceHeaters.RemoveRange(0, originalShCount)
                 For Each sh As Heater In potentialResult.Hm.HmInputs.SpaceHeaters
-                    originalUpgrCount = sh.UpgradeDevices.Count / 2
+                    Dim originalUpgrCount As Integer = sh.UpgradeDevices.Count / 2
                     sh.UpgradeDevices.RemoveRange(0, originalUpgrCount)
                 Next
                 potentialResult.Hm.HmInputs.DHWheaters.RemoveRange(0, originalDhwCount)
