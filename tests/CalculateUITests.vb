@@ -10,13 +10,13 @@ Public Class CalculateUITests
         Return CType(parent.Controls.Find(name, True).Single, T)
     End Function
 
-    ''' <summary>CalcTests' home with what the Home window requires besides: names, address, gas utility, a floor.</summary>
+    ''' <summary>CalcTests' home with what the Home window requires besides: names, address, gas utility, a floor (with an ID of its own, as the Home window gives one).</summary>
     Friend Shared Function ValidHome() As Project
         Dim proj = CalcTests.NewHome(4, 0.6F)
         With proj.Hm.HmInputs
             .ClientFirst = "Ann" : .HomeAddr = "1 Main St" : .HomeCity = "Town" : .Rater.FirstLastName = "R"
             .GasUtility = CShort(EnergyUtil.EnergyLibrary.GetUtilitiesInCity(.ReferenceCity).First(Function(u) u.IsGasAllowed).ID)
-            Dim floor As New Sh_AboveFloor With {.IDname = "Floor", .Exposure = Sh_AboveFloor.FloorExposure.Tight_Crawlspace}
+            Dim floor As New Sh_AboveFloor With {.IDname = "Floor", .ID = 2, .Exposure = Sh_AboveFloor.FloorExposure.Tight_Crawlspace}
             floor.Size.Expression = "1200"
             floor.InsulSheathing.InsulID = -9 : floor.InsideInsul.InsulID = -9 : floor.OutsideInsul.InsulID = -9
             .ShellComponents.Add(floor)

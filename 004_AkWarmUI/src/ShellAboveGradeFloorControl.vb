@@ -27,7 +27,7 @@ Public Class ShellAboveGradeFloorControl
                                 "html\rigid_insulation_2.htm")
         ' The type list is filled before the InsulTypeID binding is added, so the list already
         ' exists when the bound InsulID is first applied.
-        Me.InsulationInputControlSheathing.LoadDropDown(InsulationInputControl.InsulCategories.Cavity)
+        Me.InsulationInputControlSheathing.LoadDropDown(InsulationInputControl.InsulCategories.Sheathing)
         Me.AddDatabinding(Me.InsulationInputControlSheathing, "InsulTypeID", "InsulSheathing.InsulID", True)
         Me.AddDatabinding(Me.InsulationInputControlSheathing, "Thickness", "InsulSheathing.Thickness", False)
 
