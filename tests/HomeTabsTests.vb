@@ -24,7 +24,7 @@ Public Class HomeTabsTests
     End Function
 
     ''' <summary>A left click in the middle of the cell, as the mouse gives it to the grid.</summary>
-    Private Shared Sub ClickCell(ByVal cell As DataGridViewCell)
+    Friend Shared Sub ClickCell(ByVal cell As DataGridViewCell)
         Dim grid = cell.DataGridView
         Dim r = grid.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, False)
         Dim args As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)

@@ -105,11 +105,7 @@ Public Class ShellTabTests
                                           End Sub)
             Dim grid = home.DataGridViewShellComponentsByCategory
             Dim floor = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColumnComponentName").Value) = "Floor")
-            Dim cell = grid.GetCellDisplayRectangle(2, floor.Index, False)
-            For Each name In {"OnMouseDown", "OnMouseUp"}   ' a left click on the floor's row
-                GetType(Control).GetMethod(name, Flags).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 1, cell.X + 5, cell.Y + 5, 0)})
-            Next
-            Pump()
+            HomeTabsTests.ClickCell(floor.Cells(2)) : Pump()
             Dim sheathing = CType(home.PanelShellInputs.Controls(0), ShellAboveGradeFloorControl).InsulationInputControlSheathing.ComboBoxInsulationLayer
             Assert.All(sheathing.Items.Cast(Of UI_Helpers.AkWarmListboxValue).Skip(1), Sub(i) Assert.True(EnergyUtil.EnergyLibrary.GetEnergyLibraryObject(Of AkWarmEnergyLibraryEntities.Insulation)(CInt(i.Value)).IsSheathing))
         Finally
